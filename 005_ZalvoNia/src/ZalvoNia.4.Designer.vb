@@ -1,0 +1,63 @@
+Partial Class ZalvoNia
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ZalvoNiaMenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenDBToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ZalvoNiaMainTabCtl As System.Windows.Forms.TabControl
+    Friend WithEvents AircraftListTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents DetailTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents ConnectDatabaseDlg As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents AircraftSelectToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents OpenAircraftSelectToolStripBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NewAircraftSelectToolStripBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DeleteAircraftSelectToolStripBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents labelNotes As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents edCreatedBy As System.Windows.Forms.TextBox
+    Friend WithEvents edNotes As System.Windows.Forms.TextBox
+    Friend WithEvents edTailNum As System.Windows.Forms.TextBox
+    Friend WithEvents dtLastFlight As System.Windows.Forms.DateTimePicker
+    Friend WithEvents numPropCount As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numEngineCount As System.Windows.Forms.NumericUpDown
+    Friend WithEvents AircraftViewsTabCtl As System.Windows.Forms.TabControl
+    Friend WithEvents TabViewAircraftViewTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents DueListAircraftViewTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents CustomerAircraftViewTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents edCustomerEmail As System.Windows.Forms.TextBox
+    Friend WithEvents edCustomerFax As System.Windows.Forms.TextBox
+    Friend WithEvents edCustomerState As System.Windows.Forms.TextBox
+
+End Class

@@ -1,0 +1,59 @@
+Partial Class ZalvoNia
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AppStatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents AppToolStripStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DetailPageContextMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextEditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextCopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextPasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextDeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextInsertNewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextInsertCopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextComponentCardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextRemoveToShelfToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAirframeAddHours As System.Windows.Forms.Button
+    Friend WithEvents btnAirframeAddCycles As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader27 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader30 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader31 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents imgEng1 As System.Windows.Forms.PictureBox
+    Friend WithEvents edEng1HourMeter As System.Windows.Forms.TextBox
+    Friend WithEvents edEng1SerialNum As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEng1AddCycles As System.Windows.Forms.Button
+    Friend WithEvents edEng1TotalCycles As System.Windows.Forms.TextBox
+    Friend WithEvents edEng1AvgCyclesDay As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEng1AddHours As System.Windows.Forms.Button
+    Friend WithEvents edEng1TotalHours As System.Windows.Forms.TextBox
+    Friend WithEvents edEng1AvgHoursDay As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEng1AddModel As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents cbEng1Model As System.Windows.Forms.ComboBox
+    Friend WithEvents cbEng1Mfg As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents NetworkConnectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SetNetworkPathToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefreshToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
+    Friend WithEvents btnAirframeEditItem As System.Windows.Forms.Button
+
+End Class
