@@ -17,6 +17,13 @@ Public Class ACComponent
     ''' </summary>
     Public Shared m_nSortOrder As Integer
     ''' <summary>
+    ''' The descending value of m_nSortOrder (K_SORT_ORDER_DESCENDING of Defs), which the comparers
+    ''' test.
+    ''' </summary>
+    Public Enum eSortOrder
+        eDesc = K_SORT_ORDER_DESCENDING
+    End Enum
+    ''' <summary>
     ''' Window used by SetDueStatus: an item within this many days of its limit is pending.
     ''' </summary>
     Private Const K_ALERT_DAYS As Integer = 7
@@ -29,6 +36,18 @@ Public Class ACComponent
     Public Const K_RIN As Integer = 2
     Public Const K_DATE As Integer = 3
     Public Const K_LANDINGS As Integer = 4
+    ''' <summary>
+    ''' The TrackBy codes under the names CompareTracking ranks them by: hours, cycles and date
+    ''' tracking by their own names; RIN and landings, the counters only the airframe carries, as
+    ''' AC_OTHER and ENGINE_FIXED.
+    ''' </summary>
+    Public Enum eTracking
+        eTrackBy_COMP_HOURS = K_HOURS
+        eTrackBy_COMP_CYCLES = K_CYCLES
+        eTrackBy_AC_OTHER = K_RIN
+        eTrackBy_COMP_FIXED = K_DATE
+        eTrackBy_ENGINE_FIXED = K_LANDINGS
+    End Enum
 
     ''' <summary>
     ''' DueStatus codes. IsItemDue sets only K_STATUS_DUE or K_STATUS_NULL.

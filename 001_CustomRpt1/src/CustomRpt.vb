@@ -33,7 +33,7 @@ Public Class CustomRpt
             '
             'get parameters from "command line"
             '
-            If (Environment.GetCommandLineArgs.Length < 14) Then
+            If (Environment.GetCommandLineArgs.Length < 15) Then
                 MessageBox.Show("Invalid Report Start", "Error Creating Reports", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Ends the process with code 300 instead of opening an empty report.
                 Environment.Exit(300)
