@@ -1349,7 +1349,7 @@ Public Class ACComponent
         Else
             sSortOrder = "DESC"
         End If
-        ZalvoNia.m_nSortOrder = nSortOrder
+        m_nSortOrder = nSortOrder
 
         If nSortBy = _ReportColumns.Description Then
             sSortBy = "Order By Description"
@@ -1496,7 +1496,7 @@ Public Class ACComponent
         Else
             sSortOrder = "DESC"
         End If
-        ZalvoNia.m_nSortOrder = nSortOrder
+        m_nSortOrder = nSortOrder
 
         If nSortBy = _ReportColumns.Description Then
             sSortBy = "Order By Description"
@@ -1632,7 +1632,7 @@ Public Class ACComponent
         Else
             sSortOrder = "DESC"
         End If
-        ZalvoNia.m_nSortOrder = nSortOrder
+        m_nSortOrder = nSortOrder
 
         If nSortBy = _ReportColumns.Description Then
             sSortBy = "Order By Description"
@@ -1847,7 +1847,7 @@ Public Class ACComponent
         Else
             sSortOrder = "DESC"
         End If
-        ZalvoNia.m_nSortOrder = nSortOrder
+        m_nSortOrder = nSortOrder
 
         If nSortBy = _ReportColumns.Description Then
             sSortBy = "Order By Description"
@@ -2004,7 +2004,7 @@ Public Class ACComponent
         Else
             sSortOrder = "DESC"
         End If
-        ZalvoNia.m_nSortOrder = nSortOrder
+        m_nSortOrder = nSortOrder
 
         If nSortBy = _ReportColumns.Description Then
             sSortBy = "Order By Description"
@@ -2143,7 +2143,7 @@ Public Class ACComponent
         Else
             sSortOrder = "DESC"
         End If
-        ZalvoNia.m_nSortOrder = nSortOrder
+        m_nSortOrder = nSortOrder
 
         If nSortBy = _ReportColumns.Description Then
             sSortBy = "Order By Description"

@@ -127,7 +127,7 @@ Partial Public Class Aircraft
         For Each m_drTemp In dbDataSet.Tables("Aircraft").Rows
             m_AircraftTemp = New Aircraft
 
-            m_AircraftTemp = New ZalvoNia.Aircraft
+            m_AircraftTemp = New Global.ZalvoNia.Aircraft
             m_AircraftTemp.AircraftID = Util.NullSafeInteger(m_drTemp.Item("ID"), -1)
             m_AircraftTemp.TailNum = Util.NullSafeString(m_drTemp.Item("TailNum"), "")
             m_AircraftTemp.IsFixedWing = Util.NullSafeBoolean(m_drTemp.Item("IsFixedWing"))

@@ -33,7 +33,7 @@ Partial Class RBFlightStatusReport
         '
         'ACComponentBindingSource
         '
-        Me.ACComponentBindingSource.DataSource = GetType(ZalvoNia.ACComponent)
+        Me.ACComponentBindingSource.DataSource = GetType(Global.ZalvoNia.ACComponent)
         '
         'ReportViewer1
         '
@@ -51,7 +51,7 @@ Partial Class RBFlightStatusReport
         '
         'BindingSource
         '
-        Me.BindingSource.DataSource = GetType(ZalvoNia.ACComponent)
+        Me.BindingSource.DataSource = GetType(Global.ZalvoNia.ACComponent)
         '
         'RBFlightStatusReport
         '

@@ -33,7 +33,7 @@ Partial Class RBOnConditionReport
         '
         'ACComponentBindingSource
         '
-        Me.ACComponentBindingSource.DataSource = GetType(ZalvoNia.ACComponent)
+        Me.ACComponentBindingSource.DataSource = GetType(Global.ZalvoNia.ACComponent)
         '
         'ReportViewer1
         '
@@ -51,7 +51,7 @@ Partial Class RBOnConditionReport
         '
         'BindingSource
         '
-        Me.BindingSource.DataSource = GetType(ZalvoNia.ACComponent)
+        Me.BindingSource.DataSource = GetType(Global.ZalvoNia.ACComponent)
         '
         'RBOnConditionReport
         '

@@ -30,7 +30,7 @@ Partial Class RBSummaryReport
         '
         'ACComponentBindingSource
         '
-        Me.ACComponentBindingSource.DataSource = GetType(ZalvoNia.ACComponent)
+        Me.ACComponentBindingSource.DataSource = GetType(Global.ZalvoNia.ACComponent)
         '
         'ReportViewer1
         '
@@ -49,7 +49,7 @@ Partial Class RBSummaryReport
         '
         'AircraftBindingSource
         '
-        Me.AircraftBindingSource.DataSource = GetType(ZalvoNia.Aircraft)
+        Me.AircraftBindingSource.DataSource = GetType(Global.ZalvoNia.Aircraft)
         '
         'RBSummaryReport
         '

@@ -40,7 +40,7 @@ Partial Class RptComponentCard
         '
         'ComponentCardBindingSource
         '
-        Me.ComponentCardBindingSource.DataSource = GetType(ZalvoNia.ComponentCard)
+        Me.ComponentCardBindingSource.DataSource = GetType(Global.ZalvoNia.ComponentCard)
         '
         'RptComponentCard
         '

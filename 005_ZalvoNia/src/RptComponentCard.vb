@@ -1,10 +1,10 @@
 Public Class RptComponentCard
-    Private m_componentCardItem As ZalvoNia.ComponentCard
-    Public Property ComponentCardItem() As ZalvoNia.ComponentCard
+    Private m_componentCardItem As Global.ZalvoNia.ComponentCard
+    Public Property ComponentCardItem() As Global.ZalvoNia.ComponentCard
         Get
             Return m_componentCardItem
         End Get
-        Set(ByVal value As ZalvoNia.ComponentCard)
+        Set(ByVal value As Global.ZalvoNia.ComponentCard)
             m_componentCardItem = value
         End Set
     End Property

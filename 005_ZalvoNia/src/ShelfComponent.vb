@@ -99,7 +99,7 @@ Public Class ShelfComponentCollection
     ''' Shared paths.
     ''' </summary>
     Public Sub New()
-        If ZalvoNia.Support.IsRemoteSession() Then
+        If Global.ZalvoNia.Support.IsRemoteSession() Then
             SingleItemShelfFileName = System.IO.Path.Combine(Application.LocalUserAppDataPath, "ZalvoNia\Shelf.xml")
             SingleItemShelfFileBackupName = System.IO.Path.Combine(Application.LocalUserAppDataPath, "ZalvoNia\ShelfBack.xml")
             AssemblyShelfFileName = System.IO.Path.Combine(Application.LocalUserAppDataPath, "ZalvoNia\ShelfAssembly.xml")

@@ -31,11 +31,11 @@ Partial Class WorkCard
         '
         'AircraftBindingSource
         '
-        Me.AircraftBindingSource.DataSource = GetType(ZalvoNia.Aircraft)
+        Me.AircraftBindingSource.DataSource = GetType(Global.ZalvoNia.Aircraft)
         '
         'ACComponentBindingSource
         '
-        Me.ACComponentBindingSource.DataSource = GetType(ZalvoNia.ACComponent)
+        Me.ACComponentBindingSource.DataSource = GetType(Global.ZalvoNia.ACComponent)
         '
         'WorkCardReportViewer
         '

@@ -572,7 +572,7 @@ Partial Public Class ZalvoNia
     ''' On OK it updates the screen and aircraft, saves the aircraft, then adds the added hours to
     ''' Engine 2 items tracked by hours.
     ''' </summary>
-    Private Sub btnEng2AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEng2AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEng2AddHours.Click
         Dim frm As New AddHours
         frm.TotalHours = NullSafeDouble(edEng2TotalHours.Text, 0)
         frm.HourMeter = NullSafeDouble(edEng2HourMeter.Text, 0)
@@ -617,7 +617,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' This follows the same steps as the Engine 1 cycles handler, for Engine 2.
     ''' </summary>
-    Private Sub btnEng2AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEng2AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEng2AddCycles.Click
         Dim frm As New AddCycles
         frm.TotalCycles = NullSafeDouble(edEng2TotalCycles.Text, 0)
 
@@ -639,7 +639,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' This follows the same steps as the Engine 2 hours handler, for Engine 3.
     ''' </summary>
-    Private Sub btnEng3AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEng3AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEng3AddHours.Click
         Dim frm As New AddHours
         frm.TotalHours = NullSafeDouble(edEng3TotalHours.Text, 0)
         frm.HourMeter = NullSafeDouble(edEng3HourMeter.Text, 0)
@@ -670,7 +670,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' This follows the same steps as the Engine 1 cycles handler, for Engine 3.
     ''' </summary>
-    Private Sub btnEng3AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEng3AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEng3AddCycles.Click
         Dim frm As New AddCycles
         frm.TotalCycles = NullSafeDouble(edEng3TotalCycles.Text, 0)
 
@@ -692,7 +692,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' This follows the same steps as the Engine 2 hours handler, for Engine 4.
     ''' </summary>
-    Private Sub btnEng4AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEng4AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEng4AddHours.Click
         Dim frm As New AddHours
         frm.TotalHours = NullSafeDouble(edEng4TotalHours.Text, 0)
         frm.HourMeter = NullSafeDouble(edEng4HourMeter.Text, 0)
@@ -723,7 +723,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' This follows the same steps as the Engine 1 cycles handler, for Engine 4.
     ''' </summary>
-    Private Sub btnEng4AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEng4AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEng4AddCycles.Click
         Dim frm As New AddCycles
         frm.TotalCycles = NullSafeDouble(edEng4TotalCycles.Text, 0)
 
@@ -746,7 +746,7 @@ Partial Public Class ZalvoNia
     ''' This follows the same steps as the Engine 2 hours handler, for Propeller 1. It ends in
     ''' Prop1AddIn with the hours amount.
     ''' </summary>
-    Private Sub btnProp1AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp1AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp1AddHours.Click
         Dim frm As New AddHours
         frm.TotalHours = NullSafeDouble(edProp1TotalHours.Text, 0)
         frm.HourMeter = NullSafeDouble(edProp1HourMeter.Text, 0)
@@ -777,7 +777,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' This follows the same steps as the Engine 1 cycles handler, for Propeller 1.
     ''' </summary>
-    Private Sub btnProp1AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp1AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp1AddCycles.Click
         Dim frm As New AddCycles
         frm.TotalCycles = NullSafeDouble(edProp1TotalCycles.Text, 0)
 
@@ -800,7 +800,7 @@ Partial Public Class ZalvoNia
     ''' This follows the same steps as the Engine 2 hours handler, for Propeller 2. Matching items
     ''' in Prop2DetailListView get the added hours.
     ''' </summary>
-    Private Sub btnProp2AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp2AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp2AddHours.Click
         Dim frm As New AddHours
         frm.TotalHours = NullSafeDouble(edProp2TotalHours.Text, 0)
         frm.HourMeter = NullSafeDouble(edProp2HourMeter.Text, 0)
@@ -832,7 +832,7 @@ Partial Public Class ZalvoNia
     ''' This follows the same steps as the Engine 1 cycles handler, for Propeller 2. Matching items
     ''' in Prop2DetailListView get the added cycles.
     ''' </summary>
-    Private Sub btnProp2AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp2AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp2AddCycles.Click
         Dim frm As New AddCycles
         frm.TotalCycles = NullSafeDouble(edProp2TotalCycles.Text, 0)
 

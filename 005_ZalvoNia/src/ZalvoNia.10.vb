@@ -207,7 +207,7 @@ Partial Public Class ZalvoNia
 
     End Function
 
-    Private Sub btnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeAddItem.Click
+    Private Sub btnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeAddItem.Click, btnEng1AddItem.Click, btnEng2AddItem.Click, btnEng3AddItem.Click, btnEng4AddItem.Click, btnProp1AddItem.Click, btnProp2AddItem.Click, btnProp3AddItem.Click, btnProp4AddItem.Click, btnAPUAddItem.Click
 
         'Check user permissions
         If m_userAccessLevel = K_ACCESS_LEVEL.viewOnly Or m_bSecurityEnabled And Not (m_userAccessLevel = K_ACCESS_LEVEL.admin) Then
@@ -530,7 +530,7 @@ Partial Public Class ZalvoNia
     ''' <summary>
     ''' The menu item and several add buttons all open the same dropdown list manager.
     ''' </summary>
-    Private Sub EditDropdownListsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditDropdownListsToolStripMenuItem.Click, btnAirframeAddMfg.Click, btnAirframeAddModel.Click, btnEng1AddModel.Click, Button6.Click
+    Private Sub EditDropdownListsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditDropdownListsToolStripMenuItem.Click, btnAirframeAddMfg.Click, btnAirframeAddModel.Click, btnEng1AddModel.Click, Button6.Click, btnEng2AddMfg.Click, btnEng2AddModel.Click, btnEng3AddMfg.Click, btnEng3AddModel.Click, btnEng4AddMfg.Click, btnEng4AddModel.Click, btnProp1AddMfg.Click, btnProp1AddModel.Click, btnProp2AddMfg.Click, btnProp2AddModel.Click, btnProp3AddMfg.Click, btnProp3AddModel.Click, btnProp4AddMfg.Click, btnProp4AddModel.Click, btnAPUAddMfg.Click, btnAPUAddModel.Click
 
         Dim inst As New ManageMfgModels
         inst.ShowDialog(Me)
@@ -724,7 +724,7 @@ Partial Public Class ZalvoNia
             End If
         Next
 
-        Dim fmInst As New ImportZalvoNiaFiles
+        Dim fmInst As New ImportAircraft
         Dim res As DialogResult
 
         res = fmInst.ShowDialog(Me)

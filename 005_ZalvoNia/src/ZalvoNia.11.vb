@@ -555,7 +555,7 @@ Partial Public Class ZalvoNia
     ''' Each detail tab maps to its own list view and backing ArrayList. The pair must match, since
     ''' the move uses the index from one in the other.
     ''' </summary>
-    Private Sub ContextMoveUpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ContextMoveUpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextMoveUpToolStripMenuItem.Click
         ' Get Which ListView Control has focus
         Dim SelectedListItems As ListView.SelectedListViewItemCollection = Nothing
         Dim SelectedListView As ListView = Nothing

@@ -568,7 +568,7 @@ Partial Public Class ZalvoNia
     ''' backing list must be picked from the same tab, because rows are matched to list entries by
     ''' index.
     ''' </summary>
-    Private Sub ContextMoveDownToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ContextMoveDownToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ContextMoveDownToolStripMenuItem.Click
         Dim SelectedListItems As System.Windows.Forms.ListView.SelectedListViewItemCollection = Nothing
         Dim SelectedListView As ListView = Nothing
         Dim SelectedArrayList As ArrayList = Nothing

@@ -428,7 +428,7 @@ Partial Public Class ZalvoNia
 #Region " Item Edit/Add/Delete Click Handlers"
 
 #Region " Edit "
-    Private Sub btnEditItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeEditItem.Click
+    Private Sub btnEditItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeEditItem.Click, btnEng1EditItem.Click, btnEng2EditItem.Click, btnEng3EditItem.Click, btnEng4EditItem.Click, btnProp1EditItem.Click, btnProp2EditItem.Click, btnProp3EditItem.Click, btnProp4EditItem.Click, btnAPUEditItem.Click
         EditSelectedItem()
     End Sub
 
@@ -553,7 +553,7 @@ Partial Public Class ZalvoNia
 #End Region
 
 #Region " Delete "
-    Private Sub btnDeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeDeleteItem.Click
+    Private Sub btnDeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeDeleteItem.Click, btnEng1DeleteItem.Click, btnEng2DeleteItem.Click, btnEng3DeleteItem.Click, btnEng4DeleteItem.Click, btnProp1DeleteItem.Click, btnProp2DeleteItem.Click, btnProp3DeleteItem.Click, btnProp4DeleteItem.Click, btnAPUDeleteItem.Click
         DeleteSelectedItem()
     End Sub
 

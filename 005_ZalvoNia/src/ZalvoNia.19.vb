@@ -13,7 +13,7 @@ Partial Public Class ZalvoNia
     Friend WithEvents edAPUTotalCycles As System.Windows.Forms.TextBox
     Friend WithEvents edAPUTotalHours As System.Windows.Forms.TextBox
 
-    Private Sub btnProp3AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp3AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp3AddHours.Click
         'get current values 
         Dim addHoursForm As New AddHours
         Dim dAddHours As Double
@@ -50,7 +50,7 @@ Partial Public Class ZalvoNia
         End If
     End Sub
 
-    Private Sub btnProp3AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp3AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp3AddCycles.Click
         Dim addCyclesForm As New AddCycles
         addCyclesForm.TotalCycles = NullSafeDouble(edProp3TotalCycles.Text, 0)
         If addCyclesForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -66,7 +66,7 @@ Partial Public Class ZalvoNia
         End If
     End Sub
 
-    Private Sub btnProp4AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp4AddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp4AddHours.Click
         Dim addHoursForm As New AddHours
         Dim dAddHours As Double
         addHoursForm.TotalHours = NullSafeDouble(edProp4TotalHours.Text, 0)
@@ -88,7 +88,7 @@ Partial Public Class ZalvoNia
         End If
     End Sub
 
-    Private Sub btnProp4AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProp4AddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProp4AddCycles.Click
         Dim addCyclesForm As New AddCycles
         addCyclesForm.TotalCycles = NullSafeDouble(edProp4TotalCycles.Text, 0)
         If addCyclesForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -103,7 +103,7 @@ Partial Public Class ZalvoNia
         End If
     End Sub
 
-    Private Sub btnAPUAddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAPUAddHours_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAPUAddHours.Click
 
         Dim addHoursForm As New AddHours
         Dim dAddHours As Double
@@ -127,7 +127,7 @@ Partial Public Class ZalvoNia
 
     End Sub
 
-    Private Sub btnAPUAddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAPUAddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAPUAddCycles.Click
         Dim addCyclesForm As New AddCycles
         addCyclesForm.TotalCycles = NullSafeDouble(edAPUTotalCycles.Text, 0)
         If addCyclesForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then

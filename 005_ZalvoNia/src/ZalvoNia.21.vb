@@ -33,6 +33,7 @@ Partial Public Class ZalvoNia
     Public Sub New()
 
         InitializeComponent()
+        AttachEventHandlers()
 
         ' A server OS stops startup here unless the registry override exists. Environment.Exit
         ' ends the process at once, so GetMachineIP and the rest of startup never run.
@@ -442,6 +443,7 @@ Partial Public Class ZalvoNia
     End Enum
 
     Public Enum K_ACCESS_LEVEL As Integer
+        kUndefined = 0
         admin = 1
         pilotLevel = 2
         viewOnly = 3

@@ -583,7 +583,7 @@ Partial Public Class ZalvoNia
         '
         'DetailPageContextMenuStrip
         '
-        Me.DetailPageContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ContextEditToolStripMenuItem, Me.ContextCopyToolStripMenuItem, Me.ContextPasteToolStripMenuItem, Me.ContextDeleteToolStripMenuItem, Me.ToolStripSeparator7, Me.ContextInsertNewToolStripMenuItem, Me.ContextInsertCopyToolStripMenuItem, Me.ToolStripSeparator8, Me.ContextComponentCardToolStripMenuItem, Me.ToolStripSeparator9, Me.ContextRemoveToShelfToolStripMenuItem})
+        Me.DetailPageContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ContextEditToolStripMenuItem, Me.ContextCopyToolStripMenuItem, Me.ContextPasteToolStripMenuItem, Me.ContextDeleteToolStripMenuItem, Me.ToolStripSeparator7, Me.ContextInsertNewToolStripMenuItem, Me.ContextInsertCopyToolStripMenuItem, Me.ContextMoveUpToolStripMenuItem, Me.ContextMoveDownToolStripMenuItem, Me.ToolStripSeparator8, Me.ContextComponentCardToolStripMenuItem, Me.ToolStripSeparator9, Me.ContextRemoveToShelfToolStripMenuItem})
         Me.DetailPageContextMenuStrip.Name = "DetailPageContextMenuStrip"
         Me.DetailPageContextMenuStrip.ShowImageMargin = False
         Me.DetailPageContextMenuStrip.Size = New System.Drawing.Size(142, 198)

@@ -22,8 +22,8 @@ Namespace ServiceReference1
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
     Public Class Service1Client
-        Inherits System.ServiceModel.ClientBase(Of ZalvoNia.ServiceReference1.IService1)
-        Implements ZalvoNia.ServiceReference1.IService1
+        Inherits System.ServiceModel.ClientBase(Of Global.ZalvoNia.ServiceReference1.IService1)
+        Implements Global.ZalvoNia.ServiceReference1.IService1
         
         ''' <summary>
         ''' Reads the endpoint for IService1 from the application config. Construction throws if the
@@ -56,67 +56,67 @@ Namespace ServiceReference1
             MyBase.New(binding, remoteAddress)
         End Sub
         
-        Public Sub Init(ByVal ConfigID As Integer) Implements ZalvoNia.ServiceReference1.IService1.Init
+        Public Sub Init(ByVal ConfigID As Integer) Implements Global.ZalvoNia.ServiceReference1.IService1.Init
             MyBase.Channel.Init(ConfigID)
         End Sub
         
-        Public Function GetProducts() As String() Implements ZalvoNia.ServiceReference1.IService1.GetProducts
+        Public Function GetProducts() As String() Implements Global.ZalvoNia.ServiceReference1.IService1.GetProducts
             Return MyBase.Channel.GetProducts
         End Function
         
-        Public Function AddLicense(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String, ByVal ExpirationDate As Date, ByVal LicenseCount As Integer) As Boolean Implements ZalvoNia.ServiceReference1.IService1.AddLicense
+        Public Function AddLicense(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String, ByVal ExpirationDate As Date, ByVal LicenseCount As Integer) As Boolean Implements Global.ZalvoNia.ServiceReference1.IService1.AddLicense
             Return MyBase.Channel.AddLicense(CustomerNum, Product, Version, ExpirationDate, LicenseCount)
         End Function
         
-        Public Function UpdateLicense(ByVal LicenseID As Long, ByVal Product As String, ByVal Version As String, ByVal ExpirationDate As Date, ByVal LicenseCount As Integer, ByVal Status As Integer) As Boolean Implements ZalvoNia.ServiceReference1.IService1.UpdateLicense
+        Public Function UpdateLicense(ByVal LicenseID As Long, ByVal Product As String, ByVal Version As String, ByVal ExpirationDate As Date, ByVal LicenseCount As Integer, ByVal Status As Integer) As Boolean Implements Global.ZalvoNia.ServiceReference1.IService1.UpdateLicense
             Return MyBase.Channel.UpdateLicense(LicenseID, Product, Version, ExpirationDate, LicenseCount, Status)
         End Function
         
-        Public Function FindLicense(ByVal LicenseID As Long) As String Implements ZalvoNia.ServiceReference1.IService1.FindLicense
+        Public Function FindLicense(ByVal LicenseID As Long) As String Implements Global.ZalvoNia.ServiceReference1.IService1.FindLicense
             Return MyBase.Channel.FindLicense(LicenseID)
         End Function
         
-        Public Function DeleteLicense(ByVal LicenseID As Long) As Boolean Implements ZalvoNia.ServiceReference1.IService1.DeleteLicense
+        Public Function DeleteLicense(ByVal LicenseID As Long) As Boolean Implements Global.ZalvoNia.ServiceReference1.IService1.DeleteLicense
             Return MyBase.Channel.DeleteLicense(LicenseID)
         End Function
         
-        Public Function FindLicensesForCustomer(ByVal CustomerNum As String) As String() Implements ZalvoNia.ServiceReference1.IService1.FindLicensesForCustomer
+        Public Function FindLicensesForCustomer(ByVal CustomerNum As String) As String() Implements Global.ZalvoNia.ServiceReference1.IService1.FindLicensesForCustomer
             Return MyBase.Channel.FindLicensesForCustomer(CustomerNum)
         End Function
         
-        Public Function FindRegistrationsForLicense(ByVal LicenseID As Long) As String() Implements ZalvoNia.ServiceReference1.IService1.FindRegistrationsForLicense
+        Public Function FindRegistrationsForLicense(ByVal LicenseID As Long) As String() Implements Global.ZalvoNia.ServiceReference1.IService1.FindRegistrationsForLicense
             Return MyBase.Channel.FindRegistrationsForLicense(LicenseID)
         End Function
         
-        Public Function RemainingRegistrations(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String) As Integer Implements ZalvoNia.ServiceReference1.IService1.RemainingRegistrations
+        Public Function RemainingRegistrations(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String) As Integer Implements Global.ZalvoNia.ServiceReference1.IService1.RemainingRegistrations
             Return MyBase.Channel.RemainingRegistrations(CustomerNum, Product, Version)
         End Function
         
-        Public Function ReregisterSameMachine(ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal Product As String, ByVal Version As String) As ZalvoNia.ServiceReference1.ReRegisterResult Implements ZalvoNia.ServiceReference1.IService1.ReregisterSameMachine
+        Public Function ReregisterSameMachine(ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal Product As String, ByVal Version As String) As Global.ZalvoNia.ServiceReference1.ReRegisterResult Implements Global.ZalvoNia.ServiceReference1.IService1.ReregisterSameMachine
             Return MyBase.Channel.ReregisterSameMachine(CustomerNum, MachineID, IPAddr, Product, Version)
         End Function
         
-        Public Function GetNotes(ByVal LicenseID As Long) As String Implements ZalvoNia.ServiceReference1.IService1.GetNotes
+        Public Function GetNotes(ByVal LicenseID As Long) As String Implements Global.ZalvoNia.ServiceReference1.IService1.GetNotes
             Return MyBase.Channel.GetNotes(LicenseID)
         End Function
         
-        Public Function SaveNotes(ByVal LicenseID As Long, ByVal Notes As String) As Boolean Implements ZalvoNia.ServiceReference1.IService1.SaveNotes
+        Public Function SaveNotes(ByVal LicenseID As Long, ByVal Notes As String) As Boolean Implements Global.ZalvoNia.ServiceReference1.IService1.SaveNotes
             Return MyBase.Channel.SaveNotes(LicenseID, Notes)
         End Function
         
-        Public Function DoesLicenseAlreadyExist(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String) As Boolean Implements ZalvoNia.ServiceReference1.IService1.DoesLicenseAlreadyExist
+        Public Function DoesLicenseAlreadyExist(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String) As Boolean Implements Global.ZalvoNia.ServiceReference1.IService1.DoesLicenseAlreadyExist
             Return MyBase.Channel.DoesLicenseAlreadyExist(CustomerNum, Product, Version)
         End Function
         
-        Public Function FindLicenses(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String) As String() Implements ZalvoNia.ServiceReference1.IService1.FindLicenses
+        Public Function FindLicenses(ByVal CustomerNum As String, ByVal Product As String, ByVal Version As String) As String() Implements Global.ZalvoNia.ServiceReference1.IService1.FindLicenses
             Return MyBase.Channel.FindLicenses(CustomerNum, Product, Version)
         End Function
         
-        Public Function GetLicenses() As String() Implements ZalvoNia.ServiceReference1.IService1.GetLicenses
+        Public Function GetLicenses() As String() Implements Global.ZalvoNia.ServiceReference1.IService1.GetLicenses
             Return MyBase.Channel.GetLicenses
         End Function
         
-        Public Function GetAssignedLicenseCount(ByVal LicenseID As Long) As Integer Implements ZalvoNia.ServiceReference1.IService1.GetAssignedLicenseCount
+        Public Function GetAssignedLicenseCount(ByVal LicenseID As Long) As Integer Implements Global.ZalvoNia.ServiceReference1.IService1.GetAssignedLicenseCount
             Return MyBase.Channel.GetAssignedLicenseCount(LicenseID)
         End Function
         
@@ -124,7 +124,7 @@ Namespace ServiceReference1
         ''' ExpirationDate is an output-only argument filled in from the reply, and the value passed
         ''' in is not sent. AssignedLicenseID is the one argument that GetActivationCode lacks.
         ''' </summary>
-        Public Function GetActivationCode2(<System.Runtime.InteropServices.OutAttribute()> ByRef ExpirationDate As Date, ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal Product As String, ByVal Version As String, ByVal SystemDate As Date, ByVal AssignedLicenseID As Long) As String Implements ZalvoNia.ServiceReference1.IService1.GetActivationCode2
+        Public Function GetActivationCode2(<System.Runtime.InteropServices.OutAttribute()> ByRef ExpirationDate As Date, ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal Product As String, ByVal Version As String, ByVal SystemDate As Date, ByVal AssignedLicenseID As Long) As String Implements Global.ZalvoNia.ServiceReference1.IService1.GetActivationCode2
             Return MyBase.Channel.GetActivationCode2(ExpirationDate, CustomerNum, MachineID, IPAddr, Product, Version, SystemDate, AssignedLicenseID)
         End Function
         
@@ -132,18 +132,18 @@ Namespace ServiceReference1
         ''' Same as GetActivationCode2 without AssignedLicenseID. ExpirationDate is output-only here
         ''' as well.
         ''' </summary>
-        Public Function GetActivationCode(<System.Runtime.InteropServices.OutAttribute()> ByRef ExpirationDate As Date, ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal Product As String, ByVal Version As String, ByVal SystemDate As Date) As String Implements ZalvoNia.ServiceReference1.IService1.GetActivationCode
+        Public Function GetActivationCode(<System.Runtime.InteropServices.OutAttribute()> ByRef ExpirationDate As Date, ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal Product As String, ByVal Version As String, ByVal SystemDate As Date) As String Implements Global.ZalvoNia.ServiceReference1.IService1.GetActivationCode
             Return MyBase.Channel.GetActivationCode(ExpirationDate, CustomerNum, MachineID, IPAddr, Product, Version, SystemDate)
         End Function
         
-        Public Sub WriteAccessLog(ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal PublicIPAddr As String) Implements ZalvoNia.ServiceReference1.IService1.WriteAccessLog
+        Public Sub WriteAccessLog(ByVal CustomerNum As String, ByVal MachineID As String, ByVal IPAddr As String, ByVal PublicIPAddr As String) Implements Global.ZalvoNia.ServiceReference1.IService1.WriteAccessLog
             MyBase.Channel.WriteAccessLog(CustomerNum, MachineID, IPAddr, PublicIPAddr)
         End Sub
         
         ''' <summary>
         ''' Gives the date from the service, so the result does not depend on the local clock.
         ''' </summary>
-        Public Function GetServerDate() As Date Implements ZalvoNia.ServiceReference1.IService1.GetServerDate
+        Public Function GetServerDate() As Date Implements Global.ZalvoNia.ServiceReference1.IService1.GetServerDate
             Return MyBase.Channel.GetServerDate
         End Function
     End Class
