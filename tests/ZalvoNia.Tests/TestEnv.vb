@@ -2,8 +2,6 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' What the tests share: where the built programs are, a registry of their own (Mono keeps it
 ''' in MONO_REGISTRY_PATH), and a watcher that answers the modal windows a job opens.

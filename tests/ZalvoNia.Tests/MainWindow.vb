@@ -1,0 +1,101 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Mono.Data.Sqlite
+Imports Main = ZalvoNia.ZalvoNia
+
+''' <summary>
+''' The main program as the user starts it, inside the test process: the installed data folder
+''' (install.sh), the start behind the trial dialog, then the program's databases pointed at a
+''' fresh set in a temporary folder.
+''' </summary>
+Public Module MainWindow
+
+    Public Const K_JET As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
+    ''' <summary>CommonApplicationData\ZalvoNia under Mono.</summary>
+    Public ReadOnly InstallDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ZalvoNia")
+
+    ''' <summary>Lays a fresh set of the three databases (install.sh DIR) and returns DIR/ZalvoNia.</summary>
+    Public Function NewData() As String
+        Dim dir As String = NewTempDir()
+        RunInstall(dir)
+        Return Path.Combine(dir, "ZalvoNia")
+    End Function
+
+    Private Sub RunInstall(ByVal dir As String)
+        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(RootDir, "install.sh") & """ """ & dir & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Dim p As Process = Process.Start(psi)
+        p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        If p.ExitCode <> 0 Then Throw New InvalidOperationException("install.sh failed")
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main window on a fresh install (empty registry, no default database), answering
+    ''' the trial dialog with OK; then points the program at a fresh set of databases in a temporary
+    ''' folder and, unless told not to, opens its primary database through File > Open.
+    ''' </summary>
+    Public Function Start(ByVal watcher As ModalWatcher, Optional ByVal withDatabase As Boolean = True) As Main
+        ClearRegistry()
+        RunInstall(Path.GetDirectoryName(InstallDir))
+        Global.ZalvoNia.My.MySettings.Default.DefaultDatabase = ""
+        ' Form1_Load appends the settings path to this field, once a start.
+        Main.m_SettingsConnString = K_JET
+
+        Dim previous As Action(Of Form) = watcher.OnDialog
+        watcher.OnDialog = Sub(f As Form)
+                               If previous IsNot Nothing Then previous(f)
+                               If TypeOf f Is Global.ZalvoNia.Demo AndAlso f.Visible Then f.AcceptButton.PerformClick()
+                           End Sub
+        Dim form As Main = Global.ZalvoNia.My.MyProject.Forms.ZalvoNia
+        form.Show()
+        Application.DoEvents()
+        watcher.OnDialog = previous
+
+        Dim data As String = NewData()
+        Main.m_SettingsDBPath = Path.Combine(data, "ZalvoNia.db")
+        Main.m_SettingsConnString = K_JET & Main.m_SettingsDBPath
+        Main.m_WorkDBPath = Path.Combine(data, "_ZalvoNiaTMP.bin")
+        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
+        If withDatabase Then OpenDatabase(form, watcher, Path.Combine(data, "ZalvoNiaData.mdb"))
+        Return form
+    End Function
+
+    ''' <summary>File > Open ZalvoNia Database, choosing the file in the file dialog.</summary>
+    Public Sub OpenDatabase(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal file As String)
+        Dim previous As Action(Of Form) = watcher.OnDialog
+        watcher.OnDialog = Sub(f As Form) ChooseFile(f, file)
+        watcher.Answers.Enqueue(DialogResult.No) ' not the default database
+        form.OpenDBToolStripMenuItem.PerformClick()
+        watcher.OnDialog = previous
+    End Sub
+
+    ''' <summary>Types a file name into an open or save dialog and presses its Open/Save button.</summary>
+    Public Sub ChooseFile(ByVal dialogForm As Form, ByVal file As String)
+        Dim dlg As Object = dialogForm.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogForm)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = file
+        CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Closes the main window without the closing prompts, for the next test.</summary>
+    Public Sub Finish(ByVal form As Main)
+        form.Dispose()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Reads a database file the way a test checks it, outside the program.</summary>
+    Public Function Query(ByVal file As String, ByVal sql As String) As DataTable
+        Using cn As New SqliteConnection("Data Source=" & file)
+            cn.Open()
+            Dim table As New DataTable()
+            Using cmd As New SqliteCommand(sql, cn), reader As SqliteDataReader = cmd.ExecuteReader()
+                table.Load(reader)
+            End Using
+            Return table
+        End Using
+    End Function
+
+End Module

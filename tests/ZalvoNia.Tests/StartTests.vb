@@ -1,0 +1,38 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>Job 2: the start on a fresh install, behind the trial check; job 5: open a database.</summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub FreshInstall_ShowsTrialThenMainWindowAskingForADatabase()
+        Dim demoSeen As Boolean = False
+        Using watcher As New ModalWatcher(Sub(f As Form) demoSeen = demoSeen OrElse TypeOf f Is Global.ZalvoNia.Demo)
+            Dim form As Global.ZalvoNia.ZalvoNia = Start(watcher, withDatabase:=False)
+            Try
+                Assert.True(form.Visible)
+                Assert.NotNull(GetMachineValue("Software\Policies\Maintr", "ActiveDirFlags"))
+                Assert.True(form.PanelNoDBSelected.Visible)
+                Assert.Equal("To start, select 'Open ZalvoNia Database' from the 'File' menu", form.AppToolStripStatus.Text)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenDatabase_FromFileMenu_ConnectsAndListsItsAircraft()
+        Using watcher As New ModalWatcher()
+            Dim form As Global.ZalvoNia.ZalvoNia = Start(watcher)
+            Try
+                Assert.True(Global.ZalvoNia.ZalvoNia.m_bConnectedToDB)
+                Assert.True(form.PanelDBOpen.Visible)
+                Assert.EndsWith("ZalvoNiaData.mdb", Global.ZalvoNia.ZalvoNia.m_PrimaryDBPath)
+                Assert.Empty(watcher.Messages.Where(Function(m) m.Contains("not a valid")))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+End Class
