@@ -32,8 +32,9 @@ Public Class Form1
 
         ' Setup the process
         MyPrg.StartInfo.WindowStyle = ProcessWindowStyle.Normal
-        ' The path is built from the launcher's own folder, not the working directory.
-        MyPrg.StartInfo.FileName = My.Application.Info.DirectoryPath & "\ZalvoNia2.exe"
+        ' The path is built from the launcher's own folder, not the working directory, with the
+        ' system's separator, so that the started program finds the libraries beside it.
+        MyPrg.StartInfo.FileName = IO.Path.Combine(My.Application.Info.DirectoryPath, "ZalvoNia2.exe")
 
         ' Run process
         Try

@@ -19,6 +19,19 @@ Public Class ProgramStartTests
     End Sub
 
     <Fact>
+    Public Sub Loader_StartsMainProgramBesideItAndExitsZero()
+        ClearRegistry()
+        Dim p As Process = StartProgram(Path.Combine(BinDir, "ZalvoNiaLoader.exe"), "")
+        Try
+            Assert.True(p.WaitForExit(60000))
+            Assert.Equal(0, p.ExitCode)
+            Assert.NotEqual("", FindWindow("ZalvoNia Trial", 30000)) ' the started program's first window
+        Finally
+            Process.Start("pkill", "-f " & Path.Combine(BinDir, "ZalvoNia2.exe")).WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Tool_WithoutInstallation_SaysNotInstalled()
         ClearRegistry()
         Using watcher As New ModalWatcher(), f As New ZalvoNiaTool.Form1()
