@@ -1093,8 +1093,9 @@ Public Class ReportBuilder
         Next
 
         ' The program is expected in the application's own folder. Slots 1, 2 and 3 run
-        ' CustomRpt1, CustomRpt2 and CustomRpt3.
-        Dim sExe As String = My.Application.Info.DirectoryPath & "\CustomRpt1.exe"
+        ' CustomRpt1, CustomRpt2 and CustomRpt3. The system's separator lets the started program
+        ' find the libraries beside it.
+        Dim sExe As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "CustomRpt1.exe")
 
         ' The file is checked before starting, so a missing program shows this notice instead of
         ' an exception.
