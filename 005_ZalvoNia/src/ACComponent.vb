@@ -2320,13 +2320,13 @@ Public Class ACComponent
         Return bRetCode
     End Function
     ''' <summary>
-    ''' Soft-deletes every component of the aircraft in the work database, including shelved and
+    ''' Soft-deletes every component of the aircraft in the primary database, including shelved and
     ''' assembly rows.
     ''' </summary>
     Public Function DeleteComponentsForAircraft(ByVal nAircraftID As Integer) As Boolean
         Dim bRetCode As Boolean = True
 
-        Dim cn As New OleDb.OleDbConnection(ZalvoNia.m_WorkConnStr)
+        Dim cn As New OleDb.OleDbConnection(ZalvoNia.m_PrimaryConnStr)
         cn.Open()
         Dim cmd As New OleDb.OleDbCommand
         Dim strCmd As String = "Update Components set Deleted=True, ItemIndex=0 where AircraftID = " & nAircraftID

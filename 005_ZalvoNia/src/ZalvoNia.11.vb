@@ -380,6 +380,12 @@ Partial Public Class ZalvoNia
 
     End Sub
 
+    ' Mono moves the focus out of a removed page before the tab control updates its selected
+    ' index, and the control's Enter then reads a page past the end: the menu takes the focus.
+    Private Sub ZalvoNiaMainTabCtl_ControlRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles ZalvoNiaMainTabCtl.ControlRemoved
+        If e.Control.Contains(ActiveControl) Then ActiveControl = ZalvoNiaMenuStrip
+    End Sub
+
     ' All other controls called on change of data entry
     Private Sub ZalvoNiaMainTabCtl_Deselected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles ZalvoNiaMainTabCtl.Deselected
         ' A Nothing m_SelectedAircraft lands in the catch, which still resets the title bar.

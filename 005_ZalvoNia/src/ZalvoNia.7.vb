@@ -460,7 +460,7 @@ Partial Public Class ZalvoNia
         Dim oJetEngine As Object
         ' JRO is late-bound through its ProgID, so it must be registered on the machine for this
         ' line to succeed.
-        oJetEngine = Activator.CreateInstance(System.Type.GetTypeFromProgID("JRO.JetEngine"))
+        oJetEngine = CreateObject("JRO.JetEngine")
 
         ' The first argument is the source connection and the second is the destination, which is
         ' the .tmp file.
@@ -489,7 +489,7 @@ Partial Public Class ZalvoNia
             System.IO.File.Move((m_PrimaryDBPath & ".tmp"), m_PrimaryDBPath)
 
             'Garbage collection
-            ReleaseComObject(oJetEngine)
+            If IsComObject(oJetEngine) Then ReleaseComObject(oJetEngine)
         Catch ex As Exception
             CompactSuccess = False
             MsgBox("Error during database compact." & vbNewLine & _

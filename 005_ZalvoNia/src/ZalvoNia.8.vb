@@ -237,7 +237,7 @@ Partial Public Class ZalvoNia
     Private Sub DetailTabPage_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailTabPage.Enter
 
         Dim lvItem As ListViewItem
-        Dim aircraftID As Integer = 0
+        Dim aircraftID As Integer = m_nSelectedAircraftID
 
         With AllAircraftListView
             If .SelectedItems.Count > 0 Then
@@ -251,7 +251,8 @@ Partial Public Class ZalvoNia
         
         Dim selAircraft As New Aircraft()
         ' A failed lookup exits before m_bPageLoaded or m_SelectedAircraft change, so the previous
-        ' aircraft stays on the page. With nothing selected, the lookup runs with ID 0.
+        ' aircraft stays on the page. With nothing selected (a save refreshes the list), the open
+        ' aircraft is looked up.
         If Not selAircraft.FindAircraftInWorkDB(aircraftID, selAircraft) Then
             Exit Sub
         End If

@@ -1,0 +1,226 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+Imports Main = ZalvoNia.ZalvoNia
+
+''' <summary>
+''' The aircraft list against real files: list (job 8), new (9), open (10), delete (11), unlock all
+''' (12), save (17), compact (47), and the rules of opening a database (5) and aircraft.
+''' </summary>
+Public Class DatabaseJobTests
+
+    Private Const K_OTHER_LOCK As String = "update Aircraft set RecLocked=1, LockedBy='OTHERPC\pilot', LockedAt=4242"
+
+    ''' <summary>
+    ''' Start(watcher), with the work database where the program keeps it: Support.BackupRecords
+    ''' copies an opened aircraft into the installed _ZalvoNiaTMP.bin, the file of Form1_Load's
+    ''' m_WorkDBPath, which the fixture points elsewhere.
+    ''' </summary>
+    Private Shared Function StartWithWorkFile(ByVal watcher As ModalWatcher) As Main
+        Dim form As Main = Start(watcher)
+        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
+        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
+        Return form
+    End Function
+
+    ''' <summary>File > New: fills the CreateAircraft wizard and presses OK (Cancel if it stays open).</summary>
+    Private Shared Sub NewAircraft(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal tail As String)
+        Dim previous As Action(Of Form) = watcher.OnDialog
+        watcher.OnDialog = Sub(f As Form)
+                               Dim wiz As Global.ZalvoNia.CreateAircraft = CType(f, Global.ZalvoNia.CreateAircraft)
+                               wiz.edAircraftRegNum.Text = tail
+                               wiz.edCreatedBy.Text = "Tester"
+                               wiz.edAirframeActHours.Text = "1234.5"
+                               wiz.edEng1ActHours.Text = "100"
+                               wiz.edProp1ActHours.Text = "50"
+                               wiz.btnOK.PerformClick()
+                               If wiz.Visible Then wiz.btnCancel.PerformClick()
+                           End Sub
+        form.NewToolStripMenuItem.PerformClick()
+        watcher.OnDialog = previous
+    End Sub
+
+    Private Shared Function Row(ByVal form As Main, ByVal tail As String) As ListViewItem
+        Return form.AllAircraftListView.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.SubItems(2).Text = tail)
+    End Function
+
+    Private Shared Function Cells(ByVal item As ListViewItem) As String()
+        Return item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Selects the aircraft in the list and presses the toolbar's Open, choosing Exclusive if
+    ''' ExclusiveUseOption asks (returns whether it did); then the focus goes into the detail page,
+    ''' as the user's first click does.
+    ''' </summary>
+    Private Shared Function OpenAircraft(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal tail As String) As Boolean
+        Dim asked As Boolean = False
+        Dim previous As Action(Of Form) = watcher.OnDialog
+        watcher.OnDialog = Sub(f As Form)
+                               asked = True
+                               CType(f, Global.ZalvoNia.ExclusiveUseOption).btnExclusive.PerformClick()
+                           End Sub
+        Row(form, tail).Selected = True
+        form.OpenAircraftSelectToolStripBtn.PerformClick()
+        watcher.OnDialog = previous
+        form.Activate()
+        form.edAirframeSerialNum.Focus()
+        Application.DoEvents()
+        Return asked
+    End Function
+
+    Private Shared Function PrimaryAircraft() As DataRow
+        Return Query(Main.m_PrimaryDBPath, "select ID, TailNum, CustName, RecLocked, LockedAt, Deleted from Aircraft").Rows(0)
+    End Function
+
+    ' ---- jobs ----
+
+    <Fact>
+    Public Sub NewAircraft_WizardOK_AddsItToPrimaryAndTheListSelectsIt()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+
+                Assert.Equal({"001", "", "N123AB", " ", "1,234.50", "", ""}, Cells(Row(form, "N123AB")))
+                Assert.True(Row(form, "N123AB").Selected)
+                Assert.Equal(CLng(Main.m_nSelectedAircraftID), CLng(PrimaryAircraft()("ID")))
+                Assert.Equal("Aircraft record added", form.AppToolStripStatus.Text)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenAircraft_ExclusiveUse_LocksItCopiesItToWorkAndFillsTheDetail()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                Query(Main.m_PrimaryDBPath, "insert into Components (AircraftID, TabNumber, ItemIndex, Description, EnteredOn) values (1, 1, 1, '', '1/2/2024')")
+                Global.ZalvoNia.My.MySettings.Default.ExclusiveUse = False
+                Assert.True(OpenAircraft(form, watcher, "N123AB"))
+                Assert.Same(form.DetailTabPage, form.ZalvoNiaMainTabCtl.SelectedTab)
+                Assert.Equal("N123AB", form.edTailNum.Text)
+                Assert.Equal("1,234.5", form.edAirframeTotalHours.Text)
+                Assert.True(form.SaveAircraftDetailToolStripBtn.Enabled)
+                Assert.True(CBool(PrimaryAircraft()("RecLocked")))
+                Assert.Equal(Main.MySessionTime, CLng(PrimaryAircraft()("LockedAt")))
+                Assert.Equal("N123AB", Query(Main.m_WorkDBPath, "select TailNum from Aircraft").Rows(0)(0))
+                Assert.Equal(1L, Query(Main.m_WorkDBPath, "select count(*) from Components where AircraftID=1").Rows(0)(0))
+            Finally
+                Global.ZalvoNia.My.MySettings.Default.ExclusiveUse = True
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndClose_WritesTheEditsBackToPrimaryUnlocksAndListsThem()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                OpenAircraft(form, watcher, "N123AB")
+                form.edCustomerName.Text = "Jane Pilot"
+                form.dtLastFlight.Value = New Date(2024, 3, 15)
+                form.SaveCloseAircraftDetailToolStripBtn.PerformClick()
+
+                Assert.False(form.ZalvoNiaMainTabCtl.TabPages.Contains(form.DetailTabPage))
+                Assert.Equal("Jane Pilot", PrimaryAircraft()("CustName"))
+                Assert.False(CBool(PrimaryAircraft()("RecLocked")))
+                Assert.Equal({"001", "", "N123AB", "Jane Pilot", "1,234.50", New Date(2024, 3, 15).ToShortDateString(), ""}, Cells(Row(form, "N123AB")))
+                Assert.Empty(watcher.Messages.Skip(2))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAircraft_FromToolbar_FlagsItDeletedAndTheListDropsIt()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                Query(Main.m_PrimaryDBPath, "insert into Components (AircraftID, TabNumber, ItemIndex, Description, EnteredOn) values (1, 1, 1, '', '1/2/2024')")
+                watcher.Answers.Enqueue(DialogResult.Yes)
+                form.DeleteAircraftSelectToolStripBtn.PerformClick()
+
+                Assert.Equal("Delete aircraft record for [ N123AB ]?", watcher.Messages.Last())
+                Assert.Equal(0, form.AllAircraftListView.Items.Count)
+                Assert.True(CBool(PrimaryAircraft()("Deleted")))
+                Assert.True(CBool(Query(Main.m_PrimaryDBPath, "select Deleted from Components").Rows(0)(0)))
+                Assert.Equal("Aircraft record deleted", form.AppToolStripStatus.Text)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnlockSystem_TypingUnlock_ClearsEveryLockAndTheListShowsIt()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                Query(Main.m_PrimaryDBPath, K_OTHER_LOCK)
+                watcher.OnDialog = Sub(f As Form)
+                                       Dim dlg As Global.ZalvoNia.SuperUnlock = CType(f, Global.ZalvoNia.SuperUnlock)
+                                       dlg.edCode.Text = "Unlock"
+                                       dlg.BeginInvoke(New Action(AddressOf dlg.btnOK.PerformClick)) ' its message box needs the watcher
+                                   End Sub
+                form.UnlockSystemToolStripMenuItem.PerformClick()
+
+                Assert.Equal("Database has been unlocked.", watcher.Messages.Last())
+                Assert.False(CBool(PrimaryAircraft()("RecLocked")))
+                Assert.Equal("", Row(form, "N123AB").SubItems(1).Text)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompactDatabase_FromToolsMenu_KeepsABackupAndCompacts()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                watcher.Answers.Enqueue(DialogResult.OK)
+                watcher.Answers.Enqueue(DialogResult.Yes)
+                form.CompactDatabaseToolStripMenuItem.PerformClick()
+
+                Assert.Equal("Database compact has completed.", watcher.Messages.Last())
+                Assert.True(File.Exists(Main.m_PrimaryDBPath & ".bak"))
+                Assert.False(File.Exists(Main.m_PrimaryDBPath & ".tmp"))
+                Assert.Equal("N123AB", PrimaryAircraft()("TailNum"))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RefreshList_ShowsLockTailCustomerHoursLastFlightAndNotes()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                NewAircraft(form, watcher, "G-ABCD")
+                Query(Main.m_PrimaryDBPath, K_OTHER_LOCK & ", CustName='Jane Pilot', AirframeNotes='Annual due' where TailNum='G-ABCD'")
+                form.RefreshToolStripMenuItem.PerformClick()
+
+                Assert.Equal({"002", "", "N123AB", " ", "1,234.50", "", ""}, Cells(Row(form, "N123AB")))
+                Assert.Equal({"001", "√", "G-ABCD", "Jane Pilot", "1,234.50", "", "Annual due"}, Cells(Row(form, "G-ABCD")))
+                Assert.Equal(Color.Red, Row(form, "G-ABCD").SubItems(1).ForeColor)
+                Assert.Equal({30, 50, 125, 100, 100, 100}, form.AllAircraftListView.Columns.Cast(Of ColumnHeader)().Take(6).Select(Function(c) c.Width))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+End Class
