@@ -34,8 +34,11 @@ Public Class DatabaseJobTests
                                wiz.edAirframeActHours.Text = "1234.5"
                                wiz.edEng1ActHours.Text = "100"
                                wiz.edProp1ActHours.Text = "50"
-                               wiz.btnOK.PerformClick()
-                               If wiz.Visible Then wiz.btnCancel.PerformClick()
+                               ' Later, so the watcher can answer the message boxes of OK.
+                               wiz.BeginInvoke(New Action(Sub()
+                                                              wiz.btnOK.PerformClick()
+                                                              If wiz.Visible Then wiz.btnCancel.PerformClick()
+                                                          End Sub))
                            End Sub
         form.NewToolStripMenuItem.PerformClick()
         watcher.OnDialog = previous
@@ -217,6 +220,185 @@ Public Class DatabaseJobTests
                 Assert.Equal({"001", "√", "G-ABCD", "Jane Pilot", "1,234.50", "", "Annual due"}, Cells(Row(form, "G-ABCD")))
                 Assert.Equal(Color.Red, Row(form, "G-ABCD").SubItems(1).ForeColor)
                 Assert.Equal({30, 50, 125, 100, 100, 100}, form.AllAircraftListView.Columns.Cast(Of ColumnHeader)().Take(6).Select(Function(c) c.Width))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    ' ---- rules the jobs rest on ----
+
+    <Fact>
+    Public Sub OpenDatabase_FileWithoutDBInfo_IsRefused()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = Start(watcher, withDatabase:=False)
+            Try
+                Dim other As String = Path.Combine(NewTempDir(), "Other.mdb")
+                Query(other, "create table Aircraft (ID integer)")
+                OpenDatabase(form, watcher, other)
+
+                Assert.Contains("is not a valid ZalvoNia database.", watcher.Messages.Last())
+                Assert.False(Main.m_bConnectedToDB)
+                Assert.True(form.PanelNoDBSelected.Visible)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenDatabase_MissingFile_SaysNotFoundAndCreatesNothing()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = Start(watcher)
+            Try
+                Dim missing As String = Path.Combine(NewTempDir(), "Missing.mdb")
+                watcher.OnDialog = Sub(f As Form)
+                                       CType(f, Global.ZalvoNia.NetworkPath).DatabasePath = missing
+                                       CType(f, Global.ZalvoNia.NetworkPath).btnOK.PerformClick()
+                                   End Sub
+                form.SetNetworkPathToolStripMenuItem.PerformClick()
+
+                Assert.Contains("Selected database file - " & missing & " - not found and will be removed from the list.", watcher.Messages)
+                Assert.False(File.Exists(missing))
+                Assert.False(Main.m_bConnectedToDB)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenDatabase_OlderFileWithoutLockColumns_GainsThemAndListsItsAircraft()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = Start(watcher, withDatabase:=False)
+            Try
+                Dim older As String = Path.Combine(NewData(), "ZalvoNiaData.mdb")
+                Query(older, "insert into Aircraft (TailNum, LastUpdatedOn, LastFlightDate) values ('N1', '1/2/2024', '1/1/0001')")
+                For Each table As String In {"Aircraft", "Components"}
+                    For Each column As String In {"RecLocked", "LockedBy", "LockedAt"}
+                        Query(older, "alter table " & table & " drop column " & column)
+                    Next
+                Next
+                OpenDatabase(form, watcher, older)
+
+                Assert.True(Main.m_bConnectedToDB)
+                Assert.Equal(3, Query(older, "select RecLocked, LockedBy, LockedAt from Aircraft").Columns.Count)
+                Assert.Equal(3, Query(older, "select RecLocked, LockedBy, LockedAt from Components").Columns.Count)
+                Assert.Equal("Locked", form.AllAircraftListView.Columns(1).Text)
+                Assert.Equal({"001", "", "N1"}, Cells(Row(form, "N1")).Take(3))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewAircraft_TailThatExistsWithOrWithoutN_IsRefused()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                NewAircraft(form, watcher, "123ab")
+
+                Assert.Equal("Entered registration number [123ab] already exists.", watcher.Messages.Last())
+                Assert.Equal(1, form.AllAircraftListView.Items.Count)
+                Assert.Equal(1, Query(Main.m_PrimaryDBPath, "select ID from Aircraft").Rows.Count)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenAircraft_LockedByAnotherSession_OpensReadOnlyAndKeepsTheirLock()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                Query(Main.m_PrimaryDBPath, K_OTHER_LOCK)
+                watcher.Answers.Enqueue(DialogResult.Yes)
+                Assert.False(OpenAircraft(form, watcher, "N123AB"))
+
+                Assert.StartsWith("Aircraft record being used by [ OTHERPC\pilot ].", watcher.Messages.Last())
+                Assert.Same(form.DetailTabPage, form.ZalvoNiaMainTabCtl.SelectedTab)
+                Assert.False(form.SaveAircraftDetailToolStripBtn.Enabled)
+                Assert.False(form.SaveCloseAircraftDetailToolStripBtn.Enabled)
+                Assert.Equal(4242L, CLng(PrimaryAircraft()("LockedAt")))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAndCompact_WithAnAircraftLocked_AreRefused()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                Query(Main.m_PrimaryDBPath, K_OTHER_LOCK)
+                form.RefreshToolStripMenuItem.PerformClick()
+                Row(form, "N123AB").Selected = True
+                form.DeleteAircraftSelectToolStripBtn.PerformClick()
+                Assert.Equal("Aircraft [ N123AB ] is locked by [ OTHERPC\pilot ] and can't be deleted.", watcher.Messages.Last())
+                form.CompactDatabaseToolStripMenuItem.PerformClick()
+                Assert.StartsWith("It's not possible to compact the database since at least one aircraft record is locked.", watcher.Messages.Last())
+
+                Assert.False(CBool(PrimaryAircraft()("Deleted")))
+                Assert.False(File.Exists(Main.m_PrimaryDBPath & ".bak"))
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Save_ThenBackIntoTheDetailPage_ReloadsTheOpenAircraftAndSavesAgain()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                OpenAircraft(form, watcher, "N123AB")
+                form.edCustomerName.Text = "Jane Pilot"
+                form.SaveAircraftDetailToolStripBtn.PerformClick()
+                form.ZalvoNiaMainTabCtl.Focus()
+                form.edAirframeSerialNum.Focus()
+                Application.DoEvents()
+                Assert.Equal("Jane Pilot", form.edCustomerName.Text)
+                form.edCustomerName.Text = "John Owner"
+                form.SaveAircraftDetailToolStripBtn.PerformClick()
+
+                Assert.Empty(watcher.Messages.Skip(2))
+                Assert.Equal("John Owner", PrimaryAircraft()("CustName"))
+                Assert.Equal("Aircraft record updated", form.AppToolStripStatus.Text)
+            Finally
+                Finish(form)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetNetworkPath_WithAnAircraftOpen_UnlocksItAndReopensTheDatabase()
+        Using watcher As New ModalWatcher()
+            Dim form As Main = StartWithWorkFile(watcher)
+            Try
+                NewAircraft(form, watcher, "N123AB")
+                OpenAircraft(form, watcher, "N123AB")
+                watcher.OnDialog = Sub(f As Form)
+                                       If TypeOf f Is Global.ZalvoNia.LastFlightDateReminder Then
+                                           CType(f, Global.ZalvoNia.LastFlightDateReminder).btnNo.PerformClick()
+                                       Else
+                                           CType(f, Global.ZalvoNia.NetworkPath).DatabasePath = Main.m_PrimaryDBPath
+                                           CType(f, Global.ZalvoNia.NetworkPath).btnOK.PerformClick()
+                                       End If
+                                   End Sub
+                watcher.Answers.Enqueue(DialogResult.No) ' not the default database
+                form.SetNetworkPathToolStripMenuItem.PerformClick()
+
+                Assert.Equal({form.AircraftListTabPage}, form.ZalvoNiaMainTabCtl.TabPages.Cast(Of TabPage)())
+                Assert.False(CBool(PrimaryAircraft()("RecLocked")))
+                Assert.True(Main.m_bConnectedToDB)
+                Assert.Equal("N123AB", Row(form, "N123AB").SubItems(2).Text)
             Finally
                 Finish(form)
             End Try
