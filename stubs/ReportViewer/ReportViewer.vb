@@ -2,7 +2,7 @@
 ' renderer that no registry serves for this framework under Mono. This plain stand-in reads no
 ' .rdlc definition and lays nothing out: on RefreshReport it lists what the report was given,
 ' its name, every parameter SetParameters received (name: value) and, for each data source, the
-' rows of its list with one column per public property of the items.
+' rows of its list with one column per public property the items' own class declares.
 
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
@@ -234,7 +234,7 @@ Namespace Microsoft.Reporting.WinForms
                     Continue For
                 End If
                 If props Is Nothing Then
-                    props = Array.FindAll(row.GetType().GetProperties(BindingFlags.Public Or BindingFlags.Instance), _
+                    props = Array.FindAll(row.GetType().GetProperties(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly), _
                                           Function(pi) pi.CanRead AndAlso pi.GetIndexParameters().Length = 0)
                     lines.Add(Array.ConvertAll(props, Function(pi) pi.Name))
                 End If

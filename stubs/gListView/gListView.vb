@@ -2,7 +2,9 @@
 ' coloured rows that no registry serves. The program creates every list with OwnerDraw = True,
 ' so this control draws its column headers and rows itself: rows alternate ColorRowA/ColorRowB
 ' when ColorRows is set, item images come from SmallImageList, and each sub-item keeps the text,
-' colours and font the code gives it. Its other settings are only kept.
+' colours and font the code gives it. Rows dragged within the list (the program starts the drag
+' from its ItemDrag handler) move to where they are dropped, before the row under the pointer.
+' Its other settings are only kept.
 
 Imports System.ComponentModel
 
@@ -105,6 +107,49 @@ Namespace gListviewControl
                 m_CurrCursor = value
             End Set
         End Property
+
+        ' While this list's own rows are dragged (the program's ItemDrag handler runs DoDragDrop
+        ' inside OnItemDrag), a drop on the list moves them before the row under the pointer, or
+        ' after the last row.
+        Private m_bDragging As Boolean
+
+        Protected Overrides Sub OnItemDrag(ByVal e As ItemDragEventArgs)
+            m_bDragging = True
+            Try
+                MyBase.OnItemDrag(e)
+            Finally
+                m_bDragging = False
+            End Try
+        End Sub
+
+        Protected Overrides Sub OnDragEnter(ByVal e As DragEventArgs)
+            If m_bDragging Then e.Effect = DragDropEffects.Move
+            MyBase.OnDragEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnDragOver(ByVal e As DragEventArgs)
+            If m_bDragging Then e.Effect = DragDropEffects.Move
+            MyBase.OnDragOver(e)
+        End Sub
+
+        Protected Overrides Sub OnDragDrop(ByVal e As DragEventArgs)
+            MyBase.OnDragDrop(e)
+            If Not m_bDragging Then Return
+            Dim target As ListViewItem = GetItemAt(4, PointToClient(New Point(e.X, e.Y)).Y)
+            Dim nAt As Integer = If(target Is Nothing, Items.Count, target.Index)
+            Dim moved As List(Of ListViewItem) = SelectedItems.Cast(Of ListViewItem)().ToList()
+            If moved.Count = 0 Then Return
+            BeginUpdate()
+            For Each item As ListViewItem In moved
+                If item.Index < nAt Then nAt -= 1
+                Items.Remove(item)
+            Next
+            For Each item As ListViewItem In moved
+                Items.Insert(nAt, item)
+                nAt += 1
+            Next
+            EndUpdate()
+        End Sub
 
         Protected Overrides Sub OnDrawColumnHeader(ByVal e As DrawListViewColumnHeaderEventArgs)
             e.DrawDefault = True
