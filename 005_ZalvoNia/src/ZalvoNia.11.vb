@@ -343,6 +343,9 @@ Partial Public Class ZalvoNia
                     ' read after the lock is released. The detail tab is removed last.
                     UnlockAircraft(m_nSelectedAircraftID)
                     RefreshAircraftListView()
+                    ' Focus leaves the page first: under Mono, removing the page that holds the
+                    ' focus moves it to this tab control while its selection still names the page.
+                    ZalvoNiaMainTabCtl.Focus()
                     ZalvoNiaMainTabCtl.TabPages.Remove(DetailTabPage)
 
                     ' Clear Aircraft ID & Map to nothing, so as not to confuse next entry
@@ -364,6 +367,7 @@ Partial Public Class ZalvoNia
                     ' updated, but AircraftViewsTabCtl stays on its current page.
                     UnlockAircraft(m_nSelectedAircraftID)
                     RefreshAircraftListView()
+                    ZalvoNiaMainTabCtl.Focus()
                     ZalvoNiaMainTabCtl.TabPages.Remove(DetailTabPage)
 
                     ' Clear Aircraft ID & Map to nothing, so as not to confuse next entry

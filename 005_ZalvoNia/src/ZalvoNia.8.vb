@@ -231,13 +231,16 @@ Partial Public Class ZalvoNia
     End Sub
 
     ''' <summary>
-    ''' This runs every time the tab is entered and reloads the selected aircraft from the work
+    ''' This runs when the tab is entered after an aircraft is opened and loads it from the work
     ''' database.
     ''' </summary>
     Private Sub DetailTabPage_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailTabPage.Enter
 
         Dim lvItem As ListViewItem
         Dim aircraftID As Integer = 0
+        ' Mono raises Enter again whenever focus moves between two parts of the page; a page already
+        ' loaded keeps the user's unsaved edits.
+        If m_bPageLoaded Then Exit Sub
 
         With AllAircraftListView
             If .SelectedItems.Count > 0 Then

@@ -453,7 +453,9 @@ Partial Public Class ZalvoNia
 		objAircraft.AirframeAvgLandings = NullSafeDouble(edAirframeAvgLandingsDay.Text, 0)
 		objAircraft.AirframeMfg = cbAirframeMfg.Text
 		objAircraft.AirframeModel = cbAirframeModel.Text
-		' Notes are not edited on this form, so each one keeps its current value.
+		' Each section's notes are kept as its tab is left; those of the section shown are still in
+		' edNotes.
+		CallByName(m_SelectedAircraft, {"AirframeNotes", "Eng1Notes", "Eng2Notes", "Eng3Notes", "Eng4Notes", "Prop1Notes", "Prop2Notes", "Prop3Notes", "Prop4Notes", "APUNotes"}(GetSelectedTabNumber() - 1), CallType.Set, edNotes.Text)
 		objAircraft.AirframeNotes = m_SelectedAircraft.AirframeNotes
 		objAircraft.Eng1Hours = NullSafeDouble(edEng1TotalHours.Text, 0)
 		objAircraft.Eng1Cycles = NullSafeDouble(edEng1TotalCycles.Text, 0)
