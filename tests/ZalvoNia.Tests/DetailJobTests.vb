@@ -207,6 +207,7 @@ Public Class DetailJobTests
                                               reminders += 1
                                               answer(CType(f, Global.ZalvoNia.LastFlightDateReminder)).PerformClick()
                                           End Sub)
+            Global.ZalvoNia.My.MySettings.Default.HideLastFlightDateReminder = False
             Dim form As Main = OpenNewAircraft(watcher)
             Dim locked = Function() CBool(Primary("select RecLocked from Aircraft").Rows(0)(0))
             Try
@@ -254,6 +255,7 @@ Public Class DetailJobTests
                 Assert.False(locked())
             Finally
                 Global.ZalvoNia.My.MySettings.Default.HideLastFlightDateReminder = False
+                Global.ZalvoNia.My.MySettings.Default.Save()
                 Finish(form)
             End Try
         End Using
@@ -262,6 +264,7 @@ Public Class DetailJobTests
     ' Job 14
     <Fact>
     Public Sub Exit_AsksToClose_WarnsOfUnsavedChanges_UnlocksAndKeepsLayout()
+        Global.ZalvoNia.My.MySettings.Default.HideConfirmAppCloseReminder = False
         Using watcher As New ModalWatcher()
             Dim form As Main = OpenNewAircraft(watcher)
             Try
@@ -501,8 +504,13 @@ Public Class DetailJobTests
                 form.btnDetailQuickDueRefresh.PerformClick()
                 Assert.Equal({"Spent", "Soon", "Later", "No life"}, names())
 
+                ' A row selected in the list stays selected for Work Card (its reminder cancelled).
+                form.QuickDueListView.Focus()
                 form.QuickDueListView.Items(1).Selected = True
+                form.btnDetailQuickDueWorkCard.Focus()
+                form.btnDetailQuickDueWorkCard.PerformClick()
                 Assert.Equal(1, form.QuickDueListView.SelectedItems.Count)
+                Assert.Empty(watcher.Messages.Where(Function(m) m.StartsWith("Please select the items")))
             Finally
                 Finish(form)
             End Try
