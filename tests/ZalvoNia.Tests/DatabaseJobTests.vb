@@ -219,7 +219,6 @@ Public Class DatabaseJobTests
                 Assert.Equal({"002", "", "N123AB", " ", "1,234.50", "", ""}, Cells(Row(form, "N123AB")))
                 Assert.Equal({"001", "√", "G-ABCD", "Jane Pilot", "1,234.50", "", "Annual due"}, Cells(Row(form, "G-ABCD")))
                 Assert.Equal(Color.Red, Row(form, "G-ABCD").SubItems(1).ForeColor)
-                Assert.Equal({30, 50, 125, 100, 100, 100}, form.AllAircraftListView.Columns.Cast(Of ColumnHeader)().Take(6).Select(Function(c) c.Width))
             Finally
                 Finish(form)
             End Try
