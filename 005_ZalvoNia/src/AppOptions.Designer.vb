@@ -23,7 +23,9 @@ Partial Class AppOptions
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AppOptions))
         Dim TreeNode1 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Alert Days")
         Dim TreeNode2 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Security")
-        Dim TreeNode3 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Settings", New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode2})
+        Dim TreeNode4 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Exclusive Use")
+        Dim TreeNode5 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Refresh")
+        Dim TreeNode3 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Settings", New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode4, TreeNode2, TreeNode5})
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.CustomizePage = New System.Windows.Forms.TabPage()
         Me.TabControl2 = New System.Windows.Forms.TabControl()
@@ -462,6 +464,10 @@ Partial Class AppOptions
         TreeNode2.Name = "NodeSecurity"
         TreeNode2.Text = "Security"
         TreeNode2.ToolTipText = "Enable / disable user authentication"
+        TreeNode4.Name = "NodeExclusiveUse"
+        TreeNode4.Text = "Exclusive Use"
+        TreeNode5.Name = "NodeRefresh"
+        TreeNode5.Text = "Refresh"
         TreeNode3.Name = "Node0"
         TreeNode3.Text = "Settings"
         Me.SettingsTreeView.Nodes.AddRange(New System.Windows.Forms.TreeNode() {TreeNode3})

@@ -174,6 +174,9 @@ Public Class ManageUsers
             lbUsers.Tag = Me
         Next
         lbUsers.DisplayMember = "UserName"
+        ' Mono paints the rows as they are added (with no DisplayMember yet) and doesn't repaint
+        ' them when DisplayMember changes.
+        lbUsers.Invalidate()
         lbUsers.SelectedIndex = 0
     End Sub
 
