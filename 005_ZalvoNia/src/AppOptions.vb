@@ -744,6 +744,9 @@ Public Class AppOptions
                 .CommandType = CommandType.Text
                 .ExecuteNonQuery()
             End With
+            ' Opening an aircraft reads the choice from this setting.
+            My.Settings.ExclusiveUse = Me.ExclusiveUse
+            My.Settings.Save()
         Catch ex As Exception
             ' The message is shown here and the function returns False, so callers show a second
             ' message of their own.

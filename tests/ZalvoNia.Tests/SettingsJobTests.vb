@@ -248,12 +248,14 @@ Public Class SettingsJobTests
                 form.OptionsToolStripMenuItem.PerformClick()
                 Assert.Equal(21, Global.ZalvoNia.My.MySettings.Default.AlertDays)
                 Assert.Equal(True, Query(Main.m_SettingsDBPath, "SELECT ExclusiveUse FROM AppInfo").Rows(0)(0))
+                Assert.True(Global.ZalvoNia.My.MySettings.Default.ExclusiveUse)
                 Assert.Equal(45000, form.RefreshTimer.Interval)
                 Assert.Equal("Fuselage", form.DetailAirframeTabPage.Text)
                 Assert.Equal("Fuselage (none)", Query(Main.m_WorkDBPath, "SELECT Tab1Text || ' ' || Tab1Image FROM Aircraft").Rows(0)(0))
             Finally
                 Global.ZalvoNia.My.MySettings.Default.AlertDays = alertDays
                 Global.ZalvoNia.My.MySettings.Default.AircraftListRefreshInterval = refresh
+                Global.ZalvoNia.My.MySettings.Default.ExclusiveUse = False
                 Global.ZalvoNia.My.MySettings.Default.Save()
                 FinishAircraft(form)
             End Try
