@@ -11,15 +11,6 @@ Imports Main = ZalvoNia.ZalvoNia
 ''' </summary>
 Public Class SettingsJobTests
 
-    Private Shared Sub Snap(ByVal name As String)
-        Dim dir As String = Environment.GetEnvironmentVariable("ZN_SNAP")
-        If String.IsNullOrEmpty(dir) Then Return
-        Application.DoEvents()
-        Threading.Thread.Sleep(300)
-        Application.DoEvents()
-        Process.Start("import", "-window root " & Path.Combine(dir, name & ".png")).WaitForExit()
-    End Sub
-
     ''' <summary>
     ''' Runs a dialog's steps from its own message loop, so that the dialogs and messages they open
     ''' are answered too (the watcher's timer does not tick again while it runs a step).
@@ -53,7 +44,6 @@ Public Class SettingsJobTests
                                If TypeOf f Is Global.ZalvoNia.Login Then
                                    Later(f, Sub()
                                                 Dim login = CType(f, Global.ZalvoNia.Login)
-                                                Snap("login")
                                                 Do While f.Visible AndAlso tries.Count > 0
                                                     login.edUserName.Text = tries.Dequeue()
                                                     login.edUserPassword.Text = tries.Dequeue()
@@ -144,13 +134,11 @@ Public Class SettingsJobTests
                                            a.edUserName.Text = "pilot1"
                                            a.edUserPassword.Text = "secret"
                                            a.radioPilot.Checked = True
-                                           Snap("adduser")
                                            a.btnOK.PerformClick()
                                        ElseIf TypeOf f Is Global.ZalvoNia.ManageUsers Then
                                            Dim m = CType(f, Global.ZalvoNia.ManageUsers)
                                            Later(f, Sub()
                                                         m.btnAdd.PerformClick()
-                                                        Snap("manageusers-added")
                                                         shown.AddRange(m.lbUsers.Items.Cast(Of Object).Select(Function(u) m.lbUsers.GetItemText(u)))
                                                         adminFixed = m.edUserName.ReadOnly AndAlso Not m.btnDelete.Enabled
                                                         m.lbUsers.SelectedIndex = 1
@@ -190,7 +178,6 @@ Public Class SettingsJobTests
                                                     Pick(o, "NodeSecurity")
                                                     watcher.Answers.Enqueue(DialogResult.Yes)
                                                     o.btnSecurityEnableSecurity.PerformClick()
-                                                    Snap("options-security")
                                                     o.Close()
                                                 End Sub)
                                    End Sub
@@ -204,7 +191,6 @@ Public Class SettingsJobTests
         Using watcher As New ModalWatcher()
             Dim form As Main = StartWithLogin(watcher, settings, "Admin", "wrong", "Admin", "admin")
             Try
-                Snap("login-admin")
                 Assert.Contains("Invalid user name or password.  Please try again.", watcher.Messages)
                 Assert.True(form.LoggedInUserToolStripMenuItem.Visible)
                 Assert.Equal("Admin logged in as Administrator", form.LoggedInUserToolStripMenuItem.Text)
@@ -235,11 +221,9 @@ Public Class SettingsJobTests
                                                         o.btnExclusiveUseYes.PerformClick()
                                                         Pick(o, "NodeRefresh")
                                                         o.numRefreshInterval.Value = 45
-                                                        Snap("options-refresh")
                                                         o.TabControl1.SelectedTab = o.ManageTabsPage
                                                         o.edAirframeLabel.Text = "Fuselage"
                                                         o.comboAirframeImagePath.SelectedItem = "(none)"
-                                                        Snap("options-tabs")
                                                         o.Close()
                                                     End Sub)
                                        End If
@@ -273,7 +257,6 @@ Public Class SettingsJobTests
                                        If TypeOf f Is Global.ZalvoNia.ExclusiveUse Then
                                            Dim x = CType(f, Global.ZalvoNia.ExclusiveUse)
                                            x.radioYes.Checked = True
-                                           Snap("exclusiveuse")
                                            x.btnOK.PerformClick()
                                        ElseIf TypeOf f Is Global.ZalvoNia.ExclusiveUseOption Then
                                            asked = True
@@ -282,7 +265,6 @@ Public Class SettingsJobTests
                                    End Sub
                 form.AlwaysGrantExclusiveUseToolStripMenuItem.PerformClick()
                 OpenFirstAircraft(form)
-                Snap("exclusive-opened")
                 Assert.False(asked)
                 Assert.True(form.SaveAircraftDetailToolStripBtn.Enabled)
                 Assert.True(Global.ZalvoNia.My.MySettings.Default.ExclusiveUse)
@@ -321,7 +303,6 @@ Public Class SettingsJobTests
                                                         Next
                                                         m.MfgTabCtl.SelectedIndex = 0
                                                         m.btnMfgAddNew.PerformClick()
-                                                        Snap("dropdowns")
                                                         For Each lv As ListView In {m.MfgAirframeListView, m.MfgEngineListView, m.MfgPropListView, m.MfgAPUListView, m.ModelAirframeListView, m.ModelEngineListView, m.ModelPropListView, m.ModelAPUListView}
                                                             lists.Add(String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(it) it.Text)))
                                                         Next
@@ -394,7 +375,6 @@ Public Class SettingsJobTests
                                        Dim i = CType(f, Global.ZalvoNia.MyInfo)
                                        If seen = "" Then
                                            i.edCompanyName.Text = "Acme Aviation"
-                                           Snap("myinfo")
                                            i.btnOK.PerformClick()
                                        Else
                                            i.btnCancel.PerformClick()
@@ -422,7 +402,6 @@ Public Class SettingsJobTests
                                        If TypeOf f Is Global.ZalvoNia.NetworkPath Then
                                            Later(f, Sub()
                                                         CType(f, Global.ZalvoNia.NetworkPath).btnBrowse.PerformClick()
-                                                        Snap("networkpath")
                                                         CType(f, Global.ZalvoNia.NetworkPath).btnOK.PerformClick()
                                                     End Sub)
                                        Else
@@ -436,7 +415,6 @@ Public Class SettingsJobTests
                 Assert.True(form.NetworkConnectionToolStripMenuItem.Visible)
 
                 form.NetworkConnectionToolStripMenuItem.PerformClick()
-                Snap("networkconnection")
                 Dim shown As List(Of String) = watcher.Messages.Skip(watcher.Messages.Count - 2).ToList()
                 Assert.StartsWith("Have network connection to computer: ", shown(0))
                 Assert.EndsWith("Connected to " & data, shown(1))
@@ -454,7 +432,6 @@ Public Class SettingsJobTests
             Try
                 form.RegisterThisProductToolStripMenuItem.PerformClick()
                 Dim window As String = FindWindow("ZalvoNiaTool", 30000)
-                Snap("register")
                 Assert.NotEqual("", window)
                 PressKey(window, "Escape")
                 Assert.True(form._RegistrationProcess.WaitForExit(30000))
@@ -465,6 +442,7 @@ Public Class SettingsJobTests
                 Assert.StartsWith("Registration app not found [" & tool & "]", watcher.Messages.Single())
             Finally
                 If File.Exists(tool & ".away") Then File.Move(tool & ".away", tool)
+                If form._RegistrationProcess IsNot Nothing AndAlso Not form._RegistrationProcess.HasExited Then form._RegistrationProcess.Kill()
                 Finish(form)
             End Try
         End Using
@@ -477,7 +455,6 @@ Public Class SettingsJobTests
             Dim form As Main = Start(watcher, withDatabase:=False)
             Try
                 watcher.OnDialog = Sub(f As Form)
-                                       Snap("about")
                                        about = f.Text
                                        CType(f, Global.ZalvoNia.AboutZalvonia).OKButton.PerformClick()
                                    End Sub
@@ -520,7 +497,6 @@ Public Class SettingsJobTests
             Using watcher As New ModalWatcher()
                 Dim form As Main = StartWithLogin(watcher, settings, c.Name, c.Pwd)
                 Try
-                    Snap("login-" & c.Name)
                     Assert.Equal(c.Name & " logged in as " & c.Level, form.LoggedInUserToolStripMenuItem.Text)
                     Assert.False(form.ToolsToolStripMenuItem.Enabled)
                     Assert.False(form.UtilitiesToolStripMenuItem.Enabled)
