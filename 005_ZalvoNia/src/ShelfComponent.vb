@@ -1,7 +1,6 @@
 ''' <summary>
-''' The four file paths are Shared and are set only by the constructor. At least one instance must
-''' be constructed before the Shared Load or Backup methods run. Until then the paths are Nothing,
-''' and Load returns an empty collection because File.Exists is False.
+''' The four file paths are Shared and are set by the constructor, which LoadSingleItems runs
+''' first; the assembly callers construct an instance before LoadAssemblyItems.
 ''' </summary>
 <Serializable()>
 Public Class ShelfComponentCollection
@@ -31,6 +30,7 @@ Public Class ShelfComponentCollection
     Public Shared Function LoadSingleItems() As ShelfComponentCollection
         ' The backup is copied before reading, replacing the previous backup, so the file as it
         ' stood before this session's saves is kept.
+        Dim paths As New ShelfComponentCollection ' sets the file paths, still unset at a new start
         BackupSingleItemShelfFile()
         If System.IO.File.Exists(SingleItemShelfFileName) = False Then
             Return New ShelfComponentCollection
