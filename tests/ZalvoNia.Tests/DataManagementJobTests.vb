@@ -14,7 +14,7 @@ Public Class DataManagementJobTests
     <Fact>
     Public Sub Backup_CopiesTheOpenDatabaseToTheFileTheUserPicks()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N101BK")
                 Dim bak As String = Path.Combine(NewTempDir(), "fleet.mbk")
@@ -34,7 +34,7 @@ Public Class DataManagementJobTests
         Dim restored As String = Path.Combine(NewTempDir(), "restored.mdb")
         Try
             Using watcher As New ModalWatcher()
-                form = StartProgram(watcher)
+                form = Start(watcher)
                 NewAircraft(form, watcher, "N102RS")
                 Dim bak As String = Path.Combine(NewTempDir(), "fleet.mbk")
                 Backup(form, watcher, bak)
@@ -57,7 +57,7 @@ Public Class DataManagementJobTests
     <Fact>
     Public Sub ExportAircraft_WritesTheAircraftAndItsItems_DescriptionsEncrypted()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N103EX")
                 AddItems(form, watcher, "Oil filter", "Spark plugs")
@@ -86,7 +86,7 @@ Public Class DataManagementJobTests
         Dim mxl As String = Path.Combine(NewTempDir(), "n104rt.mxl")
         Dim source As String
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N104RT")
                 AddItems(form, watcher, "Oil filter", "Spark plugs")
@@ -98,7 +98,7 @@ Public Class DataManagementJobTests
         End Using
 
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Assert.NotEqual(source, Main.m_PrimaryDBPath)
                 Import(form, watcher, form.ImportZalvoNiaFilesToolStripMenuItem, mxl, "")
@@ -119,7 +119,7 @@ Public Class DataManagementJobTests
     <Fact>
     Public Sub ImportZalvoNia2xFiles_ReadsAPlainExportUnderTheTypedTail()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N105PL")
                 AddItems(form, watcher, "Oil filter", "Spark plugs")
@@ -145,7 +145,7 @@ Public Class DataManagementJobTests
     <Fact>
     Public Sub ImportZalvoNiaFiles_RefusedWhileAnAircraftIsLocked()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N106LK")
                 ' Another workstation has N106LK open: its lock is in the shared database.
@@ -170,7 +170,7 @@ Public Class DataManagementJobTests
     <Fact>
     Public Sub ImportAircraft_AFileThatIsNotAnAircraftFile_AddsNothing()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Dim other As String = Path.Combine(NewTempDir(), "workorder.mxl")
                 File.WriteAllText(other, "<?xml version=""1.0""?><WorkOrder><TailNum>N107WO</TailNum><Task>Oil change</Task></WorkOrder>")
@@ -189,7 +189,7 @@ Public Class DataManagementJobTests
     <Fact>
     Public Sub Restore_OverTheOpenDatabase_TheProgramGoesOnWithTheRestoredData()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartProgram(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N108KP")
                 Dim bak As String = Path.Combine(NewTempDir(), "fleet.mbk")
@@ -211,17 +211,6 @@ Public Class DataManagementJobTests
     End Sub
 
 #Region "Helpers"
-
-    ''' <summary>
-    ''' Start, with the work database where the program itself keeps it (Form1_Load):
-    ''' Support.BackupRecords always copies an opened or exported aircraft there.
-    ''' </summary>
-    Private Shared Function StartProgram(ByVal watcher As ModalWatcher) As Main
-        Dim form As Main = Start(watcher)
-        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
-        Return form
-    End Function
 
     ''' <summary>File > New Aircraft: the wizard with the tail, its creator and the required hours.</summary>
     Private Shared Sub NewAircraft(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal tail As String)

@@ -12,18 +12,6 @@ Public Class DatabaseJobTests
 
     Private Const K_OTHER_LOCK As String = "update Aircraft set RecLocked=1, LockedBy='OTHERPC\pilot', LockedAt=4242"
 
-    ''' <summary>
-    ''' Start(watcher), with the work database where the program keeps it: Support.BackupRecords
-    ''' copies an opened aircraft into the installed _ZalvoNiaTMP.bin, the file of Form1_Load's
-    ''' m_WorkDBPath, which the fixture points elsewhere.
-    ''' </summary>
-    Private Shared Function StartWithWorkFile(ByVal watcher As ModalWatcher) As Main
-        Dim form As Main = Start(watcher)
-        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
-        Return form
-    End Function
-
     ''' <summary>File > New: fills the CreateAircraft wizard and presses OK (Cancel if it stays open).</summary>
     Private Shared Sub NewAircraft(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal tail As String)
         Dim previous As Action(Of Form) = watcher.OnDialog
@@ -82,7 +70,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub NewAircraft_WizardOK_AddsItToPrimaryAndTheListSelectsIt()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
 
@@ -99,7 +87,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub OpenAircraft_ExclusiveUse_LocksItCopiesItToWorkAndFillsTheDetail()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 Query(Main.m_PrimaryDBPath, "insert into Components (AircraftID, TabNumber, ItemIndex, Description, EnteredOn) values (1, 1, 1, '', '1/2/2024')")
@@ -123,7 +111,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub SaveAndClose_WritesTheEditsBackToPrimaryUnlocksAndListsThem()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 OpenAircraft(form, watcher, "N123AB")
@@ -145,7 +133,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub DeleteAircraft_FromToolbar_FlagsItDeletedAndTheListDropsIt()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 Query(Main.m_PrimaryDBPath, "insert into Components (AircraftID, TabNumber, ItemIndex, Description, EnteredOn) values (1, 1, 1, '', '1/2/2024')")
@@ -166,7 +154,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub UnlockSystem_TypingUnlock_ClearsEveryLockAndTheListShowsIt()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 Query(Main.m_PrimaryDBPath, K_OTHER_LOCK)
@@ -189,7 +177,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub CompactDatabase_FromToolsMenu_KeepsABackupAndCompacts()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 watcher.Answers.Enqueue(DialogResult.OK)
@@ -209,7 +197,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub RefreshList_ShowsLockTailCustomerHoursLastFlightAndNotes()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 NewAircraft(form, watcher, "G-ABCD")
@@ -294,7 +282,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub NewAircraft_TailThatExistsWithOrWithoutN_IsRefused()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 NewAircraft(form, watcher, "123ab")
@@ -311,7 +299,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub OpenAircraft_LockedByAnotherSession_OpensReadOnlyAndKeepsTheirLock()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 Query(Main.m_PrimaryDBPath, K_OTHER_LOCK)
@@ -332,7 +320,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub DeleteAndCompact_WithAnAircraftLocked_AreRefused()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 Query(Main.m_PrimaryDBPath, K_OTHER_LOCK)
@@ -354,7 +342,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub Save_ThenBackIntoTheDetailPage_ReloadsTheOpenAircraftAndSavesAgain()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 OpenAircraft(form, watcher, "N123AB")
@@ -379,7 +367,7 @@ Public Class DatabaseJobTests
     <Fact>
     Public Sub SetNetworkPath_WithAnAircraftOpen_UnlocksItAndReopensTheDatabase()
         Using watcher As New ModalWatcher()
-            Dim form As Main = StartWithWorkFile(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
                 OpenAircraft(form, watcher, "N123AB")

@@ -21,10 +21,6 @@ Public Class DetailJobTests
     ''' </summary>
     Private Shared Function OpenNewAircraft(ByVal watcher As ModalWatcher) As Main
         Dim form As Main = Start(watcher)
-        ' BackupRecords copies the opened aircraft to <CAD>\ZalvoNia\_ZalvoNiaTMP.bin, where the
-        ' program's own start points the work database too; the fixture points it elsewhere.
-        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
         ' Flags a window of an earlier test left, as a fresh process has them.
         Main.m_bRecordChanged = False
         Main.m_bIgnoreTextChange = True

@@ -16,15 +16,12 @@ Public Class ItemJobTests
 #Region "Helpers"
 
     ''' <summary>
-    ''' The fixture's Start with the work database where the program copies an opened aircraft
-    ''' (Support.BackupRecords): the installed _ZalvoNiaTMP.bin, as Form1_Load sets it. Then File >
+    ''' The fixture's Start, then File >
     ''' New (the wizard: 1000 hours, 200 cycles, 300 RIN, 400 landings, four engines and props at
     ''' 500 hours) and the aircraft opened from the list.
     ''' </summary>
     Private Shared Function StartWithAircraft(ByVal watcher As ModalWatcher, ByVal tail As String) As Main
         Dim form As Main = Start(watcher)
-        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
         watcher.OnDialog = Sub(f As Form)
                                Dim w As Global.ZalvoNia.CreateAircraft = CType(f, Global.ZalvoNia.CreateAircraft)
                                w.edAircraftRegNum.Text = tail

@@ -6,8 +6,8 @@ Imports Main = ZalvoNia.ZalvoNia
 
 ''' <summary>
 ''' The main program as the user starts it, inside the test process: the installed data folder
-''' (install.sh), the start behind the trial dialog, then the program's databases pointed at a
-''' fresh set in a temporary folder.
+''' (install.sh), the start behind the trial dialog, then the program's settings and primary
+''' databases pointed at a fresh set in a temporary folder.
 ''' </summary>
 Public Module MainWindow
 
@@ -34,15 +34,18 @@ Public Module MainWindow
 
     ''' <summary>
     ''' Starts the main window on a fresh install (empty registry, no default database), answering
-    ''' the trial dialog with OK; then points the program at a fresh set of databases in a temporary
-    ''' folder and, unless told not to, opens its primary database through File > Open.
+    ''' the trial dialog with OK; then points the program's settings at a fresh settings database in
+    ''' a temporary folder and, unless told not to, opens the primary database beside it through
+    ''' File > Open. The work database stays the installed one, where opening an aircraft copies it
+    ''' (Support.BackupRecords).
     ''' </summary>
     Public Function Start(ByVal watcher As ModalWatcher, Optional ByVal withDatabase As Boolean = True) As Main
         ClearRegistry()
         RunInstall(Path.GetDirectoryName(InstallDir))
-        Global.ZalvoNia.My.MySettings.Default.DefaultDatabase = ""
-        ' Form1_Load appends the settings path to this field, once a start.
-        Main.m_SettingsConnString = K_JET
+        ' A fresh install's user settings, and the main form's shared fields as a new process has
+        ' them (earlier tests in this process changed both).
+        Global.ZalvoNia.My.MySettings.Default.Reset()
+        GetType(Main).TypeInitializer.Invoke(Nothing, Nothing)
 
         Dim previous As Action(Of Form) = watcher.OnDialog
         watcher.OnDialog = Sub(f As Form)
@@ -57,8 +60,6 @@ Public Module MainWindow
         Dim data As String = NewData()
         Main.m_SettingsDBPath = Path.Combine(data, "ZalvoNia.db")
         Main.m_SettingsConnString = K_JET & Main.m_SettingsDBPath
-        Main.m_WorkDBPath = Path.Combine(data, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
         If withDatabase Then OpenDatabase(form, watcher, Path.Combine(data, "ZalvoNiaData.mdb"))
         Return form
     End Function

@@ -437,14 +437,12 @@ Friend Module ReportAircraft
     Public ReadOnly WorkFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ZalvoNia\_ZalvoNiaTMP.bin")
 
     ''' <summary>
-    ''' Starts the main window, points its work database at the file opening fills, makes N123RB
+    ''' Starts the main window, makes N123RB
     ''' with the CreateAircraft wizard (1000 airframe hours at 2 a day, engine 500, prop 300),
     ''' opens it and adds its items as CreateItem does.
     ''' </summary>
     Public Function StartWithAircraft(ByVal watcher As ModalWatcher) As Main
         Dim form As Main = Start(watcher)
-        Main.m_WorkDBPath = WorkFile
-        Main.m_WorkConnStr = K_JET & WorkFile
         watcher.OnDialog = Sub(f As Form)
                                If TypeOf f Is Global.ZalvoNia.CreateAircraft Then
                                    Dim w = CType(f, Global.ZalvoNia.CreateAircraft)

@@ -95,13 +95,9 @@ Public Class SettingsJobTests
     End Sub
 
     ''' <summary>
-    ''' Opens the first aircraft of the list as the Open button does. The open copies the aircraft
-    ''' into the installed work database (Support.BackupRecords names that file), so the program
-    ''' reads it there.
+    ''' Opens the first aircraft of the list as the Open button does.
     ''' </summary>
     Private Shared Sub OpenFirstAircraft(ByVal form As Main)
-        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
         form.AllAircraftListView.Items(0).Selected = True
         form.OpenAircraftSelectToolStripBtn.PerformClick()
     End Sub

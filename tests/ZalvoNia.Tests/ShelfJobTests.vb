@@ -12,7 +12,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub RemoveToShelf_WritesShelfFileAndTakesItemsOffTheAircraft()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Dim id As Integer = NewAircraft(form, "N38SH")
                 Open(form, watcher, id)
@@ -38,7 +38,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub ShelvedItems_RestoresChosenItemToChosenSection_KeepingACopy()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N39SH"))
                 AddItem(2, "Oil filter")
@@ -78,7 +78,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub RemoveAssemblyToShelf_WritesItemsAndHeaderAndClearsTheSection()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N40SH"))
                 AddItem(2, "Oil filter")
@@ -107,7 +107,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub ShelvedAssemblies_RestoresAnAssemblyWithItsHeaderOnAnotherAircraft()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N41SH"))
                 AddItem(2, "Oil filter")
@@ -161,7 +161,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub RemoveAssemblyToShelf_RefusesTheAirframe()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N42SH"))
                 AddItem(1, "Pitot tube")
@@ -181,7 +181,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub ShelvedAssemblies_RestoreToASectionWithItems_AddsBesideThemAndKeepsItsHeader()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N43SH"))
                 AddItem(2, "Oil filter")
@@ -227,7 +227,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub MissingShelfFiles_ShowEmptyShelves()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N44SH"))
                 Dim shown As Integer = -1, canOpen As Boolean = True
@@ -263,7 +263,7 @@ Public Class ShelfJobTests
     <Fact>
     Public Sub RemoveToShelf_AfterANewStart_KeepsTheItemsShelvedBefore()
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
-            Dim form As Main = StartMain(watcher)
+            Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N45SH"))
                 AddItem(2, "Oil filter")
@@ -290,17 +290,6 @@ Public Class ShelfJobTests
     End Sub
 
     ' ---- helpers: an aircraft made as the New Aircraft wizard makes it, opened as the user opens it ----
-
-    ''' <summary>
-    ''' Start(watcher), with the work database where Form1_Load keeps it: Support.BackupRecords
-    ''' copies the opened aircraft into the installed _ZalvoNiaTMP.bin.
-    ''' </summary>
-    Private Function StartMain(ByVal watcher As ModalWatcher) As Main
-        Dim form As Main = Start(watcher)
-        Main.m_WorkDBPath = Path.Combine(InstallDir, "_ZalvoNiaTMP.bin")
-        Main.m_WorkConnStr = K_JET & Main.m_WorkDBPath
-        Return form
-    End Function
 
     ''' <summary>The item descriptions a section's list shows, in order.</summary>
     Private Function Listed(ByVal list As ListView) As String

@@ -96,8 +96,8 @@ End Module
 ''' <summary>
 ''' Answers the modal windows (message boxes and the program's own dialogs) that open while a job
 ''' runs on this thread: each message box's text is kept in Messages and the box is answered with
-''' the next of Answers (OK when none is left); any other new modal form is handed to OnDialog
-''' (Cancel when there is none).
+''' the next of Answers (OK when none is left); any other modal form, each time it shows, is
+''' handed to OnDialog (Cancel when there is none).
 ''' </summary>
 Public Class ModalWatcher
     Implements IDisposable
@@ -120,6 +120,8 @@ Public Class ModalWatcher
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        ' A form hidden since (a dialog closed, kept for its next showing) is new again when shown.
+        m_known.RemoveAll(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If m_known.Contains(f) OrElse Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
