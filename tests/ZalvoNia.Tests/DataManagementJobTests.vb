@@ -225,7 +225,7 @@ Public Class DataManagementJobTests
                                                                  w.btnOK.PerformClick()
                                                              End Sub)
         form.NewToolStripMenuItem.PerformClick()
-        Assert.DoesNotContain(watcher.Messages, Function(m) m.StartsWith("FAILED"))
+        watcher.AssertNoFailures()
     End Sub
 
     ''' <summary>
@@ -249,7 +249,7 @@ Public Class DataManagementJobTests
             Assert.True(item.AddComponent(item, False))
         Next
         form.SaveCloseAircraftDetailToolStripBtn.PerformClick()
-        Assert.DoesNotContain(watcher.Messages, Function(m) m.StartsWith("FAILED"))
+        watcher.AssertNoFailures()
     End Sub
 
     ''' <summary>Tools > Database Utilities > Backup Database, Browse to the file, OK.</summary>
@@ -259,7 +259,7 @@ Public Class DataManagementJobTests
                                                                  d.btnOK.PerformClick()
                                                              End Sub)
         form.BackupDatabaseToolStripMenuItem.PerformClick()
-        Assert.DoesNotContain(watcher.Messages, Function(m) m.StartsWith("FAILED"))
+        watcher.AssertNoFailures()
         Assert.True(IO.File.Exists(file))
     End Sub
 
@@ -272,7 +272,7 @@ Public Class DataManagementJobTests
                                                                   d.btnOK.PerformClick()
                                                               End Sub)
         form.RestoreDatabaseToolStripMenuItem.PerformClick()
-        Assert.DoesNotContain(watcher.Messages, Function(m) m.StartsWith("FAILED"))
+        watcher.AssertNoFailures()
     End Sub
 
     ''' <summary>
@@ -290,7 +290,7 @@ Public Class DataManagementJobTests
                                                                  d.btnClose.PerformClick()
                                                              End Sub)
         form.ExportAircraftDetailsToolStripMenuItem.PerformClick()
-        Assert.DoesNotContain(watcher.Messages, Function(m) m.StartsWith("FAILED"))
+        watcher.AssertNoFailures()
     End Sub
 
     ''' <summary>One of the import menu items: Browse to the file, type the tail (if any), Import, Close.</summary>
@@ -302,7 +302,7 @@ Public Class DataManagementJobTests
                                                                  d.btnClose.PerformClick()
                                                              End Sub)
         menuItem.PerformClick()
-        Assert.DoesNotContain(watcher.Messages, Function(m) m.StartsWith("FAILED"))
+        watcher.AssertNoFailures()
     End Sub
 
     ''' <summary>
@@ -314,14 +314,7 @@ Public Class DataManagementJobTests
     Private Shared Sub OnDialog(Of T As Form)(ByVal watcher As ModalWatcher, ByVal work As Action(Of T))
         watcher.OnDialog = Sub(f As Form)
                                If Not TypeOf f Is T Then Return
-                               f.BeginInvoke(Sub()
-                                                 Try
-                                                     work(CType(f, T))
-                                                 Catch ex As Exception
-                                                     f.DialogResult = DialogResult.Cancel
-                                                     watcher.Messages.Add("FAILED: " & ex.ToString())
-                                                 End Try
-                                             End Sub)
+                               watcher.Later(f, Sub() work(CType(f, T)))
                            End Sub
     End Sub
 

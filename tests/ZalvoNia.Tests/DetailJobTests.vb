@@ -601,6 +601,7 @@ Public Class DetailJobTests
             Assert.False(d.btnOK.Enabled)
             d.Dispose()
         End Using
+        DropHiddenMainForm()
     End Sub
 
     ''' <summary>What a key typed into the box does: True when the box refuses it.</summary>
@@ -623,6 +624,7 @@ Public Class DetailJobTests
             Assert.True(Refuses(m.edNewHourMeter, "-"c))
             Assert.False(Refuses(m.edNewHourMeter, "1"c))
         End Using
+        DropHiddenMainForm()
     End Sub
 
 #End Region

@@ -83,8 +83,20 @@ Public Module MainWindow
 
     ''' <summary>Closes the main window without the closing prompts, for the next test.</summary>
     Public Sub Finish(ByVal form As Main)
+        ' Closing stops the list refresh timer (FormClosing); Dispose alone leaves it ticking into
+        ' later jobs when Options restarted it after the start-up had disposed it.
+        form.RefreshTimer.Stop()
         form.Dispose()
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Disposes the main form's default instance of this thread that dialogs used without a main
+    ''' window make when they read the decimal separator through it: its list refresh timer
+    ''' would otherwise tick into a later job on this thread.
+    ''' </summary>
+    Public Sub DropHiddenMainForm()
+        Global.ZalvoNia.My.MyProject.Forms.ZalvoNia = Nothing
     End Sub
 
     ''' <summary>Reads a database file the way a test checks it, outside the program.</summary>

@@ -389,11 +389,11 @@ Public Class ReportJobTests
         watcher.OnDialog = Sub(f As Form)
                                If TypeOf f Is RB Then
                                    Dim rb As RB = CType(f, RB)
-                                   rb.BeginInvoke(New Action(Sub()
-                                                                 choose(rb)
-                                                                 rb.btnView.PerformClick()
-                                                                 rb.btnCancel.PerformClick()
-                                                             End Sub))
+                                   watcher.Later(rb, Sub()
+                                                         choose(rb)
+                                                         rb.btnView.PerformClick()
+                                                         rb.btnCancel.PerformClick()
+                                                     End Sub)
                                Else
                                    report = f
                                    f.Close()
@@ -402,6 +402,7 @@ Public Class ReportJobTests
         form.ReportBuilderAircraftDetailToolStripBtn.PerformClick()
         ' The closed dialog stays the default instance; a fresh one opens next time.
         Global.ZalvoNia.My.MyProject.Forms.ReportBuilder.Dispose()
+        watcher.AssertNoFailures()
         Return report
     End Function
 

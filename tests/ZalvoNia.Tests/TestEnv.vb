@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
+Imports Xunit
 
 ''' <summary>
 ''' What the tests share: where the built programs are, a registry of their own (Mono keeps it
@@ -105,6 +106,8 @@ Public Class ModalWatcher
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public OnDialog As Action(Of Form)
+    ''' <summary>What went wrong in the work that <see cref="Later"/> ran.</summary>
+    Public ReadOnly Failures As New List(Of String)
 
     Private ReadOnly m_timer As New Timer()
     Private ReadOnly m_known As New List(Of Form)
@@ -134,7 +137,28 @@ Public Class ModalWatcher
         Next
     End Sub
 
+    ''' <summary>
+    ''' Works a dialog after the watcher's tick (the work may open nested dialogs); a failure is
+    ''' kept in Failures and closes the dialog, so that the job does not wait on it.
+    ''' </summary>
+    Public Sub Later(ByVal f As Form, ByVal work As Action)
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            Try
+                                                work()
+                                            Catch ex As Exception
+                                                Failures.Add(ex.ToString())
+                                                f.DialogResult = DialogResult.Cancel
+                                            End Try
+                                        End Sub))
+    End Sub
+
+    Public Sub AssertNoFailures()
+        Assert.True(Failures.Count = 0, String.Join(Environment.NewLine, Failures))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A tick already queued must not reach the next job's dialogs.
+        RemoveHandler m_timer.Tick, AddressOf Tick
         m_timer.Stop()
         m_timer.Dispose()
     End Sub
