@@ -87,8 +87,7 @@ Partial Public Class CreateItem
             ' type.
             docViewer.StartInfo.Verb = "Open"
             docViewer.StartInfo.CreateNoWindow = True
-            ' Mono's shell execute starts programs only, so on Linux the document goes to the desktop's opener.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then docViewer.StartInfo.Arguments = """" & sDocPath.Replace("\", "/") & """" : docViewer.StartInfo.FileName = "xdg-open"
+            Util.UseDesktopOpener(docViewer.StartInfo)
             docViewer.Start()
 
 

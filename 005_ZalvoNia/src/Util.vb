@@ -82,4 +82,14 @@ Public Class Util
         Return sb.ToString
     End Function
 
+    ''' <summary>
+    ''' Mono's shell execute starts programs only: on Linux an existing file goes to the desktop's
+    ''' opener (xdg-open), as the "Open" verb hands it to its application on Windows.
+    ''' </summary>
+    Public Shared Sub UseDesktopOpener(ByVal info As ProcessStartInfo)
+        If Environment.OSVersion.Platform <> PlatformID.Unix OrElse Not IO.File.Exists(info.FileName) Then Return
+        info.Arguments = """" & info.FileName.Replace("\", "/") & """"
+        info.FileName = "xdg-open"
+    End Sub
+
 End Class

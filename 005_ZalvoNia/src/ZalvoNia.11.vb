@@ -414,8 +414,7 @@ Partial Public Class ZalvoNia
             'Properties of the new process
             oProcess.StartInfo.Verb = "Open"
             oProcess.StartInfo.CreateNoWindow = True
-            ' Mono's shell execute starts programs only, so on Linux the file goes to the desktop's opener.
-            If Environment.OSVersion.Platform = PlatformID.Unix AndAlso File.Exists(oProcess.StartInfo.FileName) Then oProcess.StartInfo.Arguments = """" & oProcess.StartInfo.FileName.Replace("\", "/") & """" : oProcess.StartInfo.FileName = "xdg-open"
+            Util.UseDesktopOpener(oProcess.StartInfo)
             'Start the process
             oProcess.Start()
         Catch ex As System.ComponentModel.Win32Exception

@@ -365,8 +365,7 @@ Partial Public Class ZalvoNia
             ' .chm with its associated viewer.
             p.StartInfo.Verb = "Open"
             p.StartInfo.CreateNoWindow = True
-            ' Mono's shell execute starts programs only, so on Linux the file goes to the desktop's opener.
-            If Environment.OSVersion.Platform = PlatformID.Unix AndAlso IO.File.Exists(p.StartInfo.FileName) Then p.StartInfo.Arguments = """" & p.StartInfo.FileName.Replace("\", "/") & """" : p.StartInfo.FileName = "xdg-open"
+            Util.UseDesktopOpener(p.StartInfo)
             p.Start()
         Catch win32ex As System.ComponentModel.Win32Exception
             ' Native error 2 is the Win32 "file not found" code. Other Win32 errors are swallowed

@@ -14,12 +14,7 @@ Public Class ShelfJobTests
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
             Dim form As Main = Start(watcher)
             Try
-                Dim id As Integer = NewAircraft(form, "N38SH")
-                Open(form, watcher, id)
-                AddItem(2, "Oil filter")
-                AddItem(2, "Magneto")
-                form.RefreshEng1DetailListView(0)
-                form.TabControl2.SelectedTab = form.DetailEng1TabPage
+                OpenWithEngineItems(form, watcher, "N38SH", "Oil filter", "Magneto")
                 Assert.Equal("Oil filter,Magneto", Listed(form.Eng1DetailListView))
 
                 form.Eng1DetailListView.Items(0).Selected = True
@@ -40,10 +35,7 @@ Public Class ShelfJobTests
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
             Dim form As Main = Start(watcher)
             Try
-                Open(form, watcher, NewAircraft(form, "N39SH"))
-                AddItem(2, "Oil filter")
-                form.RefreshEng1DetailListView(0)
-                form.TabControl2.SelectedTab = form.DetailEng1TabPage
+                OpenWithEngineItems(form, watcher, "N39SH", "Oil filter")
                 form.Eng1DetailListView.Items(0).Selected = True
                 form.RemoveAnItemToShelfToolStripMenuItem.PerformClick()
                 Assert.Equal(0, form.Eng1DetailListView.Items.Count)
@@ -80,11 +72,7 @@ Public Class ShelfJobTests
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
             Dim form As Main = Start(watcher)
             Try
-                Open(form, watcher, NewAircraft(form, "N40SH"))
-                AddItem(2, "Oil filter")
-                AddItem(2, "Magneto")
-                form.RefreshEng1DetailListView(0)
-                form.TabControl2.SelectedTab = form.DetailEng1TabPage
+                OpenWithEngineItems(form, watcher, "N40SH", "Oil filter", "Magneto")
                 Assert.Equal("E-N40SH", form.edEng1SerialNum.Text)
 
                 watcher.Answers.Enqueue(DialogResult.Yes)
@@ -109,11 +97,7 @@ Public Class ShelfJobTests
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
             Dim form As Main = Start(watcher)
             Try
-                Open(form, watcher, NewAircraft(form, "N41SH"))
-                AddItem(2, "Oil filter")
-                AddItem(2, "Magneto")
-                form.RefreshEng1DetailListView(0)
-                form.TabControl2.SelectedTab = form.DetailEng1TabPage
+                OpenWithEngineItems(form, watcher, "N41SH", "Oil filter", "Magneto")
                 watcher.Answers.Enqueue(DialogResult.Yes)
                 form.RemoveAnAssemblyToShelfToolStripMenuItem.PerformClick()
 
@@ -183,10 +167,7 @@ Public Class ShelfJobTests
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
             Dim form As Main = Start(watcher)
             Try
-                Open(form, watcher, NewAircraft(form, "N43SH"))
-                AddItem(2, "Oil filter")
-                form.RefreshEng1DetailListView(0)
-                form.TabControl2.SelectedTab = form.DetailEng1TabPage
+                OpenWithEngineItems(form, watcher, "N43SH", "Oil filter")
                 watcher.Answers.Enqueue(DialogResult.Yes)
                 form.RemoveAnAssemblyToShelfToolStripMenuItem.PerformClick()
                 AddItem(2, "Starter")
@@ -265,11 +246,7 @@ Public Class ShelfJobTests
         Using shelf As New ShelfFiles(), watcher As New ModalWatcher()
             Dim form As Main = Start(watcher)
             Try
-                Open(form, watcher, NewAircraft(form, "N45SH"))
-                AddItem(2, "Oil filter")
-                AddItem(2, "Magneto")
-                form.RefreshEng1DetailListView(0)
-                form.TabControl2.SelectedTab = form.DetailEng1TabPage
+                OpenWithEngineItems(form, watcher, "N45SH", "Oil filter", "Magneto")
                 form.Eng1DetailListView.Items(0).Selected = True
                 form.RemoveAnItemToShelfToolStripMenuItem.PerformClick()
                 ' The shelf's file names as they stand when the program starts again.
@@ -328,6 +305,18 @@ Public Class ShelfJobTests
         form.RefreshAircraftListView()
         Return id
     End Function
+
+    ''' <summary>
+    ''' Makes an aircraft, opens it, adds the items to engine 1 and shows that section.
+    ''' </summary>
+    Private Sub OpenWithEngineItems(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal tail As String, ParamArray ByVal descs As String())
+        Open(form, watcher, NewAircraft(form, tail))
+        For Each desc As String In descs
+            AddItem(2, desc)
+        Next
+        form.RefreshEng1DetailListView(0)
+        form.TabControl2.SelectedTab = form.DetailEng1TabPage
+    End Sub
 
     ''' <summary>Selects the aircraft in the list and opens it for exclusive use (toolbar Open).</summary>
     Private Sub Open(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal id As Integer)
