@@ -39,7 +39,7 @@ namespace MicrosoftExample
             host.Close();
 
             Recipients recipients = new Stubs.OutlookRecipients();
-            foreach (string name in new[] { "maintenance@example.com", "Hangar Crew" })
+            foreach (string name in new[] { "maintenance@example.com", "Hangar Crew", "" })
             {
                 Recipient recipient = recipients.Add(name);
                 Console.WriteLine("Recipient " + name + ": " + (recipient.Resolve() ? "resolved" : "not resolved"));

@@ -49,6 +49,8 @@ Public Class FormSettingStore
         If CInt(Key.GetValue("Top", form.Top)) > 5000 Then Return
         If CInt(Key.GetValue("Top", form.Top)) < -2000 Then Return
 
+        ' A saved position is kept: Mono would centre a CenterScreen form after its Load.
+        If Key.GetValue("Left") IsNot Nothing Then form.StartPosition = Windows.Forms.FormStartPosition.Manual
         form.Height = CInt(Key.GetValue("Height", form.Height))
         form.Width = CInt(Key.GetValue("Width", form.Width))
         form.Left = CInt(Key.GetValue("Left", form.Left))

@@ -64,10 +64,12 @@ Public Class Util
 
     ''' <summary>
     ''' The registration's days left (Registration.GetRemainingActiveDays); one count for every
-    ''' product and version.
+    ''' product and version. An unregistered copy has none, and its registry is left alone.
     ''' </summary>
     Public Function GetDaysRemaining(ByVal sProduct As String, ByVal sVersion As String) As Integer
-        Return New Registration().GetRemainingActiveDays()
+        Dim reg As New Registration()
+        If Not reg.IsApplicationRegistered() Then Return 0
+        Return reg.GetRemainingActiveDays()
     End Function
 
     ''' <summary>

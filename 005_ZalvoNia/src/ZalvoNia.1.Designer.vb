@@ -801,6 +801,8 @@ Partial Class ZalvoNia
         '
         'ZalvoNiaMenuStrip
         '
+        ' Mono registers a shortcut key only for an item added with its key already set.
+        Me.RefreshToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F5
         Me.ZalvoNiaMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolsToolStripMenuItem, Me.UtilitiesToolStripMenuItem, Me.HelpToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.NetworkConnectionToolStripMenuItem, Me.LoggedInUserToolStripMenuItem, Me.FleetReporterToolStripMenuItem})
         Me.ZalvoNiaMenuStrip.Location = New System.Drawing.Point(0, 0)
         Me.ZalvoNiaMenuStrip.Name = "ZalvoNiaMenuStrip"

@@ -49,9 +49,9 @@ Partial Public Class ZalvoNia
         ' Set only after the backup and SetDBPath, so a failed validation never marks the form
         ' connected.
         m_bConnectedToDB = True
-        ' Only a path containing a backslash is stored in DatabasePath. A bare file name leaves
-        ' the previous value.
-        If m_PrimaryDBPath.Contains("\") Then
+        ' Only a path containing a directory separator is stored in DatabasePath. A bare file
+        ' name leaves the previous value.
+        If m_PrimaryDBPath.Contains(Path.DirectorySeparatorChar) Then
             ' Set default database in Settings (user scope) to simplify launching ZalvoNia with this database next time (local or remote)
             My.Settings.DatabasePath = m_PrimaryDBPath
             My.Settings.Save()
@@ -70,11 +70,11 @@ Partial Public Class ZalvoNia
             End If
         End If
 
-        If sFileName.Contains("\") = True Then
+        If sFileName.Contains(Path.DirectorySeparatorChar) = True Then
 
             ' The drive comes from the first character of m_PrimaryDBPath, e.g. "C" for a path
-            ' starting "C:\". When sFileName has no backslash, the menu item keeps its previous
-            ' visibility.
+            ' starting "C:\". When sFileName has no directory separator, the menu item keeps its
+            ' previous visibility.
             Dim oDriveInfo As DriveInfo = New DriveInfo(m_PrimaryDBPath.Substring(0, 1))
 
             If oDriveInfo.DriveType = DriveType.Network Then

@@ -177,7 +177,7 @@ Partial Public Class ZalvoNia
 
 
     Private Sub edTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) _
-    Handles edCreatedBy.Enter, edNotes.Enter, edTailNum.Enter, dtLastFlight.ValueChanged, _
+    Handles edCreatedBy.Enter, edNotes.Enter, edTailNum.Enter, dtLastFlight.Enter, _
      edCustomerEmail.Enter, edCustomerFax.Enter, edCustomerState.Enter, edCustomerCompany.Enter, _
      edCustomerAddr1.Enter, edCustomerNotes.Enter, edCustomerZip.Enter, edCustomerPhone.Enter, _
      edCustomerCity.Enter, edCustomerCountry.Enter, edCustomerAddr2.Enter, edCustomerName.Enter, _
@@ -193,7 +193,7 @@ Partial Public Class ZalvoNia
     End Sub
 
     Private Sub edTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) _
-    Handles edCreatedBy.Leave, edNotes.Leave, edTailNum.Leave, dtLastFlight.ValueChanged, _
+    Handles edCreatedBy.Leave, edNotes.Leave, edTailNum.Leave, dtLastFlight.Leave, _
      edCustomerEmail.Leave, edCustomerFax.Leave, edCustomerState.Leave, edCustomerCompany.Leave, _
      edCustomerAddr1.Leave, edCustomerNotes.Leave, edCustomerZip.Leave, edCustomerPhone.Leave, _
      edCustomerCity.Leave, edCustomerCountry.Leave, edCustomerAddr2.Leave, edCustomerName.Leave, _

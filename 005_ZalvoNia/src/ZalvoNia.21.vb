@@ -33,7 +33,6 @@ Partial Public Class ZalvoNia
     Public Sub New()
 
         InitializeComponent()
-        AttachEventHandlers()
 
         ' A server OS stops startup here unless the registry override exists. Environment.Exit
         ' ends the process at once, so GetMachineIP and the rest of startup never run.

@@ -13,7 +13,7 @@ Namespace JRO
         ''' <summary>
         ''' Writes a compacted copy of the source database to the destination. Both arguments are
         ''' Jet connection strings ("Provider=...;Data Source=path[;...]"); the destination must
-        ''' not exist yet.
+        ''' not exist yet, and gets the source's permissions.
         ''' </summary>
         Public Sub CompactDatabase(ByVal SourceConnection As String, ByVal Destconnection As String)
             Dim sSource As String = DataSource(SourceConnection)
@@ -27,6 +27,9 @@ Namespace JRO
                     oCmd.ExecuteNonQuery()
                 End Using
             End Using
+            ' The compacted copy keeps the source file's permissions (SQLite made it under the umask).
+            Dim oCopy As New Mono.Unix.UnixFileInfo(sDestination)
+            oCopy.FileAccessPermissions = New Mono.Unix.UnixFileInfo(sSource).FileAccessPermissions
         End Sub
 
         ' The Data Source of a connection string, with "\" mapped to "/" as MONO_IOMAP would.

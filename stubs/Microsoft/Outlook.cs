@@ -29,6 +29,7 @@ namespace Stubs
 
         public bool Resolve()
         {
+            if (string.IsNullOrEmpty(Name)) return false;
             try { return new System.Net.Mail.MailAddress(Name).Address == Name; }
             catch (System.FormatException) { return false; }
         }

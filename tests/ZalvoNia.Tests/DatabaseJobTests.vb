@@ -180,11 +180,13 @@ Public Class DatabaseJobTests
             Dim form As Main = Start(watcher)
             Try
                 NewAircraft(form, watcher, "N123AB")
+                Dim mode As Mono.Unix.FileAccessPermissions = New Mono.Unix.UnixFileInfo(Main.m_PrimaryDBPath).FileAccessPermissions
                 watcher.Answers.Enqueue(DialogResult.OK)
                 watcher.Answers.Enqueue(DialogResult.Yes)
                 form.CompactDatabaseToolStripMenuItem.PerformClick()
 
                 Assert.Equal("Database compact has completed.", watcher.Messages.Last())
+                Assert.Equal(mode, New Mono.Unix.UnixFileInfo(Main.m_PrimaryDBPath).FileAccessPermissions) ' install.sh's a+rw kept
                 Assert.True(File.Exists(Main.m_PrimaryDBPath & ".bak"))
                 Assert.False(File.Exists(Main.m_PrimaryDBPath & ".tmp"))
                 Assert.Equal("N123AB", PrimaryAircraft()("TailNum"))
@@ -201,8 +203,12 @@ Public Class DatabaseJobTests
             Try
                 NewAircraft(form, watcher, "N123AB")
                 NewAircraft(form, watcher, "G-ABCD")
+                form.AllAircraftListView.Focus()
+                Application.DoEvents()
                 Query(Main.m_PrimaryDBPath, K_OTHER_LOCK & ", CustName='Jane Pilot', AirframeNotes='Annual due' where TailNum='G-ABCD'")
-                form.RefreshToolStripMenuItem.PerformClick()
+                ' F5 in the list, as the program's message loop hands the key down to it.
+                Dim key As Message = Message.Create(form.AllAircraftListView.Handle, &H100, New IntPtr(Keys.F5), IntPtr.Zero)
+                form.AllAircraftListView.PreProcessMessage(key)
 
                 Assert.Equal({"002", "", "N123AB", " ", "1,234.50", "", ""}, Cells(Row(form, "N123AB")))
                 Assert.Equal({"001", "√", "G-ABCD", "Jane Pilot", "1,234.50", "", "Annual due"}, Cells(Row(form, "G-ABCD")))

@@ -187,6 +187,13 @@ Public Class DetailJobTests
                 Assert.Equal("E-1234", row("Eng1SerialNum"))
                 Assert.Equal("Eng 1 notes", row("Eng1Notes"))
                 Assert.Equal("Airframe notes", row("AirframeNotes"))
+
+                ' The Last Flight date alone is a change too.
+                form.dtLastFlight.Focus()
+                form.dtLastFlight.Value = Today.AddDays(-3)
+                Assert.Contains("- modified", form.Text)
+                form.SaveAircraftDetailToolStripBtn.PerformClick()
+                Assert.Equal(Today.AddDays(-3), CDate(Primary("select cast(LastFlightDate as text) from Aircraft").Rows(0)(0)).Date)
             Finally
                 Finish(form)
             End Try

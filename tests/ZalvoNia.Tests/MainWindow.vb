@@ -33,17 +33,18 @@ Public Module MainWindow
     End Sub
 
     ''' <summary>
-    ''' Starts the main window on a fresh install (empty registry, no default database), answering
-    ''' the trial dialog with OK; then points the program's settings at a fresh settings database in
-    ''' a temporary folder and, unless told not to, opens the primary database beside it through
-    ''' File > Open. The work database stays the installed one, where opening an aircraft copies it
-    ''' (Support.BackupRecords).
+    ''' Starts the main window on a fresh install (empty registry unless kept from an earlier
+    ''' start, no default database), answering the trial dialog with OK; then points the program's
+    ''' settings at a fresh settings database in a temporary folder and, unless told not to, opens
+    ''' the primary database beside it through File > Open. The work database stays the installed
+    ''' one, where opening an aircraft copies it (Support.BackupRecords).
     ''' </summary>
-    Public Function Start(ByVal watcher As ModalWatcher, Optional ByVal withDatabase As Boolean = True) As Main
-        ClearRegistry()
+    Public Function Start(ByVal watcher As ModalWatcher, Optional ByVal withDatabase As Boolean = True, Optional ByVal keepRegistry As Boolean = False) As Main
+        If Not keepRegistry Then ClearRegistry()
         RunInstall(Path.GetDirectoryName(InstallDir))
         ' A fresh install's user settings, and the main form's shared fields as a new process has
         ' them (earlier tests in this process changed both).
+        ProgramSettingsFiles()
         Global.ZalvoNia.My.MySettings.Default.Reset()
         GetType(Main).TypeInitializer.Invoke(Nothing, Nothing)
 
@@ -62,6 +63,21 @@ Public Module MainWindow
         Main.m_SettingsConnString = K_JET & Main.m_SettingsDBPath
         If withDatabase Then OpenDatabase(form, watcher, Path.Combine(data, "ZalvoNiaData.mdb"))
         Return form
+    End Function
+
+    ''' <summary>
+    ''' Points Mono's provider of the program's user settings at the configuration ZalvoNia2.exe
+    ''' runs with (it takes the entry assembly's, here the test host's) and returns the files it
+    ''' reads and writes.
+    ''' </summary>
+    Public Function ProgramSettingsFiles() As Configuration.ExeConfigurationFileMap
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim provider As Object = Global.ZalvoNia.My.MySettings.Default.Providers("LocalFileSettingsProvider")
+        Dim impl As Object = provider.GetType().GetField("impl", flags).GetValue(provider)
+        impl.GetType().GetMethod("CreateExeMap", flags).Invoke(impl, Nothing)
+        Dim map = CType(impl.GetType().GetField("exeMapCurrent", flags).GetValue(impl), Configuration.ExeConfigurationFileMap)
+        map.ExeConfigFilename = Path.Combine(BinDir, "ZalvoNia2.exe.config")
+        Return map
     End Function
 
     ''' <summary>File > Open ZalvoNia Database, choosing the file in the file dialog.</summary>
@@ -99,13 +115,21 @@ Public Module MainWindow
         Global.ZalvoNia.My.MyProject.Forms.ZalvoNia = Nothing
     End Sub
 
-    ''' <summary>Reads a database file the way a test checks it, outside the program.</summary>
-    Public Function Query(ByVal file As String, ByVal sql As String) As DataTable
+    ''' <summary>
+    ''' Reads a database file the way a test checks it, outside the program; the values fill the
+    ''' SQL's ? parameters in order.
+    ''' </summary>
+    Public Function Query(ByVal file As String, ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
         Using cn As New SqliteConnection("Data Source=" & file)
             cn.Open()
             Dim table As New DataTable()
-            Using cmd As New SqliteCommand(sql, cn), reader As SqliteDataReader = cmd.ExecuteReader()
-                table.Load(reader)
+            Using cmd As New SqliteCommand(sql, cn)
+                For Each value As Object In values
+                    cmd.Parameters.Add(New SqliteParameter() With {.Value = value})
+                Next
+                Using reader As SqliteDataReader = cmd.ExecuteReader()
+                    table.Load(reader)
+                End Using
             End Using
             Return table
         End Using

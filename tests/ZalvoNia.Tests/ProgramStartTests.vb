@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-''' <summary>Job 1 (the loader) and job 62 (the licence tool).</summary>
+''' <summary>Job 1 (the loader), job 62 (the licence tool) and jobs 63-64 (the 004_Microsoft example).</summary>
 Public Class ProgramStartTests
 
     <Fact>
@@ -66,6 +66,40 @@ Public Class ProgramStartTests
             Assert.StartsWith("ZalvoNia already registered", watcher.Messages(3))
             Assert.Null(GetMachineValue("Software\Policies\Maintr", "SystemSID"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tool_AfterTwoTrialStartsOfTheProgram_StillJudgesTheCode()
+        Using watcher As New ModalWatcher()
+            Finish(Start(watcher, withDatabase:=False))
+            Finish(Start(watcher, withDatabase:=False, keepRegistry:=True))
+            Assert.Null(GetMachineValue("Software\Policies\Maintr", "OwnerSID"))
+
+            Using f As New ZalvoNiaTool.Form1()
+                f.Show()
+                f.edCode.Text = "zzzzzzzzzzzzzzzzzzzz"
+                f.btnOK.PerformClick()
+                Assert.StartsWith("Invalid", watcher.Messages.Last())
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MicrosoftExample_PrintsTheLicenceServersRefusalsAndWhichRecipientsResolve()
+        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(BinDir, "MicrosoftExample.exe") & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Dim p As Process = Process.Start(psi)
+        Dim lines As String() = p.StandardOutput.ReadToEnd().Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.True(p.WaitForExit(60000))
+        Assert.Equal(0, p.ExitCode)
+        Assert.Equal({"Licenses for customer 1001: 0",
+                      "Remaining registrations: 0",
+                      "Re-register: license 0, error 1",
+                      "Activation code: """", expires 0001-01-01",
+                      "Recipient maintenance@example.com: resolved",
+                      "Recipient Hangar Crew: not resolved",
+                      "Recipient : not resolved"}, lines)
     End Sub
 
 End Class

@@ -216,6 +216,16 @@ Public Class ReportJobTests
             Dim form As Main = StartWithAircraft(watcher)
             Dim saved As String() = Nothing
             Try
+                ' As on a fresh install, no user settings file holds the names yet.
+                Dim files As Configuration.ExeConfigurationFileMap = ProgramSettingsFiles()
+                File.Delete(files.LocalUserConfigFilename)
+                File.Delete(files.RoamingUserConfigFilename)
+                Global.ZalvoNia.My.Settings.Reload()
+                ' As on a fresh install, no user settings file holds the names yet.
+                For Each file As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories)
+                    If file.Contains("ZalvoNia.Tests") Then IO.File.Delete(file)
+                Next
+                Global.ZalvoNia.My.Settings.Reload()
                 Dim styles As String() = Nothing
                 watcher.OnDialog = Sub(f As Form)
                                        If TypeOf f Is RB Then
@@ -249,6 +259,9 @@ Public Class ReportJobTests
 
                 Assert.Equal({" Parts ´A´ Order", " Weekly", " Custom Report 3"}, styles.Skip(9))
                 Assert.Equal("Parts ´A´ Order", Global.ZalvoNia.My.Settings.Custom1RptDesc)
+                ' A new start reads them back from the user's settings file.
+                Global.ZalvoNia.My.Settings.Reload()
+                Assert.Equal({"Parts ´A´ Order", "Weekly", "Custom Report 3"}, {Global.ZalvoNia.My.Settings.Custom1RptDesc, Global.ZalvoNia.My.Settings.Custom2RptDesc, Global.ZalvoNia.My.Settings.Custom3RptDesc})
             Finally
                 If saved IsNot Nothing Then
                     Global.ZalvoNia.My.Settings.Custom1RptDesc = saved(0)

@@ -22,15 +22,6 @@ Public Class SettingsJobTests
     ''' <summary>The installed settings database, the one the start reads.</summary>
     Private Shared ReadOnly InstalledSettings As String = Path.Combine(InstallDir, "ZalvoNia.db")
 
-    Private Shared Sub Exec(ByVal file As String, ByVal sql As String)
-        Using cn As New SqliteConnection("Data Source=" & file)
-            cn.Open()
-            Using cmd As New SqliteCommand(sql, cn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     ''' <summary>
     ''' Starts the main window with the installed settings database replaced by the given one for
     ''' the start (restored afterwards), answering the Login dialog with each of the given name and
@@ -68,12 +59,15 @@ Public Class SettingsJobTests
         Main.m_sUserName = ""
     End Sub
 
-    ''' <summary>A settings database of its own, made from the schema, with the given users added.</summary>
-    Private Shared Function SettingsWithUsers(ByVal securityOn As Boolean, ByVal ParamArray users As String()) As String
+    ''' <summary>
+    ''' A settings database of its own, made from the schema, with the given users added (name,
+    ''' password, access level).
+    ''' </summary>
+    Private Shared Function SettingsWithUsers(ByVal securityOn As Boolean, ByVal ParamArray users As Object()()) As String
         Dim file As String = Path.Combine(NewData(), "ZalvoNia.db")
-        Exec(file, "UPDATE AppInfo SET SecurityEnabled=" & If(securityOn, 1, 0))
-        For Each user As String In users
-            Exec(file, "INSERT INTO UserAccess (UserName, UserPassword, UserAccessLevel) VALUES (" & user & ")")
+        Query(file, "UPDATE AppInfo SET SecurityEnabled=?", If(securityOn, 1, 0))
+        For Each user As Object() In users
+            Query(file, "INSERT INTO UserAccess (UserName, UserPassword, UserAccessLevel) VALUES (?, ?, ?)", user)
         Next
         Return file
     End Function
@@ -408,12 +402,12 @@ Public Class SettingsJobTests
                 form.SetNetworkPathToolStripMenuItem.PerformClick()
                 Assert.Equal(data, Main.m_PrimaryDBPath)
                 Assert.True(form.PanelDBOpen.Visible)
-                Assert.True(form.NetworkConnectionToolStripMenuItem.Visible)
+                ' The indicator stays only for a file on a network drive.
+                Assert.Equal(New DriveInfo(data).DriveType = DriveType.Network, form.NetworkConnectionToolStripMenuItem.Visible)
 
+                Dim before As Integer = watcher.Messages.Count
                 form.NetworkConnectionToolStripMenuItem.PerformClick()
-                Dim shown As List(Of String) = watcher.Messages.Skip(watcher.Messages.Count - 2).ToList()
-                Assert.StartsWith("Have network connection to computer: ", shown(0))
-                Assert.EndsWith("Connected to " & data, shown(1))
+                Assert.StartsWith("Have network connection to computer: ", watcher.Messages.Skip(before).Single())
             Finally
                 Finish(form)
             End Try
@@ -487,7 +481,7 @@ Public Class SettingsJobTests
 
     <Fact>
     Public Sub Login_LimitedAndViewOnlyUsers_LoseToolsUtilitiesNewAndSave()
-        Dim settings As String = SettingsWithUsers(True, "'pilot', 'p1', 2", "'viewer', 'v1', 3")
+        Dim settings As String = SettingsWithUsers(True, {"pilot", "p1", 2}, {"viewer", "v1", 3})
         For Each c In {New With {.Name = "pilot", .Pwd = "p1", .Level = "Limited", .Save = True},
                        New With {.Name = "viewer", .Pwd = "v1", .Level = "View Only", .Save = False}}
             Using watcher As New ModalWatcher()

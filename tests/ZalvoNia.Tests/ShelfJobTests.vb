@@ -131,7 +131,7 @@ Public Class ShelfJobTests
                 Assert.Contains("2 assembly item(s) restored.", watcher.Messages)
                 Assert.Equal("Oil filter,Magneto", Listed(form.Eng1DetailListView))
                 Assert.Equal("E-N41SH", form.edEng1SerialNum.Text)
-                Assert.Equal(2L, Query(Main.m_WorkDBPath, "select count(*) from Components where AircraftID=" & other & " and TabNumber=2 and IsShelved=0").Rows(0)(0))
+                Assert.Equal(2L, Query(Main.m_WorkDBPath, "select count(*) from Components where AircraftID=? and TabNumber=2 and IsShelved=0", other).Rows(0)(0))
                 Assert.Equal("E-N41SH", Query(Main.m_WorkDBPath, "select Eng1SerialNum from Aircraft").Rows(0)(0))
                 Assert.DoesNotContain("Magneto", File.ReadAllText(shelf.Item("ShelfAssembly.xml")))
             Finally

@@ -14,6 +14,14 @@ Public Class StartTests
                 Assert.NotNull(GetMachineValue("Software\Policies\Maintr", "ActiveDirFlags"))
                 Assert.True(form.PanelNoDBSelected.Visible)
                 Assert.Equal("To start, select 'Open ZalvoNia Database' from the 'File' menu", form.AppToolStripStatus.Text)
+
+                ' Moved, then File > Exit: the next start opens the window where it was left.
+                form.Location = New Point(150, 120)
+                watcher.OnDialog = Sub(f As Form) CType(f, Global.ZalvoNia.CloseApplicationPrompt).btnYes.PerformClick()
+                form.ExitToolStripMenuItem.PerformClick()
+                watcher.OnDialog = Nothing
+                form = Start(watcher, withDatabase:=False)
+                Assert.Equal(New Point(150, 120), form.Location)
             Finally
                 Finish(form)
             End Try
@@ -28,6 +36,7 @@ Public Class StartTests
                 Assert.True(Global.ZalvoNia.ZalvoNia.m_bConnectedToDB)
                 Assert.True(form.PanelDBOpen.Visible)
                 Assert.EndsWith("ZalvoNiaData.mdb", Global.ZalvoNia.ZalvoNia.m_PrimaryDBPath)
+                Assert.Equal(Global.ZalvoNia.ZalvoNia.m_PrimaryDBPath, Global.ZalvoNia.My.Settings.DatabasePath)
                 Assert.Empty(watcher.Messages.Where(Function(m) m.Contains("not a valid")))
             Finally
                 Finish(form)
