@@ -594,4 +594,22 @@ Partial Public Class ZalvoNia
 
     End Sub
 
+    ''' <summary>
+    ''' Mono does not lay out again the lists of the Detail page when the page is added back for
+    ''' the next aircraft, and their rows then cover the column headers: a list is laid out each
+    ''' time it is shown.
+    ''' </summary>
+    Private Sub DetailListView_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Handles AirframeDetailListView.VisibleChanged, Eng1DetailListView.VisibleChanged, Eng2DetailListView.VisibleChanged, _
+     Eng3DetailListView.VisibleChanged, Eng4DetailListView.VisibleChanged, Prop1DetailListView.VisibleChanged, _
+     Prop2DetailListView.VisibleChanged, Prop3DetailListView.VisibleChanged, Prop4DetailListView.VisibleChanged, _
+     APUDetailListView.VisibleChanged, QuickDueListView.VisibleChanged
+
+        Dim list As ListView = CType(sender, ListView)
+        If list.Visible Then
+            list.BeginUpdate()
+            list.EndUpdate()
+        End If
+    End Sub
+
 End Class

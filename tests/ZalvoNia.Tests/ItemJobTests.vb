@@ -151,6 +151,19 @@ Public Class ItemJobTests
         Loop
     End Sub
 
+    ''' <summary>A mouse click on a column's header where the list shows it on the screen (xdotool).</summary>
+    Private Shared Sub ClickHeader(ByVal lv As ListView, ByVal column As Integer)
+        Application.DoEvents()
+        Dim x As Integer = lv.Columns.Cast(Of ColumnHeader)().Take(column).Sum(Function(c) c.Width) + lv.Columns(column).Width \ 2
+        Dim p As Point = lv.PointToScreen(New Point(x, 6))
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While sw.ElapsedMilliseconds < 1000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     ''' <summary>The open modeless window of this type (the calculator and the text search are not modal).</summary>
     Private Shared Function OpenForm(Of T As Form)() As T
         Application.DoEvents()
@@ -466,7 +479,10 @@ Public Class ItemJobTests
                 For Each d As String In {"Nose gear strut", "Fuel pump", "Main gear strut"}
                     AddItem(form, watcher, "Prop1", d)
                 Next
-                Raise(List(form, "Prop1"), "OnColumnClick", New ColumnClickEventArgs(4))
+                ' Opened a second time, the user clicks the Item column's header.
+                SaveAndReopen(form, watcher, "N37TS")
+                ShowSection(form, "Prop1")
+                ClickHeader(List(form, "Prop1"), 4)
                 Dim search As Global.ZalvoNia.TextSearch = OpenForm(Of Global.ZalvoNia.TextSearch)()
                 search.edSearchString.Text = "STRUT"
                 search.btnSearch.PerformClick()

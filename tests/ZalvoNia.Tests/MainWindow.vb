@@ -65,10 +65,13 @@ Public Module MainWindow
         Return form
     End Function
 
+    ''' <summary>The user settings files of this test process, apart from the test host's own.</summary>
+    Private ReadOnly SettingsDir As String = NewTempDir()
+
     ''' <summary>
     ''' Points Mono's provider of the program's user settings at the configuration ZalvoNia2.exe
-    ''' runs with (it takes the entry assembly's, here the test host's) and returns the files it
-    ''' reads and writes.
+    ''' runs with (it takes the entry assembly's, here the test host's) and at user settings files
+    ''' of this process, and returns the files it reads and writes.
     ''' </summary>
     Public Function ProgramSettingsFiles() As Configuration.ExeConfigurationFileMap
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -77,6 +80,8 @@ Public Module MainWindow
         impl.GetType().GetMethod("CreateExeMap", flags).Invoke(impl, Nothing)
         Dim map = CType(impl.GetType().GetField("exeMapCurrent", flags).GetValue(impl), Configuration.ExeConfigurationFileMap)
         map.ExeConfigFilename = Path.Combine(BinDir, "ZalvoNia2.exe.config")
+        map.LocalUserConfigFilename = Path.Combine(Directory.CreateDirectory(Path.Combine(SettingsDir, "local")).FullName, "user.config")
+        map.RoamingUserConfigFilename = Path.Combine(Directory.CreateDirectory(Path.Combine(SettingsDir, "roaming")).FullName, "user.config")
         Return map
     End Function
 
