@@ -690,8 +690,9 @@ Partial Public Class ZalvoNia
 
     Private Sub DueListAircraftViewTabPage_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DueListAircraftViewTabPage.Enter
         ' Mono raises Enter again when focus moves between the page's own controls, e.g. from the
-        ' list to Work Card; refreshing then would drop the rows the user selected.
-        If DueListAircraftViewTabPage.ContainsFocus Then Exit Sub
+        ' list to Work Card, and at every click in the page once a message box has taken the
+        ' window's focus; refreshing then would drop the rows the user selected.
+        If DueListAircraftViewTabPage.ContainsFocus OrElse Not Me.ContainsFocus Then Exit Sub
         RefreshQuickDueListView()
         Dim selectedItems As ListView.SelectedListViewItemCollection
 

@@ -151,17 +151,9 @@ Public Class ItemJobTests
         Loop
     End Sub
 
-    ''' <summary>A mouse click on a column's header where the list shows it on the screen (xdotool).</summary>
+    ''' <summary>A mouse click on a column's header where the list shows it on the screen.</summary>
     Private Shared Sub ClickHeader(ByVal lv As ListView, ByVal column As Integer)
-        Application.DoEvents()
-        Dim x As Integer = lv.Columns.Cast(Of ColumnHeader)().Take(column).Sum(Function(c) c.Width) + lv.Columns(column).Width \ 2
-        Dim p As Point = lv.PointToScreen(New Point(x, 6))
-        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        Do While sw.ElapsedMilliseconds < 1000
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        MouseClick(lv, New Point(lv.Columns.Cast(Of ColumnHeader)().Take(column).Sum(Function(c) c.Width) + lv.Columns(column).Width \ 2, 6))
     End Sub
 
     ''' <summary>The open modeless window of this type (the calculator and the text search are not modal).</summary>

@@ -102,6 +102,25 @@ Public Module MainWindow
         CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' A mouse click (xdotool) at a point of a control where it shows on the screen, the window
+    ''' pumped before and after.
+    ''' </summary>
+    Public Sub MouseClick(ByVal c As Control, ByVal at As Point)
+        Pump(200)
+        Dim p As Point = c.PointToScreen(at)
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
+        Pump(800)
+    End Sub
+
+    Private Sub Pump(ByVal ms As Integer)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While sw.ElapsedMilliseconds < ms
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     ''' <summary>Closes the main window without the closing prompts, for the next test.</summary>
     Public Sub Finish(ByVal form As Main)
         ' Closing stops the list refresh timer (FormClosing); Dispose alone leaves it ticking into

@@ -127,8 +127,16 @@ Public Class ReportJobTests
                                            f.Close()
                                        End If
                                    End Sub
-                SelectQuickDueRows(form, "Annual inspection", "Magneto AD")
-                form.btnDetailQuickDueWorkCard.PerformClick()
+                ' With the mouse: Work Card with no row selected gives its notice; then a row clicked,
+                ' a second one added to the selection, and Work Card again.
+                Dim tabs As TabControl = form.AircraftViewsTabCtl
+                MouseClick(tabs, tabs.GetTabRect(tabs.TabPages.IndexOf(form.DueListAircraftViewTabPage)).Location + New Size(10, 5))
+                MouseClick(form.btnDetailQuickDueWorkCard, New Point(10, 10))
+                Assert.StartsWith("Please select the items", watcher.Messages.Last())
+                Dim dueRows As List(Of ListViewItem) = form.QuickDueListView.Items.Cast(Of ListViewItem)().ToList()
+                MouseClick(form.QuickDueListView, New Point(200, dueRows.Single(Function(r) r.SubItems(1).Text = "Annual inspection").Bounds.Top + 5))
+                dueRows.Single(Function(r) r.SubItems(1).Text = "Magneto AD").Selected = True
+                MouseClick(form.btnDetailQuickDueWorkCard, New Point(10, 10))
 
                 Assert.Equal("WorkCard", card.GetType().Name)
                 Assert.Equal({"Annual inspection", "Magneto AD"}, Rows(card, 1))
