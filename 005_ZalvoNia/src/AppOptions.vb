@@ -701,6 +701,7 @@ Public Class AppOptions
     Private Sub btnAlertDaysSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlertDaysSave.Click
         ' The control has no decimal places, so the conversion drops nothing. Alert days go to
         ' user settings, while ExclusiveUse goes to the AppInfo table.
+        Util.TakeTypedNumber(Me.numAlertDays)
         Me.AlertDays = CInt(Me.numAlertDays.Value)
         SaveAlertDays()
         Me.staticStatusLabel.Text = "Alert Days saved"

@@ -105,6 +105,8 @@ Public Class CreateAircraft
             TempNewAircraft.IsFixedWing = Not (cbIsRotorcraft.Checked)
             ' NumericUpDown values are Decimal in the range 0 to 4 set in the designer, and are
             ' converted when assigned.
+            Util.TakeTypedNumber(numEngineCount)
+            Util.TakeTypedNumber(numPropCount)
             TempNewAircraft.EngineCount = numEngineCount.Value
             TempNewAircraft.PropCount = numPropCount.Value
 

@@ -73,6 +73,7 @@ Public Class DateIntervalCalculator
         dtCalc = dateInitialDate.Value   '-- Start here...
 
         calcDate = New DateTime
+        Util.TakeTypedNumber(numInterval)
 
         Try
             If (m_nIntervalType = K_CALC_BY_DAYS) Then

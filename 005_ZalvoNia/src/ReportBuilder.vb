@@ -62,6 +62,7 @@ Public Class ReportBuilder
 
         ' The control limits this to 0 to 99999. It is read for every style, although only the due
         ' list styles enable it, and it is also passed to custom reports.
+        Util.TakeTypedNumber(numForecastDays)
         m_nForecastDays = numForecastDays.Value
 
         If cbAirframe.Checked = True Then

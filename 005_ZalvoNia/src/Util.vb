@@ -94,4 +94,14 @@ Public Class Util
         info.FileName = "xdg-open"
     End Sub
 
+    ''' <summary>
+    ''' Puts the number typed in the box into its Value, within its Minimum and Maximum. Mono's
+    ''' NumericUpDown misses the first keystroke after it wrote its own text, and its Value then
+    ''' keeps the old number when a button is clicked at once.
+    ''' </summary>
+    Public Shared Sub TakeTypedNumber(ByVal box As NumericUpDown)
+        Dim nTyped As Decimal
+        If Decimal.TryParse(box.Text, nTyped) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, nTyped))
+    End Sub
+
 End Class

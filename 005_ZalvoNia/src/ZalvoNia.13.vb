@@ -373,6 +373,7 @@ Partial Public Class ZalvoNia
         ' {0:000} pads to three digits, so 7 shows as 007.
         Dim nCount As Integer = 1
         Dim sTrackBy As String = Nothing
+        Util.TakeTypedNumber(numQuickDueListDaysForecast)
         Dim nForecastDays As Integer = CInt(numQuickDueListDaysForecast.Value)
         For Each item In itemList
             If (IsItemDue(item, nForecastDays, False)) Then

@@ -18,6 +18,8 @@ Partial Public Class ZalvoNia
 	''' </summary>
 	Private Sub AirframeAddHoursButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeAddHours.Click
 
+		Util.TakeTypedNumber(numEngineCount)
+		Util.TakeTypedNumber(numPropCount)
 		Dim AddHoursForm As New AddHours()
 		' The dialog is seeded from the displayed totals. Blank or unparsable text falls back to
 		' the 0 passed in.
@@ -316,6 +318,8 @@ Partial Public Class ZalvoNia
 	''' </summary>
 	Private Sub AirframeAddCycles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAirframeAddCycles.Click
 
+		Util.TakeTypedNumber(numEngineCount)
+		Util.TakeTypedNumber(numPropCount)
 		Dim AddCyclesForm As New AddCycles()
 		AddCyclesForm.TotalCycles = NullSafeDouble(edAirframeTotalCycles.Text, 0)
 		If AddCyclesForm.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
@@ -423,6 +427,8 @@ Partial Public Class ZalvoNia
 		objAircraft.Email = edCustomerEmail.Text
 		objAircraft.CustNotes = edCustomerNotes.Text
 		objAircraft.LastFlightDate = dtLastFlight.Value
+		Util.TakeTypedNumber(numEngineCount)
+		Util.TakeTypedNumber(numPropCount)
 		objAircraft.EngineCount = numEngineCount.Value
 		objAircraft.PropCount = numPropCount.Value
 

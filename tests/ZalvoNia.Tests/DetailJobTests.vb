@@ -503,7 +503,9 @@ Public Class DetailJobTests
                 Assert.Equal({"Spent", "Soon", "No life"}, names())
                 Assert.Equal("5", form.QuickDueListView.Items(1).SubItems(10).Text)
 
-                form.numQuickDueListDaysForecast.Value = 600
+                ' Typed and taken (as Enter does), then typed again and Refresh clicked at once.
+                form.numQuickDueListDaysForecast.Text = "7"
+                form.numQuickDueListDaysForecast.Text = "600"
                 form.btnDetailQuickDueRefresh.PerformClick()
                 Assert.Equal({"Spent", "Soon", "Later", "No life"}, names())
 

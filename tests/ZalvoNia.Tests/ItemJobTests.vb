@@ -397,7 +397,9 @@ Public Class ItemJobTests
                                        Raise(CType(f, Global.ZalvoNia.CreateItem).imgCalculator, "OnClick", EventArgs.Empty)
                                        Dim c As Global.ZalvoNia.DateIntervalCalculator = OpenForm(Of Global.ZalvoNia.DateIntervalCalculator)()
                                        c.dateInitialDate.Value = New Date(2024, 1, 31)
-                                       c.numInterval.Value = 30
+                                       ' Typed and taken (as Enter does), then typed again and Calculate clicked at once.
+                                       c.numInterval.Text = "3"
+                                       c.numInterval.Text = "30"
                                        c.btnCalculate.PerformClick()
                                        results.Add(c.edCalculatedDueDate.Text)
                                        c.radioMonths.Checked = True
