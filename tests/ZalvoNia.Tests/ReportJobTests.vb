@@ -229,11 +229,6 @@ Public Class ReportJobTests
                 File.Delete(files.LocalUserConfigFilename)
                 File.Delete(files.RoamingUserConfigFilename)
                 Global.ZalvoNia.My.Settings.Reload()
-                ' As on a fresh install, no user settings file holds the names yet.
-                For Each file As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories)
-                    If file.Contains("ZalvoNia.Tests") Then IO.File.Delete(file)
-                Next
-                Global.ZalvoNia.My.Settings.Reload()
                 Dim styles As String() = Nothing
                 watcher.OnDialog = Sub(f As Form)
                                        If TypeOf f Is RB Then

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Windows.Forms
-Imports Mono.Data.Sqlite
 Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 
