@@ -28,6 +28,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// The GUID must match Outlook's registered interface, or the cast from the COM object fails.
     /// </summary>
     [ComImport(), Guid("00063045-0000-0000-C000-000000000046")]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface Recipient
     {
         /// <summary>
@@ -41,6 +42,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// Members are bound by DispId, so only the declared members can be called.
     /// </summary>
     [ComImport, Guid("0006303B-0000-0000-C000-000000000046")]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [System.Reflection.DefaultMember("Item")]
     public interface Recipients : System.Collections.IEnumerable
     {
