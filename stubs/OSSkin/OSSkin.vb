@@ -8,8 +8,8 @@ Namespace SkinSoft.OSSkin
 
     ''' <summary>
     ''' Skin styles. The numbers follow the main form: LookAndFeel 1 to 10 names a style in the
-    ''' Select Skin menu (ZalvoNia.20.vb) and the same setting is cast to these numbers at start
-    ''' (ZalvoNia.7.vb).
+    ''' Select Skin menu (ZalvoNia.PasteAndShelveAssembly.vb) and the same setting is cast to these
+    ''' numbers at start (ZalvoNia.Startup.vb).
     ''' </summary>
     Public Enum SkinStyle
         XPBlue = 0
