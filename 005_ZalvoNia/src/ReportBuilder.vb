@@ -855,7 +855,6 @@ Public Class ReportBuilder
 
         Dim newUpdateCustomReport As UpdateCustomReport
 
-        ' ********** For defect# 73
         If comboReportStyle.Text.Contains("-----") Then
             ' Picking the separator beeps and jumps back to index 0. That assignment raises this
             ' event again for the first style, and the Return stops the rest of this call from

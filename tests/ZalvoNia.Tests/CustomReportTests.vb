@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Job 61: CustomRpt1.exe started with its 14 arguments on the work database that opening an
-''' aircraft in the main program fills (ReportAircraft, ReportJobTests.vb).
+''' CustomRpt1.exe started with its 14 arguments on the work database that opening an aircraft
+''' in the main program fills (ReportAircraft, ReportJobTests.vb).
 ''' </summary>
 Public Class CustomReportTests
 

@@ -5,9 +5,8 @@ Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 
 ''' <summary>
-''' Jobs 45, 46, 48, 49 and 50: back up and restore the database (Tools > Database Utilities),
-''' export an aircraft and import it with Import ZalvoNia Files / Import ZalvoNia 2.x Files; then
-''' the rules they rest on.
+''' Back up and restore the database (Tools > Database Utilities), export an aircraft and import
+''' it with Import ZalvoNia Files / Import ZalvoNia 2.x Files; then the rules they rest on.
 ''' </summary>
 Public Class DataManagementJobTests
 

@@ -5,8 +5,8 @@ Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 
 ''' <summary>
-''' The aircraft list against real files: list (job 8), new (9), open (10), delete (11), unlock all
-''' (12), save (17), compact (47), and the rules of opening a database (5) and aircraft.
+''' The aircraft list against real files: list, new, open, delete, unlock all, save, compact, and
+''' the rules of opening a database and an aircraft.
 ''' </summary>
 Public Class DatabaseJobTests
 

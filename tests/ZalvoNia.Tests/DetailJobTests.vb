@@ -7,8 +7,7 @@ Imports Main = ZalvoNia.ZalvoNia
 Imports Comp = ZalvoNia.ACComponent
 
 ''' <summary>
-''' Jobs 14-16 and 18-26: an aircraft made with the New Aircraft wizard and opened from the list,
-''' its section lists, editing and saving, usage logging, the hour meter, weight and balance, the
+''' An aircraft made with the New Aircraft wizard and opened from the list, its section lists, editing and saving, usage logging, the hour meter, weight and balance, the
 ''' quick due list, leaving the detail page and closing the program.
 ''' </summary>
 Public Class DetailJobTests
@@ -110,7 +109,6 @@ Public Class DetailJobTests
         Return list.Items(row).SubItems(3).BackColor
     End Function
 
-    ' Job 15
     <Fact>
     Public Sub SectionLists_ShowTheirItemsColouredByDueStatus_WithCaptionsImagesAndTooltips()
         Using watcher As New ModalWatcher()
@@ -154,7 +152,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 16
     <Fact>
     Public Sub EditingHeaderCustomerSectionAndNotes_MarksModified_AndSaveStoresThem()
         Using watcher As New ModalWatcher()
@@ -200,7 +197,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 18
     <Fact>
     Public Sub LeavingDetailPage_AsksToSave_RemindsOfLastFlight_ThenUnlocks()
         Dim reminders As Integer = 0
@@ -264,7 +260,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 14
     <Fact>
     Public Sub Exit_AsksToClose_WarnsOfUnsavedChanges_UnlocksAndKeepsLayout()
         Global.ZalvoNia.My.MySettings.Default.HideConfirmAppCloseReminder = False
@@ -312,7 +307,6 @@ Public Class DetailJobTests
                            End Sub
     End Sub
 
-    ' Job 19
     <Fact>
     Public Sub AirframeAddHours_RaisesTotalsMeterEnginesPropsAndHourItems()
         Using watcher As New ModalWatcher()
@@ -346,7 +340,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Jobs 20, 21, 22
     <Fact>
     Public Sub AirframeAddCyclesLandingsAndRIN_RaiseTheirTotalsAndTheirItems()
         Using watcher As New ModalWatcher()
@@ -391,7 +384,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 23
     <Fact>
     Public Sub EngineePropAndApuAddHoursAndCycles_RaiseTheirOwnTotalsAndItems()
         Using watcher As New ModalWatcher()
@@ -429,7 +421,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 24
     <Fact>
     Public Sub EditHourMeter_SetsTheActiveSectionsMeter()
         Using watcher As New ModalWatcher()
@@ -455,7 +446,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 25
     <Fact>
     Public Sub WeightAndBalance_StoresTheFigures()
         Using watcher As New ModalWatcher()
@@ -490,7 +480,6 @@ Public Class DetailJobTests
         End Using
     End Sub
 
-    ' Job 26
     <Fact>
     Public Sub QuickDueList_ListsItemsDueWithinTheForecast_LeavingOutOnCondition()
         Using watcher As New ModalWatcher()

@@ -5,8 +5,8 @@ Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 
 ''' <summary>
-''' Jobs 29-37, the items of an opened aircraft's sections, on an aircraft made with the
-''' CreateAircraft wizard and opened from the list; then CreateItem's validation, the due state
+''' The items of an opened aircraft's sections, on an aircraft made with the CreateAircraft
+''' wizard and opened from the list; then CreateItem's validation, the due state
 ''' the lists show for each track-by, and the five-document limit.
 ''' </summary>
 Public Class ItemJobTests

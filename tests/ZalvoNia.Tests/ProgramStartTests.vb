@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-''' <summary>Job 1 (the loader), job 62 (the licence tool) and jobs 63-64 (the 004_Microsoft example).</summary>
+''' <summary>The loader, the licence tool and the 004_Microsoft example.</summary>
 Public Class ProgramStartTests
 
     <Fact>

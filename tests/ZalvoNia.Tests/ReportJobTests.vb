@@ -5,8 +5,8 @@ Imports Main = ZalvoNia.ZalvoNia
 Imports RB = ZalvoNia.ReportBuilder
 
 ''' <summary>
-''' Jobs 27, 28, 42, 43, 44 and the component card's report (36): the reports of an aircraft made
-''' and opened through the main window, as they reach the report viewer.
+''' The reports of an aircraft made and opened through the main window, the component card's
+''' among them, as they reach the report viewer.
 ''' </summary>
 Public Class ReportJobTests
 

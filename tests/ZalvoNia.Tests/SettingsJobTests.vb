@@ -4,9 +4,9 @@ Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 
 ''' <summary>
-''' Jobs of the Tools, Utilities and Help menus: users and login (51, 3), options (52, 53),
-''' dropdown lists (54), skins (55), window locations (56), my information (57), network path and
-''' connection (6, 7), registration and the trial (4, 2), help, release notes and about (58-60).
+''' Jobs of the Tools, Utilities and Help menus: users and login, options, dropdown lists, skins,
+''' window locations, my information, network path and connection, registration and the trial,
+''' help, release notes and about.
 ''' </summary>
 Public Class SettingsJobTests
 

@@ -4,7 +4,7 @@ Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 
 ''' <summary>
-''' Jobs 38-41: items and assemblies of an opened aircraft to the shelf (Shelf.xml,
+''' Items and assemblies of an opened aircraft to the shelf (Shelf.xml,
 ''' ShelfAssembly.xml in CommonApplicationData\ZalvoNia) and back.
 ''' </summary>
 Public Class ShelfJobTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Job 2: the start on a fresh install, behind the trial check; job 5: open a database.</summary>
+''' <summary>The start on a fresh install, behind the trial check, and opening a database.</summary>
 Public Class StartTests
 
     <Fact>
