@@ -131,7 +131,7 @@ Partial Public Class Aircraft
         Dim dsDataSet As DataSet
         Dim oCurAircraft As Aircraft
         Dim dbConn As OleDb.OleDbConnection
-        Dim daoRepair As OleDb.OleDbDataAdapter
+        Dim da As OleDb.OleDbDataAdapter
         Dim curRow As DataRow
         Dim iRowCount As Integer
 
@@ -143,10 +143,10 @@ Partial Public Class Aircraft
         dbConn = New OleDb.OleDbConnection(m_PrimaryConnStr)
         dbConn.Open()
 
-        daoRepair = New OleDb.OleDbDataAdapter(m_sSQLCmd, dbConn)
+        da = New OleDb.OleDbDataAdapter(m_sSQLCmd, dbConn)
 
         dsDataSet = New DataSet
-        daoRepair.Fill(dsDataSet, "Aircraft")
+        da.Fill(dsDataSet, "Aircraft")
 
         ' Fill has already copied the rows into the DataSet, so the connection can close
         ' before the rows are read.

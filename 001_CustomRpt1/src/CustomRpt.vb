@@ -83,18 +83,18 @@ Public Class CustomRpt
 
         ' Each call sets only the parameters it is given; the ones set earlier keep their values.
         Me.ReportViewer1.LocalReport.SetParameters(New ReportParameter() {LogoParameter})
-        Dim abstring As Integer
-        Dim k As String = Me.AFHourMeter
+        Dim nFirstNonZero As Integer
+        Dim sHourMeter As String = Me.AFHourMeter
 
         ' Skips leading zeros in the hour meter text before it is parsed, so "000123.5" becomes
-        ' "123.5". If every character is "0", the loop ends at k.Length and Substring returns an
-        ' empty string. CDbl then fails and the field stays empty.
-        For abstring = 0 To k.Length - 1
-            If (k.Chars(abstring) <> "0") Then
+        ' "123.5". If every character is "0", the loop ends at sHourMeter.Length and Substring
+        ' returns an empty string. CDbl then fails and the field stays empty.
+        For nFirstNonZero = 0 To sHourMeter.Length - 1
+            If (sHourMeter.Chars(nFirstNonZero) <> "0") Then
                 Exit For
             End If
         Next
-        AFHourMeter = k.Substring(abstring)
+        AFHourMeter = sHourMeter.Substring(nFirstNonZero)
         '
         ' trim the leading 0s
         '

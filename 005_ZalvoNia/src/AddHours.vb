@@ -133,7 +133,7 @@ Public Class AddHours
         edTotalHours.ReadOnly = True
         edHourMeter.BackColor = Color.Gray
         edTotalHours.BackColor = Color.Gray
-        Dim dTempForPalm As Double = 0
+        Dim dNewTotalHours As Double = 0
 
         If radioAddHours.Checked Then
             'Save the hours to add
@@ -156,8 +156,8 @@ Public Class AddHours
             ' For example, meter 500 read as 520 gives 20 hours, so a total of 1200 becomes 1220.
             ' A reading below the old meter gives negative hours.
             HoursToAdd = m_dAddHourMeter - m_dOriginalHourMeter
-            dTempForPalm = m_dOriginalTotalHours + HoursToAdd
-            staticTotalHours.Text = String.Format("{0:N1}", dTempForPalm)
+            dNewTotalHours = m_dOriginalTotalHours + HoursToAdd
+            staticTotalHours.Text = String.Format("{0:N1}", dNewTotalHours)
             If (NullSafeDouble(staticTotalHours.Text, 0)) <= 0 Then staticTotalHours.Text = "0.00"
             staticHourMeter.Text = String.Format("{0:N1}", m_dAddHourMeter)
             If (NullSafeDouble(staticHourMeter.Text, 0)) <= 0 Then staticHourMeter.Text = "0.00"

@@ -8,11 +8,10 @@ Partial Public Class Aircraft
 
     ''' <summary>
     ''' Fills the tab captions and image names of aircraftItem from the non-deleted Aircraft row
-    ''' whose ID is nAircraftID. Returns True when a row was loaded and False when none matched,
-    ''' despite the name bErrorFlag.
+    ''' whose ID is nAircraftID. Returns True when a row was loaded and False when none matched.
     ''' </summary>
     Public Function LoadTabItems(ByVal nAircraftID As Integer, ByRef aircraftItem As Aircraft) As Boolean
-        Dim bErrorFlag As Boolean = False
+        Dim bLoaded As Boolean = False
 
         ' nAircraftID is not saved in class, so load here
         m_sSQLCmd = "select * from Aircraft where Deleted = False and ID = " + nAircraftID.ToString
@@ -75,8 +74,8 @@ Partial Public Class Aircraft
         aircraftItem.Tab10Image = Util.NullSafeString(m_drTemp.Item("Tab10Image"), "")
 
         ' True here means success, so callers test for True to know the tab fields were filled.
-        bErrorFlag = True
-        Return bErrorFlag
+        bLoaded = True
+        Return bLoaded
 
     End Function
 
@@ -85,7 +84,7 @@ Partial Public Class Aircraft
     ''' Returns True if at least one row was found and False if none.
     ''' </summary>
     Public Function LoadAircrafts(ByRef aircraftArray As ArrayList) As Boolean
-        Dim bErrorFlag As Boolean = False
+        Dim bLoaded As Boolean = False
 
         m_sSQLCmd = "select * from Aircraft where Deleted=False Order by TailNum ASC"
 
@@ -114,7 +113,7 @@ Partial Public Class Aircraft
         If nResultCount = 0 Then
             Return False
         Else
-            bErrorFlag = True
+            bLoaded = True
         End If
 
         ' Fill the Aircraft Array, one Aircraft object at a time
@@ -308,7 +307,7 @@ Partial Public Class Aircraft
         ' needed.
         dbDataSet.Dispose()
         dbDataSet = Nothing
-        Return bErrorFlag
+        Return bLoaded
     End Function
 
 End Class

@@ -40,8 +40,8 @@ Public Class TextSearch
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim bFound As Boolean = False
-        Dim s22 As String
-        Dim s88 As String
+        Dim sCellText As String
+        Dim sSearchText As String
         Dim lv As ListView.ListViewItemCollection = Nothing
 
         Me.SearchString = Me.edSearchString.Text
@@ -82,17 +82,17 @@ Public Class TextSearch
             li.Selected = False
         Next
 
-        s22 = ""
-        s88 = Me.SearchString.ToLower
+        sCellText = ""
+        sSearchText = Me.SearchString.ToLower
         ' Always scans from the first row; a match in row 3 sets m_nLastFoundIndex to 4, so Find
         ' Next starts at row 4.
         For Each li As ListViewItem In lv
-            s22 = li.SubItems(Me.ColumnToSearch).Text
-            If String.IsNullOrEmpty(s22) Then
+            sCellText = li.SubItems(Me.ColumnToSearch).Text
+            If String.IsNullOrEmpty(sCellText) Then
                 Continue For
             End If
-            s22 = s22.ToLower
-            If s22.Contains(s88) Then
+            sCellText = sCellText.ToLower
+            If sCellText.Contains(sSearchText) Then
                 li.Selected = True
                 Me.m_nLastFoundIndex = li.Index + 1
                 li.EnsureVisible()
@@ -109,8 +109,8 @@ Public Class TextSearch
 
     Private Sub btnFindNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindNext.Click
         Dim bFound As Boolean = False
-        Dim s22 As String
-        Dim s88 As String
+        Dim sCellText As String
+        Dim sSearchText As String
         Dim lv As ListView.ListViewItemCollection = Nothing
 
         Me.SearchString = Me.edSearchString.Text
@@ -144,20 +144,20 @@ Public Class TextSearch
                 lv = ZalvoNia.APUDetailListView.Items
         End Select
 
-        s22 = ""
-        s88 = Me.SearchString.ToLower
+        sCellText = ""
+        sSearchText = Me.SearchString.ToLower
         For Each li As ListViewItem In lv
             ' Rows before the last match are skipped. There is no wrap-around: after the last
             ' match in the list, Find Next reports not found until a new Search finds a match.
             If li.Index < Me.m_nLastFoundIndex Then
                 Continue For
             End If
-            s22 = li.SubItems(Me.ColumnToSearch).Text
-            If String.IsNullOrEmpty(s22) Then
+            sCellText = li.SubItems(Me.ColumnToSearch).Text
+            If String.IsNullOrEmpty(sCellText) Then
                 Continue For
             End If
-            s22 = s22.ToLower
-            If s22.Contains(s88) Then
+            sCellText = sCellText.ToLower
+            If sCellText.Contains(sSearchText) Then
                 li.Selected = True
                 li.EnsureVisible()
                 Me.m_nLastFoundIndex = li.Index + 1

@@ -292,7 +292,7 @@ Partial Public Class ZalvoNia
 
 #Region "gListViewDragging"
 
-    Private Sub GListView1andGListView2_ItemDrag(ByVal Sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles AirframeDetailListView.ItemDrag, Eng1DetailListView.ItemDrag, Eng2DetailListView.ItemDrag, Eng3DetailListView.ItemDrag, Eng4DetailListView.ItemDrag, Prop1DetailListView.ItemDrag, Prop2DetailListView.ItemDrag, Prop3DetailListView.ItemDrag, Prop4DetailListView.ItemDrag, APUDetailListView.ItemDrag
+    Private Sub DetailListView_ItemDrag(ByVal Sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles AirframeDetailListView.ItemDrag, Eng1DetailListView.ItemDrag, Eng2DetailListView.ItemDrag, Eng3DetailListView.ItemDrag, Eng4DetailListView.ItemDrag, Prop1DetailListView.ItemDrag, Prop2DetailListView.ItemDrag, Prop3DetailListView.ItemDrag, Prop4DetailListView.ItemDrag, APUDetailListView.ItemDrag
         Dim Glist As gListView = CType(Sender, gListView)
 
         gListView_DragHelper(Glist)

@@ -60,14 +60,14 @@ Partial Public Class ZalvoNia
     ''' use the stored date alone. Results are written back onto aircraftItem.
     ''' </summary>
     Private Function IsAirframeItemDue(ByRef aircraftItem As ACComponent, ByVal nForecastDays As Integer, Optional ByVal bCheckPending As Boolean = False) As Boolean
-        Dim bRet As Integer = 0, nDaysPerUnit As Double = 0, nComponentTimer As Double = 0, nACTotalTime As Double = 0, nInstallTime As Double = 0
+        Dim bRet As Integer = 0, nUnitsPerDay As Double = 0, nComponentTimer As Double = 0, nACTotalTime As Double = 0, nInstallTime As Double = 0
         Dim nLifeOfPart As Double = 0, nResult As Double = -777, sMsg As String = "", nPartID As Integer
         Dim pDueDate As DateTime = Now(), pProjectedDate As DateTime, nProjDays As Integer = 0, nUnitsRemaining As Double = 0
         ' Every usage case follows the same steps: units left, days from the average, capped by a
         ' sooner stored date, then compared with nForecastDays.
         Select Case aircraftItem.TrackBy
             Case eTRACK_BY.HRS
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     ' Due-list items carry their own accumulated usage. Other items derive it as
                     ' the aircraft total less the reading at install.
@@ -87,12 +87,12 @@ Partial Public Class ZalvoNia
                 sMsg = CInt(nResult).ToString
                 ' A life already used up, or a zero average from GetAverageTime, gives 0 days.
                 ' That counts as due for any forecast period of 0 or more.
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
                     ' Example: LifeOfPart 1000 with a timer of 880 leaves 120 units. With an
                     ' average of 2 that is 60 days.
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -133,7 +133,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.CYCLES
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -147,10 +147,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -179,7 +179,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.RIN
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -191,10 +191,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -262,7 +262,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.LDGS
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -274,10 +274,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -326,12 +326,12 @@ Partial Public Class ZalvoNia
     ''' DaysRemaining -777 and an unchanged DueStatus.
     ''' </summary>
     Private Function IsEngineItemDue(ByRef aircraftItem As ACComponent, ByVal nForecastDays As Integer, Optional ByVal bCheckPending As Boolean = False) As Boolean
-        Dim bRet As Integer = 0, nDaysPerUnit As Double = 0, nComponentTimer As Double = 0, nACTotalTime As Double = 0, nInstallTime As Double = 0
+        Dim bRet As Integer = 0, nUnitsPerDay As Double = 0, nComponentTimer As Double = 0, nACTotalTime As Double = 0, nInstallTime As Double = 0
         Dim nLifeOfPart As Double = 0, nResult As Double = -777, sMsg As String = "", nPartID As Integer
         Dim pDueDate As DateTime = Now(), pProjectedDate As DateTime, nProjDays As Integer = 0, nUnitsRemaining As Double = 0
         Select Case aircraftItem.TrackBy
             Case eTRACK_BY.HRS
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -345,10 +345,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -378,7 +378,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.CYCLES
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -390,10 +390,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -422,7 +422,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.RIN
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -434,10 +434,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -510,12 +510,12 @@ Partial Public Class ZalvoNia
     ''' A landings-tracked item ends with DaysRemaining -777 and an unchanged DueStatus.
     ''' </summary>
     Private Function IsPropItemDue(ByRef aircraftItem As ACComponent, ByVal nForecastDays As Integer, Optional ByVal bCheckPending As Boolean = False) As Boolean
-        Dim bRet As Integer = 0, nDaysPerUnit As Double = 0, nComponentTimer As Double = 0, nACTotalTime As Double = 0, nInstallTime As Double = 0
+        Dim bRet As Integer = 0, nUnitsPerDay As Double = 0, nComponentTimer As Double = 0, nACTotalTime As Double = 0, nInstallTime As Double = 0
         Dim nLifeOfPart As Double = 0, nResult As Double = -777, sMsg As String = "", nPartID As Integer
         Dim pDueDate As DateTime = Now(), pProjectedDate As DateTime, nProjDays As Integer = 0, nUnitsRemaining As Double = 0
         Select Case aircraftItem.TrackBy
             Case eTRACK_BY.HRS
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -527,10 +527,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -559,7 +559,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.CYCLES
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -571,10 +571,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)
@@ -603,7 +603,7 @@ Partial Public Class ZalvoNia
                     aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.RIN
-                nDaysPerUnit = GetAverageTime(aircraftItem)
+                nUnitsPerDay = GetAverageTime(aircraftItem)
                 If aircraftItem.ItemType = eITEMTYPE.DueListItem Then
                     nComponentTimer = NullSafeDouble(aircraftItem.AccumUsage, 0)
                 Else
@@ -615,10 +615,10 @@ Partial Public Class ZalvoNia
                 nResult = nLifeOfPart - nComponentTimer
                 nUnitsRemaining = nResult
                 sMsg = CInt(nResult.ToString)
-                If nResult <= 0 Or nDaysPerUnit = 0 Then
+                If nResult <= 0 Or nUnitsPerDay = 0 Then
                     nResult = 0
                 Else
-                    nResult = nResult / nDaysPerUnit
+                    nResult = nResult / nUnitsPerDay
                 End If
                 pProjectedDate = Date.Now
                 pProjectedDate = pProjectedDate.AddDays(nResult)

@@ -476,30 +476,30 @@ Partial Public Class ZalvoNia
             itemTimes.dAFTotalRIN = NullSafeDouble(edAirframeTotalRIN.Text, 0)
             itemTimes.dAFAvgLandings = NullSafeDouble(edAirframeAvgLandingsDay.Text, 0)
             itemTimes.dAFTotalLandings = NullSafeDouble(edAirframeTotalLandings.Text, 0)
-            Dim atotaltime As Double = 0
-            Dim aivgday As Double = 0
+            Dim dTotal As Double = 0
+            Dim dAvg As Double = 0
 
             ' Date items keep 0 and 0. TrackBy values outside the listed ones fall back to hours.
             Select Case aircraftItem.TrackBy
                 Case TRACKBY_TIME
-                    atotaltime = itemTimes.dAFTotalHours
-                    aivgday = itemTimes.dAFAvgHours
+                    dTotal = itemTimes.dAFTotalHours
+                    dAvg = itemTimes.dAFAvgHours
                 Case TRACKBY_CYCLES
-                    atotaltime = itemTimes.dAFTotalCycles
-                    aivgday = itemTimes.dAFAvgCycles
+                    dTotal = itemTimes.dAFTotalCycles
+                    dAvg = itemTimes.dAFAvgCycles
                 Case TRACKBY_RIN
-                    atotaltime = itemTimes.dAFTotalRIN
-                    aivgday = itemTimes.dAFAvgRIN
+                    dTotal = itemTimes.dAFTotalRIN
+                    dAvg = itemTimes.dAFAvgRIN
                 Case TRACKBY_DATE
                 Case TRACKBY_LANDINGS
-                    atotaltime = itemTimes.dAFTotalLandings
-                    aivgday = itemTimes.dAFAvgLandings
+                    dTotal = itemTimes.dAFTotalLandings
+                    dAvg = itemTimes.dAFAvgLandings
                 Case Else
-                    atotaltime = itemTimes.dAFTotalHours
-                    aivgday = itemTimes.dAFAvgHours
+                    dTotal = itemTimes.dAFTotalHours
+                    dAvg = itemTimes.dAFAvgHours
             End Select
 
-            aircraftItem.SetDaysRemaining(atotaltime, aivgday, aircraftItem)
+            aircraftItem.SetDaysRemaining(dTotal, dAvg, aircraftItem)
 
             sHighLightItem = String.Empty
             sProgramMode = String.Empty
@@ -630,22 +630,22 @@ Partial Public Class ZalvoNia
             itemTimes.dEng1TotalHours = NullSafeDouble(edEng1TotalHours.Text, 0)
             itemTimes.dEng1AvgCycles = NullSafeDouble(edEng1AvgCyclesDay.Text, 0)
             itemTimes.dEng1TotalCycles = NullSafeDouble(edEng1TotalCycles.Text, 0)
-            Dim etot As Double = 0
-            Dim eivgday As Double = 0
+            Dim dTotal As Double = 0
+            Dim dAvg As Double = 0
 
             ' RIN, date and any other TrackBy, landings included, pass 0 for both total and
             ' average, because there is no Case Else here.
             Select Case aircraftItem.TrackBy
                 Case TRACKBY_TIME
-                    etot = itemTimes.dEng1TotalHours
-                    eivgday = itemTimes.dEng1AvgHours
+                    dTotal = itemTimes.dEng1TotalHours
+                    dAvg = itemTimes.dEng1AvgHours
                 Case TRACKBY_CYCLES
-                    etot = itemTimes.dEng1TotalCycles
-                    eivgday = itemTimes.dEng1AvgCycles
+                    dTotal = itemTimes.dEng1TotalCycles
+                    dAvg = itemTimes.dEng1AvgCycles
                 Case TRACKBY_RIN
                 Case TRACKBY_DATE
             End Select
-            aircraftItem.SetDaysRemaining(etot, eivgday, aircraftItem)
+            aircraftItem.SetDaysRemaining(dTotal, dAvg, aircraftItem)
 
             sHighLightItem = ""
             sProgramMode = ""

@@ -78,8 +78,8 @@ Partial Public Class ZalvoNia
 		Try
 			Dim start, [end] As Integer
 
-			Dim wrF10 As System.Net.WebRequest = System.Net.WebRequest.Create("http://checkip.dyndns.org/")
-			Using response As System.Net.WebResponse = wrF10.GetResponse()
+			Dim wrCheckIP As System.Net.WebRequest = System.Net.WebRequest.Create("http://checkip.dyndns.org/")
+			Using response As System.Net.WebResponse = wrCheckIP.GetResponse()
 				Using sr As New System.IO.StreamReader(response.GetResponseStream())
 					strIP = sr.ReadToEnd()
 				End Using
