@@ -1,7 +1,6 @@
 ''' <summary>
-''' The main form's constants and codes. Track-by codes are those Components.TrackBy holds (0
-''' hours, 1 cycles, 2 RIN, 3 date, 4 landings); due states those DueStatus holds (0 not due, 1
-''' pending, 2 overdue); item type 2 is a component, the one type that carries accumulated usage.
+''' The main form's constants and codes. Track-by codes are those Components.TrackBy holds, due
+''' states those DueStatus holds; a component is the one item type that carries accumulated usage.
 ''' </summary>
 Partial Public Class ZalvoNia
 
@@ -12,30 +11,27 @@ Partial Public Class ZalvoNia
     ''' </summary>
     Public Const K_REGISTRATION_APP As String = "ZalvoNiaTool.exe"
 
-    Private Const NORMAL_ITEM As Integer = 0
-    Private Const ITEM_TOBEDONE As Integer = 1
-    Private Const ITEM_OVERDUE As Integer = 2
+    Private Const NORMAL_ITEM As Integer = ACComponent._StatusDefaults.NotDue
+    Private Const ITEM_TOBEDONE As Integer = ACComponent._StatusDefaults.Due
+    Private Const ITEM_OVERDUE As Integer = ACComponent._StatusDefaults.Overdue
     Private Const ITEM_PARTS_MGR As Integer = _ItemType.Component
 
-    Private Const TRACKBY_TIME As Integer = 0
-    Private Const TRACKBY_CYCLES As Integer = 1
-    Private Const TRACKBY_RIN As Integer = 2
-    Private Const TRACKBY_DATE As Integer = 3
-    Private Const TRACKBY_LANDINGS As Integer = 4
+    Private Const TRACKBY_TIME As Integer = ACComponent._TrackBy.Hours
+    Private Const TRACKBY_CYCLES As Integer = ACComponent._TrackBy.Cycles
+    Private Const TRACKBY_RIN As Integer = ACComponent._TrackBy.RIN
+    Private Const TRACKBY_DATE As Integer = ACComponent._TrackBy.CalDate
+    Private Const TRACKBY_LANDINGS As Integer = ACComponent._TrackBy.Landings
 
     ''' <summary>
     ''' Sub-item columns of the detail lists: 1 the flight-status mark, 2 the on-condition mark.
     ''' </summary>
     Private Const COL_FSI As Integer = 1
     Private Const COL_PROG_MODE As Integer = 2
-    ''' <summary>
-    ''' ItemStatusImageList's userhighlight.png.
-    ''' </summary>
-    Private Const IMAGE_INDEX_HIGHLIGHT_CLOCK As Integer = 1
+    Private Const IMAGE_INDEX_HIGHLIGHT_CLOCK As Integer = K_STATUS_IMAGE.hilight
 
     Public Enum eDUE_STATUS As Integer
-        NOTDUE = 0
-        DUE = 2
+        NOTDUE = ACComponent._StatusDefaults.NotDue
+        DUE = ACComponent._StatusDefaults.Overdue
     End Enum
 
     Public Enum eITEMTYPE As Integer
@@ -43,16 +39,16 @@ Partial Public Class ZalvoNia
     End Enum
 
     Public Enum eTRACK_BY As Integer
-        HRS = 0
-        CYCLES = 1
-        RIN = 2
-        DATE_DETERMINISTIC = 3
-        LDGS = 4
+        HRS = ACComponent._TrackBy.Hours
+        CYCLES = ACComponent._TrackBy.Cycles
+        RIN = ACComponent._TrackBy.RIN
+        DATE_DETERMINISTIC = ACComponent._TrackBy.CalDate
+        LDGS = ACComponent._TrackBy.Landings
     End Enum
 
     Public Enum _DueStatus As Integer
-        duPending = 1
-        duOverdue = 2
+        duPending = ACComponent._StatusDefaults.Due
+        duOverdue = ACComponent._StatusDefaults.Overdue
     End Enum
 
     ''' <summary>

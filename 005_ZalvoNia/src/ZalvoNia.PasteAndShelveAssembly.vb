@@ -698,10 +698,10 @@ Partial Public Class ZalvoNia
     End Sub
 
     Private Sub SetItemImage(ByVal acItem As ACComponent, ByVal lvItem As ListViewItem)
-        ' Only highlighted items get image 1. Other items keep whatever ImageIndex they already
-        ' had.
+        ' Only highlighted items get the highlight image. Other items keep whatever ImageIndex they
+        ' already had.
         If acItem.HighLightItem Then
-            lvItem.ImageIndex = 1
+            lvItem.ImageIndex = K_STATUS_IMAGE.hilight
         End If
     End Sub
 
