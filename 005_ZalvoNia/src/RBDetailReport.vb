@@ -250,34 +250,34 @@ Public Class RBDetailReport
 
         ' Pass sort field and sort order to report
         ' Load components for the aircraft in order selected and by those selected..
-        If (Me.Sections And 2) <> 0 Then      ' Airframe
+        If (Me.Sections And K_SECTION_AIRFRAME) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 1, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 4) <> 0 Then    ' Instrument
+        If (Me.Sections And K_SECTION_ENG1) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 2, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 8) <> 0 Then       ' Battery
+        If (Me.Sections And K_SECTION_ENG2) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 3, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 16) <> 0 Then       ' APU
+        If (Me.Sections And K_SECTION_ENG3) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 4, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 32) <> 0 Then       ' Engine 1
+        If (Me.Sections And K_SECTION_ENG4) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 5, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 64) <> 0 Then       ' Propeller 1
+        If (Me.Sections And K_SECTION_PROP1) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 6, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 128) <> 0 Then       ' Engine 2
+        If (Me.Sections And K_SECTION_PROP2) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 7, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 256) <> 0 Then       ' Propeller 2
+        If (Me.Sections And K_SECTION_PROP3) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 8, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 512) <> 0 Then       ' Engine 3
+        If (Me.Sections And K_SECTION_PROP4) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 9, Me.SortedBy, Me.SortOrder, False)
         End If
-        If (Me.Sections And 1024) <> 0 Then       ' Propeller 3
+        If (Me.Sections And K_SECTION_APU) <> 0 Then
             ACComponent.LoadComponentsForDetailReport(ACComponent.AircraftID, mACComponent, 10, Me.SortedBy, Me.SortOrder, False)
         End If
 

@@ -950,35 +950,35 @@ Public Class RBDueListBySection
         ' to n, so section 1 is 2 and section 10 is 1024. The Integer result of And is turned into
         ' a Boolean, and any nonzero result counts as selected. For example, 1030 is 1024 + 4 + 2
         ' and loads sections 1, 2 and 10. The bit worth 1 selects nothing in these checks.
-        If (SectionsToPrint And 2) Then
+        If (SectionsToPrint And K_SECTION_AIRFRAME) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 1, SortedBy, SortOrder, False) 'FH
         End If
 
-        If (SectionsToPrint And 4) Then
+        If (SectionsToPrint And K_SECTION_ENG1) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 2, SortedBy, SortOrder, False) 'Eng1
         End If
-        If (SectionsToPrint And 8) Then
+        If (SectionsToPrint And K_SECTION_ENG2) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 3, SortedBy, SortOrder, False) 'Eng2
         End If
-        If (SectionsToPrint And 16) Then
+        If (SectionsToPrint And K_SECTION_ENG3) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 4, SortedBy, SortOrder, False) 'Eng3
         End If
-        If (SectionsToPrint And 32) Then
+        If (SectionsToPrint And K_SECTION_ENG4) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 5, SortedBy, SortOrder, False) 'Eng4
         End If
-        If (SectionsToPrint And 64) Then
+        If (SectionsToPrint And K_SECTION_PROP1) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 6, SortedBy, SortOrder, False) 'Prop1
         End If
-        If (SectionsToPrint And 128) Then
+        If (SectionsToPrint And K_SECTION_PROP2) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 7, SortedBy, SortOrder, False) 'Prop2
         End If
-        If (SectionsToPrint And 256) Then
+        If (SectionsToPrint And K_SECTION_PROP3) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 8, SortedBy, SortOrder, False) 'Prop3
         End If
-        If (SectionsToPrint And 512) Then
+        If (SectionsToPrint And K_SECTION_PROP4) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 9, SortedBy, SortOrder, False) 'Prop4
         End If
-        If (SectionsToPrint And 1024) Then
+        If (SectionsToPrint And K_SECTION_APU) Then
             oACComponent1.LoadComponentsForDueReport(oACComponent1.AircraftID, ForecastDays, AL_ACComponent, 10, SortedBy, SortOrder, False) 'APU
         End If
 

@@ -984,45 +984,45 @@ Public Class RBDueListBySectionSig
         ' from 1 to 10. The value 1 is never tested here. For example, 2 + 4 + 64 = 70 loads
         ' sections 1, 2 and 6. CInt needs ForecastDays to hold numeric text, and non-numeric text
         ' throws here before any data is bound. Every call appends to the same jComponents list.
-        If (SectionsToPrint And 2) <> 0 Then
+        If (SectionsToPrint And K_SECTION_AIRFRAME) <> 0 Then
             ' The final argument is False for every section, so all sections load under the same
             ' setting.
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 1, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 4) <> 0 Then
+        If (SectionsToPrint And K_SECTION_ENG1) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 2, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 8) <> 0 Then
+        If (SectionsToPrint And K_SECTION_ENG2) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 3, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 16) <> 0 Then
+        If (SectionsToPrint And K_SECTION_ENG3) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 4, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 32) <> 0 Then
+        If (SectionsToPrint And K_SECTION_ENG4) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 5, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 64) <> 0 Then
+        If (SectionsToPrint And K_SECTION_PROP1) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 6, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 128) <> 0 Then
+        If (SectionsToPrint And K_SECTION_PROP2) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 7, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 256) <> 0 Then
+        If (SectionsToPrint And K_SECTION_PROP3) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 8, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 512) <> 0 Then
+        If (SectionsToPrint And K_SECTION_PROP4) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 9, SortedBy, SortOrder, False)
         End If
 
-        If (SectionsToPrint And 1024) <> 0 Then
+        If (SectionsToPrint And K_SECTION_APU) <> 0 Then
             jComponent.LoadComponentsForDueReport(jComponent.AircraftID, CInt(ForecastDays), jComponents, 10, SortedBy, SortOrder, False)
         End If
 

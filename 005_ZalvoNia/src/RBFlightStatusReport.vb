@@ -258,50 +258,50 @@ Public Class RBFlightStatusReport
 
 
         '   Get engine related components
-        If (Me.Sections And 2) Then
+        If (Me.Sections And K_SECTION_AIRFRAME) Then
             ' Each bit of Sections selects one category code: 2 gives 1, 4 gives 2, 8 gives 3, and
             ' so on, doubling up to 1024 for 10. For example, Sections = 10 (2 + 8) loads
             ' categories 1 and 3 only.
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 1, Me.m_nSortBy, Me.m_nSortOrder)
         End If
         '   Get propeller related components
-        If (Me.Sections And 4) Then
+        If (Me.Sections And K_SECTION_ENG1) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 2, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
         '   Get Airframe related components
-        If (Me.Sections And 8) Then
+        If (Me.Sections And K_SECTION_ENG2) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 3, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
-        If (Me.Sections And 16) Then
+        If (Me.Sections And K_SECTION_ENG3) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 4, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
-        If (Me.Sections And 32) Then
+        If (Me.Sections And K_SECTION_ENG4) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 5, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
-        If (Me.Sections And 64) Then
+        If (Me.Sections And K_SECTION_PROP1) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 6, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
-        If (Me.Sections And 128) Then
+        If (Me.Sections And K_SECTION_PROP2) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 7, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
         '   Get time, cycle and inspection components
-        If (Me.Sections And 256) Then
+        If (Me.Sections And K_SECTION_PROP3) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 8, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
         '   Get Vor and Check from component
-        If (Me.Sections And 512) Then
+        If (Me.Sections And K_SECTION_PROP4) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 9, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 
         '   Get ADs and SBs components
-        If (Me.Sections And 1024) Then
+        If (Me.Sections And K_SECTION_APU) Then
             oLoadComponent.LoadComponentsForFlightStatusReport(oLoadComponent.AircraftID, oACComponentsArray, 10, Me.m_nSortBy, Me.m_nSortOrder)
         End If
 

@@ -229,34 +229,34 @@ Public Class RBStandardDueList
         Dim Component As New ACComponent
         Component.AircraftID = AC.AircraftID
         ' now find components by section
-        If (CInt(SectionsToPrint) And 2) Then
+        If (SectionsToPrint And K_SECTION_AIRFRAME) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 1, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 4) Then
+        If (SectionsToPrint And K_SECTION_ENG1) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 2, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 8) Then
+        If (SectionsToPrint And K_SECTION_ENG2) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 3, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 16) Then
+        If (SectionsToPrint And K_SECTION_ENG3) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 4, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 32) Then
+        If (SectionsToPrint And K_SECTION_ENG4) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 5, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 64) Then
+        If (SectionsToPrint And K_SECTION_PROP1) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 6, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 128) Then
+        If (SectionsToPrint And K_SECTION_PROP2) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 7, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 256) Then
+        If (SectionsToPrint And K_SECTION_PROP3) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 8, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 512) Then
+        If (SectionsToPrint And K_SECTION_PROP4) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 9, SortedBy, SortOrder, False)
         End If
-        If (CInt(SectionsToPrint) And 1024) Then
+        If (SectionsToPrint And K_SECTION_APU) Then
             Component.LoadComponentsForDueReport(Component.AircraftID, ForecastDays, arrComponentsFiltered, 10, SortedBy, SortOrder, False)
         End If
 

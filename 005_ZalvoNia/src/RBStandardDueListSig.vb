@@ -250,56 +250,56 @@ Public Class RBStandardDueListSig
         component2 = New ACComponent
         component2.AircraftID = aircraft.AircraftID
         ' Each selected section appends its rows to the same list, in section order 1 to 10.
-        If (Me.SectionsToPrint And 2) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_AIRFRAME) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 1, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.SectionsToPrint And 4) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_ENG1) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 2, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.SectionsToPrint And 8) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_ENG2) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 3, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.SectionsToPrint And 16) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_ENG3) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 4, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.SectionsToPrint And 32) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_ENG4) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 5, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.SectionsToPrint And 64) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_PROP1) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 6, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.SectionsToPrint And 128) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_PROP2) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 7, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.SectionsToPrint And 256) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_PROP3) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 8, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.SectionsToPrint And 512) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_PROP4) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 9, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.SectionsToPrint And 1024) <> 0 Then
+        If (Me.SectionsToPrint And K_SECTION_APU) <> 0 Then
             component2.LoadComponentsForDueReport(component2.AircraftID, CInt(Me.ForecastDays), ACComponentArray, 10, Me.SortedBy, Me.SortOrder, False)
 
         End If

@@ -190,59 +190,59 @@ Public Class RBStatusReport
         component2 = New ACComponent
         component2.AircraftID = aircraft.AircraftID
         ' Selected sections append to the same list in section order 1 to 10.
-        If (Me.Sections And 2) <> 0 Then
+        If (Me.Sections And K_SECTION_AIRFRAME) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 1, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.Sections And 4) <> 0 Then
+        If (Me.Sections And K_SECTION_ENG1) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 2, Me.SortedBy, Me.SortOrder, False)
 
 
         End If
 
-        If (Me.Sections And 8) <> 0 Then
+        If (Me.Sections And K_SECTION_ENG2) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 3, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.Sections And 16) <> 0 Then
+        If (Me.Sections And K_SECTION_ENG3) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 4, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.Sections And 32) <> 0 Then
+        If (Me.Sections And K_SECTION_ENG4) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 5, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.Sections And 64) <> 0 Then
+        If (Me.Sections And K_SECTION_PROP1) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 6, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
-        If (Me.Sections And 128) <> 0 Then
+        If (Me.Sections And K_SECTION_PROP2) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 7, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.Sections And 256) <> 0 Then
+        If (Me.Sections And K_SECTION_PROP3) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 8, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.Sections And 512) <> 0 Then
+        If (Me.Sections And K_SECTION_PROP4) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 9, Me.SortedBy, Me.SortOrder, False)
 
         End If
 
 
-        If (Me.Sections And 1024) <> 0 Then
+        If (Me.Sections And K_SECTION_APU) <> 0 Then
             component2.LoadComponentsForStatusReport(component2.AircraftID, ACComponentArray, 10, Me.SortedBy, Me.SortOrder, False)
 
         End If

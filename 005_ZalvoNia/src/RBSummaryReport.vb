@@ -231,34 +231,34 @@ Public Class RBSummaryReport
       acc.AircraftID = m_Aircraft.AircraftID
 
       '--- Logic for "Sections" to print in report
-      If (Me.SectionsToPrint And 2) Then
+      If (Me.SectionsToPrint And K_SECTION_AIRFRAME) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 1, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 4) Then
+      If (Me.SectionsToPrint And K_SECTION_ENG1) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 2, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 8) Then
+      If (Me.SectionsToPrint And K_SECTION_ENG2) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 3, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 16) Then
+      If (Me.SectionsToPrint And K_SECTION_ENG3) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 4, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 32) Then
+      If (Me.SectionsToPrint And K_SECTION_ENG4) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 5, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 64) Then
+      If (Me.SectionsToPrint And K_SECTION_PROP1) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 6, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 128) Then
+      If (Me.SectionsToPrint And K_SECTION_PROP2) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 7, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 256) Then
+      If (Me.SectionsToPrint And K_SECTION_PROP3) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 8, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 512) Then
+      If (Me.SectionsToPrint And K_SECTION_PROP4) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 9, SortBy, SortOrder, False)
       End If
-      If (Me.SectionsToPrint And 1024) Then
+      If (Me.SectionsToPrint And K_SECTION_APU) Then
          acc.LoadComponentsForReport(acc.AircraftID, ACComponentList, 10, SortBy, SortOrder, False)
       End If
 

@@ -11,11 +11,11 @@ Public Class ReportBuilder
     ''' <summary>
     ''' This is the arrangement code: 2 for together, 4 for separately.
     ''' </summary>
-    Private m_Sections As Integer = 2
+    Private m_Sections As Integer = K_SECTIONS_TOGETHER
     ''' <summary>
     ''' This is the sort field code; the default 2 is Item Description.
     ''' </summary>
-    Private m_SortedBy As Integer = 2
+    Private m_SortedBy As Integer = K_SORTBY_DESCRIPTION
     ''' <summary>
     ''' This stays 0 until the first View click, then becomes 2 for ascending or 4 for descending.
     ''' </summary>
@@ -69,19 +69,19 @@ Public Class ReportBuilder
             ' Section bits are Airframe 2, Eng1 to Eng4 4 to 32, Prop1 to Prop4 64 to 512 and APU
             ' 1024; the value 1 is never set. Airframe with Eng2 gives 2 Or 8 = 10, and all ten
             ' boxes give 2046.
-            m_SectionsToPrint = m_SectionsToPrint Or 2
+            m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_AIRFRAME
             nCount += 1
             m_bUseAFHeading = True
         End If
-        If cbEng1.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 4 : nCount += 1
-        If cbEng2.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 8 : nCount += 1
-        If cbEng3.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 16 : nCount += 1
-        If cbEng4.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 32 : nCount += 1
-        If cbProp1.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 64 : nCount += 1
-        If cbProp2.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 128 : nCount += 1
-        If cbProp3.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 256 : nCount += 1
-        If cbProp4.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 512 : nCount += 1
-        If cbAPU.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or 1024 : nCount += 1
+        If cbEng1.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_ENG1 : nCount += 1
+        If cbEng2.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_ENG2 : nCount += 1
+        If cbEng3.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_ENG3 : nCount += 1
+        If cbEng4.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_ENG4 : nCount += 1
+        If cbProp1.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_PROP1 : nCount += 1
+        If cbProp2.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_PROP2 : nCount += 1
+        If cbProp3.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_PROP3 : nCount += 1
+        If cbProp4.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_PROP4 : nCount += 1
+        If cbAPU.Checked = True Then m_SectionsToPrint = m_SectionsToPrint Or K_SECTION_APU : nCount += 1
 
         ' With no box checked, nothing else is computed and no report opens.
         If m_SectionsToPrint = 0 Then
@@ -123,42 +123,42 @@ Public Class ReportBuilder
 
         ' The arrangement code is 2 for all sections together and 4 for each section separately.
         If radioSectionsSeparately.Checked = True Then
-            m_Sections = 4
+            m_Sections = K_SECTIONS_SEPARATE
         ElseIf radioSectionsTogether.Checked = True Then
-            m_Sections = 2
+            m_Sections = K_SECTIONS_TOGETHER
         End If
 
         ' Sort codes are single choices, each a power of two from 2 to 2048. If no sort button is
         ' checked, the value from the last click, initially 2, is kept.
         If radioSortByDesc.Checked = True Then
-            m_SortedBy = 2
+            m_SortedBy = K_SORTBY_DESCRIPTION
         ElseIf radioSortByType.Checked = True Then
-            m_SortedBy = 4
+            m_SortedBy = K_SORTBY_TYPE
         ElseIf radioSortByATA.Checked = True Then
-            m_SortedBy = 8
+            m_SortedBy = K_SORTBY_ATA
         ElseIf radioSortByPartNum.Checked = True Then
-            m_SortedBy = 16
+            m_SortedBy = K_SORTBY_PARTNUM
         ElseIf radioSortBySerialNum.Checked = True Then
-            m_SortedBy = 32
+            m_SortedBy = K_SORTBY_SERIALNUM
         ElseIf radioSortByTrackedBy.Checked = True Then
-            m_SortedBy = 64
+            m_SortedBy = K_SORTBY_TRACKEDBY
         ElseIf radioSortByProjectedDate.Checked = True Then
-            m_SortedBy = 128
+            m_SortedBy = K_SORTBY_PROJECTEDDATE
         ElseIf radioSortByDaysRemaining.Checked = True Then
-            m_SortedBy = 256
+            m_SortedBy = K_SORTBY_DAYSREMAINING
         ElseIf radioSortByLocation.Checked = True Then
-            m_SortedBy = 512
+            m_SortedBy = K_SORTBY_LOCATION
         ElseIf radioSortByComments.Checked = True Then
-            m_SortedBy = 1024
+            m_SortedBy = K_SORTBY_COMMENTS
         ElseIf radioSortByLineNum.Checked = True Then
-            m_SortedBy = 2048
+            m_SortedBy = K_SORTBY_LINENUM
         End If
 
         ' The sort order code is 2 for ascending and 4 for descending.
         If radioSortAscending.Checked = True Then
-            m_SortOrder = 2
+            m_SortOrder = K_SORT_ORDER_ASCENDING
         Else
-            m_SortOrder = 4
+            m_SortOrder = K_SORT_ORDER_DESCENDING
         End If
 
         ' The report forms are modal, so the default cursor below is restored only after the
@@ -169,13 +169,13 @@ Public Class ReportBuilder
         If String.Compare(ReportTypeSelected, "Due List Style Report", True) = 0 Then
             ' Separate sections (4) use the by-section form; together (2) uses the standard due
             ' list.
-            If m_Sections = 4 Then
+            If m_Sections = K_SECTIONS_SEPARATE Then
                 ShowDueListBySectionReport()
             Else
                 ShowStandardDueList()
             End If
         ElseIf String.Compare(ReportTypeSelected, "Due List Style w/ Sig", True) = 0 Then
-            If m_Sections = 4 Then
+            If m_Sections = K_SECTIONS_SEPARATE Then
                 ShowDueListBySectionWithSigReport()
             Else
                 ShowStandardDueListWithSig()
