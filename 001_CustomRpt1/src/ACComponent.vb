@@ -1256,7 +1256,7 @@ Public Class ACComponent
         Dim bItemComplete As Boolean = False
 
         ' nSortOrder 2 sorts ascending; any other value sorts descending.
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -1267,27 +1267,27 @@ Public Class ACComponent
         ' Codes 128 and 256 order by Description here; SortComponentsArray then re-sorts them by
         ' projected date and by days remaining. Code 2 is re-sorted after decryption because the
         ' SQL order uses the stored text.
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -1441,7 +1441,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -1449,27 +1449,27 @@ Public Class ACComponent
 
         m_nSortOrder = nSortOrder
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -1607,7 +1607,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -1615,27 +1615,27 @@ Public Class ACComponent
 
         m_nSortOrder = nSortOrder
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -1781,7 +1781,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -1790,27 +1790,27 @@ Public Class ACComponent
         m_nSortOrder = nSortOrder
 
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -1975,7 +1975,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -1984,27 +1984,27 @@ Public Class ACComponent
         m_nSortOrder = nSortOrder
 
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -2167,7 +2167,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -2176,27 +2176,27 @@ Public Class ACComponent
         m_nSortOrder = nSortOrder
 
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -2346,7 +2346,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -2355,27 +2355,27 @@ Public Class ACComponent
         m_nSortOrder = nSortOrder
 
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -2550,7 +2550,7 @@ Public Class ACComponent
         Dim sSortSQL As String = ""
         Dim bItemComplete As Boolean = False
 
-        If nSortOrder = 2 Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC" 'ascending order
         Else
             sSortOrder = "DESC" 'descending order
@@ -2559,27 +2559,27 @@ Public Class ACComponent
         m_nSortOrder = nSortOrder
 
 
-        If nSortBy = 2 Then
+        If nSortBy = K_SORTBY_DESCRIPTION Then
             sSortCriteria = "Order By Description"
-        ElseIf nSortBy = 4 Then
+        ElseIf nSortBy = K_SORTBY_TYPE Then
             sSortCriteria = "Order By ItemType"
-        ElseIf nSortBy = 8 Then
+        ElseIf nSortBy = K_SORTBY_ATA Then
             sSortCriteria = "Order By ATA"
-        ElseIf nSortBy = 16 Then
+        ElseIf nSortBy = K_SORTBY_PARTNUM Then
             sSortCriteria = "Order By AssyPartNum"
-        ElseIf nSortBy = 32 Then
+        ElseIf nSortBy = K_SORTBY_SERIALNUM Then
             sSortCriteria = "Order By SerialNum"
-        ElseIf nSortBy = 64 Then
+        ElseIf nSortBy = K_SORTBY_TRACKEDBY Then
             sSortCriteria = "Order By TrackBY"
-        ElseIf nSortBy = 128 Then
+        ElseIf nSortBy = K_SORTBY_PROJECTEDDATE Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 256 Then
+        ElseIf nSortBy = K_SORTBY_DAYSREMAINING Then
             sSortCriteria = "Order by Description"
-        ElseIf nSortBy = 512 Then
+        ElseIf nSortBy = K_SORTBY_LOCATION Then
             sSortCriteria = "Order By Location"
-        ElseIf nSortBy = 1024 Then
+        ElseIf nSortBy = K_SORTBY_COMMENTS Then
             sSortCriteria = "Order By Notes"
-        ElseIf nSortBy = 2048 Then
+        ElseIf nSortBy = K_SORTBY_LINENUM Then
             sSortCriteria = "Order By ItemIndex"
         Else
             sSortCriteria = "Order by Description"
@@ -3090,7 +3090,7 @@ Public Class ACComponent
                                     ByVal nSortby As Integer, _
                                     ByVal nSortOrder As Integer)
 
-        If nSortby = 2 Then
+        If nSortby = K_SORTBY_DESCRIPTION Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareDesc())
             componentsArray.Clear()
@@ -3099,49 +3099,49 @@ Public Class ACComponent
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 8 Then
+        ElseIf nSortby = K_SORTBY_ATA Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareATA())
             componentsArray.Clear()
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 16 Then
+        ElseIf nSortby = K_SORTBY_PARTNUM Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New ComparePartNum())
             componentsArray.Clear()
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 32 Then
+        ElseIf nSortby = K_SORTBY_SERIALNUM Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareSerialNum())
             componentsArray.Clear()
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 128 Then
+        ElseIf nSortby = K_SORTBY_PROJECTEDDATE Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareProjectedDate())
             componentsArray.Clear()
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 1024 Then
+        ElseIf nSortby = K_SORTBY_COMMENTS Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareComments())
             componentsArray.Clear()
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 64 Then
+        ElseIf nSortby = K_SORTBY_TRACKEDBY Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareTracking())
             componentsArray.Clear()
             componentsArray = New ArrayList(tmpArray)
             tmpArray.Clear()
 
-        ElseIf nSortby = 256 Then
+        ElseIf nSortby = K_SORTBY_DAYSREMAINING Then
             Dim tmpArray As New ArrayList(componentsArray)
             tmpArray.Sort(New CompareDaysRemaining())
             componentsArray.Clear()

@@ -1344,7 +1344,7 @@ Public Class ACComponent
         Dim sSortOrder As String = ""
         Dim sSortBy As String = ""
 
-        If nSortOrder = SortOrder.Descending Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC"
         Else
             sSortOrder = "DESC"
@@ -1491,7 +1491,7 @@ Public Class ACComponent
         Dim sSortOrder As String = ""
         Dim sSortBy As String = ""
 
-        If nSortOrder = SortOrder.Descending Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC"
         Else
             sSortOrder = "DESC"
@@ -1627,7 +1627,7 @@ Public Class ACComponent
         Dim sSortOrder As String = ""
         Dim sSortBy As String = ""
 
-        If nSortOrder = SortOrder.Descending Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC"
         Else
             sSortOrder = "DESC"
@@ -1842,7 +1842,7 @@ Public Class ACComponent
         Dim sSortOrder As String = ""
         Dim sSortBy As String = ""
 
-        If nSortOrder = SortOrder.Descending Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC"
         Else
             sSortOrder = "DESC"
@@ -1999,7 +1999,7 @@ Public Class ACComponent
         Dim sSortOrder As String = ""
         Dim sSortBy As String = ""
 
-        If nSortOrder = SortOrder.Descending Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC"
         Else
             sSortOrder = "DESC"
@@ -2138,7 +2138,7 @@ Public Class ACComponent
         Dim sSortOrder As String = ""
         Dim sSortBy As String = ""
 
-        If nSortOrder = SortOrder.Descending Then
+        If nSortOrder = K_SORT_ORDER_ASCENDING Then
             sSortOrder = "ASC"
         Else
             sSortOrder = "DESC"
