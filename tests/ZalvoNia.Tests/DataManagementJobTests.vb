@@ -3,6 +3,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
+Imports Comp = ZalvoNia.ACComponent
 
 ''' <summary>
 ''' Back up and restore the database (Tools > Database Utilities), export an aircraft and import
@@ -238,10 +239,10 @@ Public Class DataManagementJobTests
         For i As Integer = 0 To descs.Length - 1
             Dim item As New Global.ZalvoNia.ACComponent
             item.AircraftID = Main.m_nSelectedAircraftID
-            item.TabNumber = 1
+            item.TabNumber = Comp._Tabs.Airframe
             item.ItemIndex = i + 1
-            item.ItemType = 2
-            item.TrackBy = 1
+            item.ItemType = _ItemType.Component
+            item.TrackBy = Comp._TrackBy.Cycles
             item.Desc = descs(i)
             item.AssyPartNum = "PN-" & (i + 1)
             item.EnteredOn = Now

@@ -98,11 +98,11 @@ Public Class DetailJobTests
     ''' <summary>The items most tests use: airframe at 1000 h, 2 h a day, AlertDays 7.</summary>
     Private Shared Sub AddAirframeItems(ByVal form As Main, ByVal watcher As ModalWatcher)
         Dim page As TabPage = form.DetailAirframeTabPage, add As Button = form.btnAirframeAddItem
-        AddItem(form, watcher, page, add, "Spent", 0, "1000")            ' 0 h left: overdue
-        AddItem(form, watcher, page, add, "Soon", 0, "1010")             ' 10 h = 5 days: pending
-        AddItem(form, watcher, page, add, "Later", 0, "2000")            ' 500 days
-        AddItem(form, watcher, page, add, "No life", 0, "")              ' incomplete
-        AddItem(form, watcher, page, add, "Watch", 0, "1000", onCondition:=True)
+        AddItem(form, watcher, page, add, "Spent", Comp._TrackBy.Hours, "1000") ' 0 h left: overdue
+        AddItem(form, watcher, page, add, "Soon", Comp._TrackBy.Hours, "1010")  ' 10 h = 5 days: pending
+        AddItem(form, watcher, page, add, "Later", Comp._TrackBy.Hours, "2000") ' 500 days
+        AddItem(form, watcher, page, add, "No life", Comp._TrackBy.Hours, "")   ' incomplete
+        AddItem(form, watcher, page, add, "Watch", Comp._TrackBy.Hours, "1000", onCondition:=True)
     End Sub
 
     Private Shared Function RowColor(ByVal list As ListView, ByVal row As Integer) As Color
@@ -115,9 +115,9 @@ Public Class DetailJobTests
             Dim form As Main = OpenNewAircraft(watcher)
             Try
                 AddAirframeItems(form, watcher)
-                AddItem(form, watcher, form.DetailEng1TabPage, form.btnEng1AddItem, "Eng soon", 0, "410")
-                AddItem(form, watcher, form.DetailProp2TabPage, form.btnProp2AddItem, "Prop date", 3, "", projected:=Now.AddDays(-1).ToShortDateString)
-                AddItem(form, watcher, form.DetailAPUTabPage, form.btnAPUAddItem, "APU date", 3, "", projected:=Now.AddDays(100).ToShortDateString)
+                AddItem(form, watcher, form.DetailEng1TabPage, form.btnEng1AddItem, "Eng soon", Comp._TrackBy.Hours, "410")
+                AddItem(form, watcher, form.DetailProp2TabPage, form.btnProp2AddItem, "Prop date", Comp._TrackBy.CalDate, "", projected:=Now.AddDays(-1).ToShortDateString)
+                AddItem(form, watcher, form.DetailAPUTabPage, form.btnAPUAddItem, "APU date", Comp._TrackBy.CalDate, "", projected:=Now.AddDays(100).ToShortDateString)
 
                 Dim af As ListView = form.AirframeDetailListView
                 Assert.Equal({"Spent", "Soon", "Later", "No life", "Watch"}, af.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(4).Text).ToArray())
@@ -312,9 +312,9 @@ Public Class DetailJobTests
         Using watcher As New ModalWatcher()
             Dim form As Main = OpenNewAircraft(watcher)
             Try
-                AddItem(form, watcher, form.DetailAirframeTabPage, form.btnAirframeAddItem, "Part", 0, "2000", itemType:=2)
-                AddItem(form, watcher, form.DetailAirframeTabPage, form.btnAirframeAddItem, "Cycles part", 1, "2000", itemType:=2)
-                AddItem(form, watcher, form.DetailEng2TabPage, form.btnEng2AddItem, "Eng part", 0, "2000", itemType:=2)
+                AddItem(form, watcher, form.DetailAirframeTabPage, form.btnAirframeAddItem, "Part", Comp._TrackBy.Hours, "2000", itemType:=_ItemType.Component)
+                AddItem(form, watcher, form.DetailAirframeTabPage, form.btnAirframeAddItem, "Cycles part", Comp._TrackBy.Cycles, "2000", itemType:=_ItemType.Component)
+                AddItem(form, watcher, form.DetailEng2TabPage, form.btnEng2AddItem, "Eng part", Comp._TrackBy.Hours, "2000", itemType:=_ItemType.Component)
                 form.TabControl2.SelectedTab = form.DetailAirframeTabPage
 
                 AddHoursWith(watcher, "40")
@@ -346,9 +346,9 @@ Public Class DetailJobTests
             Dim form As Main = OpenNewAircraft(watcher)
             Try
                 Dim page As TabPage = form.DetailAirframeTabPage, add As Button = form.btnAirframeAddItem
-                AddItem(form, watcher, page, add, "Cycles", 1, "2000", itemType:=2)
-                AddItem(form, watcher, page, add, "Landings", 4, "2000", itemType:=2)
-                AddItem(form, watcher, page, add, "RIN", 2, "2000", itemType:=2)
+                AddItem(form, watcher, page, add, "Cycles", Comp._TrackBy.Cycles, "2000", itemType:=_ItemType.Component)
+                AddItem(form, watcher, page, add, "Landings", Comp._TrackBy.Landings, "2000", itemType:=_ItemType.Component)
+                AddItem(form, watcher, page, add, "RIN", Comp._TrackBy.RIN, "2000", itemType:=_ItemType.Component)
 
                 watcher.OnDialog = Sub(f As Form)
                                        Dim d = CType(f, Global.ZalvoNia.AddCycles)
@@ -390,8 +390,8 @@ Public Class DetailJobTests
             Dim form As Main = OpenNewAircraft(watcher)
             Try
                 Dim units() As String = {"Eng1", "Eng2", "Eng3", "Eng4", "Prop1", "Prop2", "Prop3", "Prop4", "APU"}
-                AddItem(form, watcher, form.DetailProp3TabPage, form.btnProp3AddItem, "Prop hours", 0, "2000", itemType:=2)
-                AddItem(form, watcher, form.DetailAPUTabPage, form.btnAPUAddItem, "APU cycles", 1, "2000", itemType:=2)
+                AddItem(form, watcher, form.DetailProp3TabPage, form.btnProp3AddItem, "Prop hours", Comp._TrackBy.Hours, "2000", itemType:=_ItemType.Component)
+                AddItem(form, watcher, form.DetailAPUTabPage, form.btnAPUAddItem, "APU cycles", Comp._TrackBy.Cycles, "2000", itemType:=_ItemType.Component)
                 For Each unit As String In units
                     form.TabControl2.SelectedTab = CType(GetType(Main).GetProperty("Detail" & unit & "TabPage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), TabPage)
                     AddHoursWith(watcher, "5")
@@ -530,34 +530,34 @@ Public Class DetailJobTests
             Dim form As Main = OpenNewAircraft(watcher)
             Try
                 ' Airframe 1000 h at 2 h a day: 10 h left is 5 days.
-                Dim c As Comp = Item(1, 0, "1010")
+                Dim c As Comp = Item(Comp._Tabs.Airframe, Comp._TrackBy.Hours, "1010")
                 Assert.Equal(0, form.IsItemDue(c, 4))
                 Assert.Equal(5.0, c.DaysRemaining)
                 Assert.Equal(10.0, c.UnitsRemaining)
                 Assert.NotEqual(0, form.IsItemDue(c, 5))
 
                 ' A stored date sooner than the usage estimate wins.
-                c = Item(1, 0, "1010", Now.AddDays(2).ToShortDateString)
+                c = Item(Comp._Tabs.Airframe, Comp._TrackBy.Hours, "1010", Now.AddDays(2).ToShortDateString)
                 Assert.NotEqual(0, form.IsItemDue(c, 2))
                 Assert.InRange(c.DaysRemaining, 1.0, 2.0)
 
                 ' A component counts its own accumulated usage.
-                c = Item(1, 0, "1010")
-                c.ItemType = 2
+                c = Item(Comp._Tabs.Airframe, Comp._TrackBy.Hours, "1010")
+                c.ItemType = _ItemType.Component
                 c.AccumUsage = "1008"
                 form.IsItemDue(c, 0)
                 Assert.Equal(1.0, c.DaysRemaining)
 
                 ' Engine items use the engine's totals: Eng 1 at 400 h, 2 h a day.
-                c = Item(2, 0, "440")
+                c = Item(Comp._Tabs.Engine1, Comp._TrackBy.Hours, "440")
                 form.IsItemDue(c, 0)
                 Assert.Equal(20.0, c.DaysRemaining)
 
                 ' Date items: past is due, the on-condition date never is.
-                Assert.NotEqual(0, form.IsItemDue(Item(7, 3, "", Now.AddDays(-3).ToShortDateString), 0))
-                Assert.Equal(0, form.IsItemDue(Item(1, 3, "", Now.AddDays(45).ToShortDateString), 30))
-                Assert.Equal(0, form.IsItemDue(Item(1, 3, "", Main.K_ON_CONDITION_DATE), 100000))
-                Assert.Equal(0, form.IsItemDue(Item(10, 3, "", Main.K_ON_CONDITION_STR), 100000))
+                Assert.NotEqual(0, form.IsItemDue(Item(Comp._Tabs.Prop2, Comp._TrackBy.CalDate, "", Now.AddDays(-3).ToShortDateString), 0))
+                Assert.Equal(0, form.IsItemDue(Item(Comp._Tabs.Airframe, Comp._TrackBy.CalDate, "", Now.AddDays(45).ToShortDateString), 30))
+                Assert.Equal(0, form.IsItemDue(Item(Comp._Tabs.Airframe, Comp._TrackBy.CalDate, "", Main.K_ON_CONDITION_DATE), 100000))
+                Assert.Equal(0, form.IsItemDue(Item(Comp._Tabs.APU, Comp._TrackBy.CalDate, "", Main.K_ON_CONDITION_STR), 100000))
             Finally
                 Finish(form)
             End Try

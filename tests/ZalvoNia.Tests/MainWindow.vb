@@ -11,7 +11,6 @@ Imports Main = ZalvoNia.ZalvoNia
 ''' </summary>
 Public Module MainWindow
 
-    Public Const K_JET As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
     ''' <summary>CommonApplicationData\ZalvoNia under Mono.</summary>
     Public ReadOnly InstallDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ZalvoNia")
 
@@ -60,7 +59,7 @@ Public Module MainWindow
 
         Dim data As String = NewData()
         Main.m_SettingsDBPath = Path.Combine(data, "ZalvoNia.db")
-        Main.m_SettingsConnString = K_JET & Main.m_SettingsDBPath
+        Main.m_SettingsConnString = Main.K_CONN_BASE_STR & Main.m_SettingsDBPath
         If withDatabase Then OpenDatabase(form, watcher, Path.Combine(data, "ZalvoNiaData.mdb"))
         Return form
     End Function

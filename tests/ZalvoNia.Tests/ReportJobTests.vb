@@ -3,6 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
 Imports RB = ZalvoNia.ReportBuilder
+Imports Comp = ZalvoNia.ACComponent
 
 ''' <summary>
 ''' The reports of an aircraft made and opened through the main window, the component card's
@@ -433,11 +434,9 @@ Public Class ReportJobTests
     Private Shared Function ComponentIdOf(ByVal description As String) As Integer
         Dim c As New Global.ZalvoNia.ACComponent
         Dim items As New ArrayList
-        c.LoadComponentsForReport(Main.m_nSelectedAircraftID, items, -1, K_SORTBY_DESC, 2)
+        c.LoadComponentsForReport(Main.m_nSelectedAircraftID, items, -1, Global.ZalvoNia.Defs.K_SORTBY_DESCRIPTION, Global.ZalvoNia.Defs.K_SORT_ORDER_ASCENDING)
         Return items.Cast(Of Global.ZalvoNia.ACComponent)().Single(Function(i) i.Desc = description).ComponentID
     End Function
-
-    Private Const K_SORTBY_DESC As Integer = 2
 
 End Class
 
@@ -479,14 +478,14 @@ Friend Module ReportAircraft
         watcher.OnDialog = Nothing
         Assert.Equal("N123RB", form.edTailNum.Text)
 
-        AddItem(1, "Brake assembly", 2, 10, "32-40")
-        AddItem(1, "Annual inspection", 3, 5, "05-10")
-        AddItem(1, "Cabin placards", 3, 100, "11-00")
-        AddItem(1, "Dome light", 2, 3, "33-10", onCondition:=True)
-        AddItem(1, "ELT battery", 2, 20, "25-60", flightStatus:=True)
-        AddItem(1, "Fuel pump", 2, 60, "28-20")
-        AddItem(1, "Oxygen bottle", 2, 200, "35-10")
-        AddItem(2, "Magneto AD", 0, 15, "74-00")
+        AddItem(Comp._Tabs.Airframe, "Brake assembly", _ItemType.Component, 10, "32-40")
+        AddItem(Comp._Tabs.Airframe, "Annual inspection", _ItemType.Inspection, 5, "05-10")
+        AddItem(Comp._Tabs.Airframe, "Cabin placards", _ItemType.Inspection, 100, "11-00")
+        AddItem(Comp._Tabs.Airframe, "Dome light", _ItemType.Component, 3, "33-10", onCondition:=True)
+        AddItem(Comp._Tabs.Airframe, "ELT battery", _ItemType.Component, 20, "25-60", flightStatus:=True)
+        AddItem(Comp._Tabs.Airframe, "Fuel pump", _ItemType.Component, 60, "28-20")
+        AddItem(Comp._Tabs.Airframe, "Oxygen bottle", _ItemType.Component, 200, "35-10")
+        AddItem(Comp._Tabs.Engine1, "Magneto AD", _ItemType.AD, 15, "74-00")
         Return form
     End Function
 

@@ -480,7 +480,7 @@ Public Class SettingsJobTests
 
     <Fact>
     Public Sub Login_LimitedAndViewOnlyUsers_LoseToolsUtilitiesNewAndSave()
-        Dim settings As String = SettingsWithUsers(True, {"pilot", "p1", 2}, {"viewer", "v1", 3})
+        Dim settings As String = SettingsWithUsers(True, {"pilot", "p1", CInt(Main.K_ACCESS_LEVEL.pilotLevel)}, {"viewer", "v1", CInt(Main.K_ACCESS_LEVEL.viewOnly)})
         For Each c In {New With {.Name = "pilot", .Pwd = "p1", .Level = "Limited", .Save = True},
                        New With {.Name = "viewer", .Pwd = "v1", .Level = "View Only", .Save = False}}
             Using watcher As New ModalWatcher()

@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 Imports Main = ZalvoNia.ZalvoNia
+Imports Comp = ZalvoNia.ACComponent
 
 ''' <summary>
 ''' Items and assemblies of an opened aircraft to the shelf (Shelf.xml,
@@ -148,7 +149,7 @@ Public Class ShelfJobTests
             Dim form As Main = Start(watcher)
             Try
                 Open(form, watcher, NewAircraft(form, "N42SH"))
-                AddItem(1, "Pitot tube")
+                AddItem(Comp._Tabs.Airframe, "Pitot tube")
                 form.TabControl2.SelectedTab = form.DetailAirframeTabPage
 
                 form.RemoveAnAssemblyToShelfToolStripMenuItem.PerformClick()
@@ -170,9 +171,9 @@ Public Class ShelfJobTests
                 OpenWithEngineItems(form, watcher, "N43SH", "Oil filter")
                 watcher.Answers.Enqueue(DialogResult.Yes)
                 form.RemoveAnAssemblyToShelfToolStripMenuItem.PerformClick()
-                AddItem(2, "Starter")
+                AddItem(Comp._Tabs.Engine1, "Starter")
                 Dim header As New Global.ZalvoNia.Aircraft
-                header.UpdateAircraftHeaderInfo(Main.m_nSelectedAircraftID, 2, "E-NEW", 10, 5, "Continental", "IO-520")
+                header.UpdateAircraftHeaderInfo(Main.m_nSelectedAircraftID, Comp._Tabs.Engine1, "E-NEW", 10, 5, "Continental", "IO-520")
                 form.RefreshEng1DetailListView(0)
 
                 watcher.OnDialog = Sub(f As Form)
@@ -312,7 +313,7 @@ Public Class ShelfJobTests
     Private Sub OpenWithEngineItems(ByVal form As Main, ByVal watcher As ModalWatcher, ByVal tail As String, ParamArray ByVal descs As String())
         Open(form, watcher, NewAircraft(form, tail))
         For Each desc As String In descs
-            AddItem(2, desc)
+            AddItem(Comp._Tabs.Engine1, desc)
         Next
         form.RefreshEng1DetailListView(0)
         form.TabControl2.SelectedTab = form.DetailEng1TabPage
@@ -337,7 +338,7 @@ Public Class ShelfJobTests
         item.AircraftID = Main.m_nSelectedAircraftID
         item.TabNumber = tab
         item.ItemIndex = CInt(Query(Main.m_WorkDBPath, "select count(*) from Components").Rows(0)(0))
-        item.ItemType = 1
+        item.ItemType = _ItemType.ServiceInfo
         item.Desc = desc
         item.AssyPartNum = "P-" & desc
         item.EnteredOn = Now
