@@ -176,7 +176,7 @@ Partial Public Class CreateItem
             checkFlightStatusItem.Checked = ComponentInfo.IsFlightStatusItem
             ' A null usage value shows as 0.0. N1 rounds to one decimal with group separators, so
             ' 1234.56 shows as "1,234.6".
-            edAccumUsage.Text = String.Format("{0:N1}", CDbl(NullSafeDouble(ComponentInfo.AccumUsage, 0)))
+            edAccumUsage.Text = String.Format("{0:N1}", NullSafeDouble(ComponentInfo.AccumUsage, 0))
             checkHilightItem.Checked = ComponentInfo.HighLightItem
             ' The tracking radio is set before SetInitialValues so the form matches the TrackBy
             ' branch used there.
@@ -276,7 +276,7 @@ Partial Public Class CreateItem
                     edItemGen_Interval.Text = String.Format("{0:N1}", NullSafeDouble(compItem.LifeOfPart, 0))
                     ' Next due is install point plus interval, with nulls taken as 0. For example,
                     ' 1,200.0 + 500.0 = 1,700.0.
-                    nextDue = CDbl(NullSafeDouble(compItem.InstalledAtHours, 0) + CDbl(NullSafeDouble(compItem.LifeOfPart, 0)))
+                    nextDue = NullSafeDouble(compItem.InstalledAtHours, 0) + NullSafeDouble(compItem.LifeOfPart, 0)
                     edItemGen_NextDue.Text = String.Format("{0:N1}", nextDue)
                     Try
                         ' The projected date is shown as is. A value the editor rejects leaves it

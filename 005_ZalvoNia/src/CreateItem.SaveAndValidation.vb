@@ -454,7 +454,7 @@ StartRetrieveDocs:
                     ' Next due is completed-at plus interval, with 0 as the fallback for each. For
                     ' example, 1200.0 + 100.0 = 1300.0, shown as "1,300.0" under a culture with
                     ' comma grouping. The result goes only to the text box, not into compItem.
-                    nValue = CDbl(Util.NullSafeDouble(compItem.InstalledAtHours, 0) + Util.NullSafeDouble(compItem.LifeOfPart, 0))
+                    nValue = Util.NullSafeDouble(compItem.InstalledAtHours, 0) + Util.NullSafeDouble(compItem.LifeOfPart, 0)
                     edItemGen_NextDue.Text = String.Format("{0:N1}", nValue)
 
                     compItem.ProjectedDate = dtItemGen_DueDate.Text

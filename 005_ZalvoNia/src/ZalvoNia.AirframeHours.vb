@@ -32,8 +32,6 @@ Partial Public Class ZalvoNia
 		' The stored airframe hours are read back from the formatted text rather than taken from
 		' the dialog, so they keep the rounding shown on screen.
 		m_SelectedAircraft.AirframeHours = NullSafeDouble(edAirframeTotalHours.Text, 0)
-        Dim curHours As Double = 0.0
-        curHours = AddHoursForm.HoursToAdd
         ' Slot N is updated once the count reaches N. The fourth slot needs the count to be
         ' exactly 4.
         If (numEngineCount.Value >= 1) Then m_SelectedAircraft.Eng1Hours += AddHoursForm.HoursToAdd
@@ -44,12 +42,6 @@ Partial Public Class ZalvoNia
         If (numPropCount.Value >= 2) Then m_SelectedAircraft.Prop2Hours += AddHoursForm.HoursToAdd
         If (numPropCount.Value >= 3) Then m_SelectedAircraft.Prop3Hours += AddHoursForm.HoursToAdd
 		If (numPropCount.Value = 4) Then m_SelectedAircraft.Prop4Hours += AddHoursForm.HoursToAdd
-		Dim HourMeter As Double = 0.0
-		If AddHoursForm.AddHourMeter > AddHoursForm.m_dOriginalHourMeter Then
-			HourMeter = AddHoursForm.AddHourMeter - AddHoursForm.m_dOriginalHourMeter
-		Else
-			HourMeter = AddHoursForm.m_dOriginalHourMeter - AddHoursForm.AddHourMeter
-		End If
 		' The hour meter box shows the dialog's HourMeter to two decimals, for example 812.5 as
 		' "812.50".
 		edAirframeHourMeter.Text = String.Format("{0:0.00}", AddHoursForm.HourMeter)
