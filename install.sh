@@ -2,11 +2,11 @@
 # Lays the files the program expects before its first start (what its installer laid): the data
 # folder <CommonApplicationData>/ZalvoNia with Backup/, the settings database ZalvoNia.db, the
 # primary database ZalvoNiaData.mdb and the work database _ZalvoNiaTMP.bin, all SQLite files built
-# with sqlite3 from 005_ZalvoNia/src/Database/*.sql. Files that already exist are left alone.
+# with sqlite3 from ZalvoNia/src/Database/*.sql. Files that already exist are left alone.
 # Usage: ./install.sh [folder]   folder = CommonApplicationData, /usr/share under Mono (needs root);
 #                                tests pass a temporary folder.
 set -e
-SQL_DIR="$(cd "$(dirname "$0")" && pwd)/005_ZalvoNia/src/Database"
+SQL_DIR="$(cd "$(dirname "$0")" && pwd)/ZalvoNia/src/Database"
 DATA_DIR="${1:-/usr/share}/ZalvoNia"
 command -v sqlite3 >/dev/null || { echo "install.sh: sqlite3 is needed (apt-get install sqlite3)" >&2; exit 1; }
 

@@ -163,7 +163,7 @@ Namespace Global.System.Data.OleDb
             End Try
         End Function
 
-        ''' <summary>The type Jet gave for a column of this declared type (005_ZalvoNia/src/Database).</summary>
+        ''' <summary>The type Jet gave for a column of this declared type (ZalvoNia/src/Database).</summary>
         Private Shared Function JetType(ByVal sDeclared As String) As Type
             Dim sType As String = If(sDeclared, "").ToUpperInvariant()
             If sType.Contains("DATE") OrElse sType.Contains("TIME") Then Return GetType(Date)

@@ -1,6 +1,6 @@
 ' Stand-in for System.Data.OleDb with the Microsoft Jet 4.0 provider (Mono's own OleDb throws
 ' NotImplementedException). The files the connection strings name are SQLite databases (schema in
-' 005_ZalvoNia/src/Database), reached through Mono.Data.Sqlite; the Jet behaviour the programs rely
+' ZalvoNia/src/Database), reached through Mono.Data.Sqlite; the Jet behaviour the programs rely
 ' on is kept here. Only the members the programs call. Compiled into ZalvoNia2 and CustomRpt1.
 Imports System.IO
 Imports Mono.Data.Sqlite

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-''' <summary>The loader, the licence tool and the 004_Microsoft example.</summary>
+''' <summary>The loader, the licence tool and the example in Microsoft/.</summary>
 Public Class ProgramStartTests
 
     <Fact>

@@ -1,4 +1,4 @@
-// Example of a caller of the 004_Microsoft library: it asks the licence server (here the
+// Example of a caller of the library in Microsoft/src: it asks the licence server (here the
 // stand-in, hosted on this machine) through IService1, and adds and resolves Outlook recipients
 // through Recipients/Recipient (here the Outlook stand-in).
 using System;
