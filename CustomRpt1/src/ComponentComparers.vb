@@ -102,7 +102,8 @@ Public Class CompareSerialNum : Implements IComparer
 End Class
 
 ''' <summary>
-''' Compares the ProjectedDate values as dates when both convert, otherwise as text.
+''' Compares the ProjectedDate values as dates when both convert. A value that converts sorts before
+''' one that does not, and two values that do not convert are compared as text.
 ''' </summary>
 Public Class CompareProjectedDate : Implements IComparer
     Public Function Compare(ByVal itemDescA As Object, ByVal _
@@ -118,9 +119,17 @@ Public Class CompareProjectedDate : Implements IComparer
         Try
             ' CDate parses with the current culture, so the same text can convert on one machine
             ' and fail on another.
-            cmpDesc = Date.Compare(CDate(Desc1.ProjectedDate), CDate(Desc2.ProjectedDate))
+            If IsDate(Desc1.ProjectedDate) AndAlso IsDate(Desc2.ProjectedDate) Then
+                cmpDesc = Date.Compare(CDate(Desc1.ProjectedDate), CDate(Desc2.ProjectedDate))
+            ElseIf IsDate(Desc1.ProjectedDate) Then
+                cmpDesc = -1
+            ElseIf IsDate(Desc2.ProjectedDate) Then
+                cmpDesc = 1
+            Else
+                cmpDesc = String.Compare(Desc1.ProjectedDate, Desc2.ProjectedDate)
+            End If
         Catch ex As Exception
-            ' If either value fails to convert, the two items are ordered by their raw text
+            ' If the comparison above throws, the two items are ordered by their raw text
             ' instead. In that case "10/01" sorts before "9/30".
             Try
                 ' If this comparison also throws, cmpDesc stays 0 and the pair counts as equal.
