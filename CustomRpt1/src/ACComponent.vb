@@ -1071,7 +1071,7 @@ Public Class ACComponent
             Dim dTotalTime As Double = 0
             Dim dAvgTime As Double = 0
 
-            Select Case componentItem.ItemType
+            Select Case componentItem.TrackBy
                 Case ACComponent.K_HOURS
                     dTotalTime = aircraftRec.AirframeHours
                     dAvgTime = aircraftRec.AirframeAvgHours
@@ -2861,11 +2861,17 @@ Public Class ACComponent
 
                     Case ACComponent.K_RIN
 
-                        If dSinceOHTotalUnits - dSinceNewUnits > dLifeOfPart Then
+                        If dSinceOHTotalUnits - dInstalledAt > dLifeOfPart Then
                             'Due now
                             nStatus = ACComponent.K_STATUS_DUE
                             Exit Select
                         End If
+
+                        If dAvgTime = 0 Then dAvgTime = 1
+                        nDueLimit = dLifeOfPart / dAvgTime
+                        nDaysInDue = ((dSinceOHTotalUnits - dInstalledAt) / dAvgTime) - nDueLimit
+                        If nDaysInDue < 0 Then nDaysInDue *= -1
+                        If nDaysInDue <= K_ALERT_DAYS Then nStatus = ACComponent.K_STATUS_PENDING
 
                     Case ACComponent.K_DATE
 
@@ -3318,11 +3324,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
@@ -3476,11 +3484,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
@@ -3636,11 +3646,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
@@ -3690,11 +3702,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
@@ -3880,11 +3894,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
@@ -3934,23 +3950,25 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
+                End If
 
-                    If UnitsRemaining <> K_DEFAULT_REMAINING And UnitsRemaining <= nForecastDays Then
-                        'Due now
-                        nReturnStatus = K_STATUS_DUE
-                        aircraftItem.DueStatus = K_STATUS_DUE
-                        aircraftItem.DaysRemaining = UnitsRemaining
-                    Else
-                        nReturnStatus = K_STATUS_NULL
-                        aircraftItem.DueStatus = K_STATUS_NULL
+                If UnitsRemaining <> K_DEFAULT_REMAINING And UnitsRemaining <= nForecastDays Then
+                    'Due now
+                    nReturnStatus = K_STATUS_DUE
+                    aircraftItem.DueStatus = K_STATUS_DUE
+                    aircraftItem.DaysRemaining = UnitsRemaining
+                Else
+                    nReturnStatus = K_STATUS_NULL
+                    aircraftItem.DueStatus = K_STATUS_NULL
 
-                    End If
                 End If
             Case ACComponent.K_DATE
                 Dim bOnConditionItem As Boolean = False
@@ -4122,11 +4140,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
@@ -4176,11 +4196,13 @@ Public Class ACComponent
 
                 If Util.IsDate(sDueDate) Or sDueDate = K_ON_CONDITION_STR Then
                     nDaysToDue = 0
-                    dtDueDate = CType(sDueDate, Date)
-                    nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
+                    If sDueDate <> K_ON_CONDITION_STR Then
+                        dtDueDate = CType(sDueDate, Date)
+                        nDaysToDue = DateDiff(DateInterval.Day, dtCurrentDate, dtDueDate)
 
-                    If nDaysToDue < UnitsRemaining Then
-                        UnitsRemaining = nDaysToDue
+                        If nDaysToDue < UnitsRemaining Then
+                            UnitsRemaining = nDaysToDue
+                        End If
                     End If
                 End If
 
