@@ -17,13 +17,16 @@ Partial Public Class Aircraft
         Dim SQLConn As New OleDbConnection(m_PrimaryConnStr)
         ' The connection stays open only for the fill. The DataSet keeps the rows after Close, so
         ' everything below reads data already in memory.
-        SQLConn.Open()
-        Dim dataAdapter As New OleDbDataAdapter(m_sSQLCmd, SQLConn)
         Dim dsAircraft As New DataSet()
-        ' The table name "Aircraft" given here is the key used for both lookups below, so renaming
-        ' one means renaming the others.
-        dataAdapter.Fill(dsAircraft, "Aircraft")
-        SQLConn.Close()
+        Try
+            SQLConn.Open()
+            Dim dataAdapter As New OleDbDataAdapter(m_sSQLCmd, SQLConn)
+            ' The table name "Aircraft" given here is the key used for both lookups below, so renaming
+            ' one means renaming the others.
+            dataAdapter.Fill(dsAircraft, "Aircraft")
+        Finally
+            SQLConn.Close()
+        End Try
 
         ' Search for the aircraft record
         Dim nMaxRecs As Integer = dsAircraft.Tables("Aircraft").Rows.Count
