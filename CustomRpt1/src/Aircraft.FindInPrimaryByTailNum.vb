@@ -31,12 +31,14 @@ Partial Public Class Aircraft
         ' create an empty DataSet
         Dim objDS As New System.Data.DataSet
 
-        ' now fill the DataSet using the DataAdapter
-        objAdapter.Fill(objDS, "Aircraft")
-
-        ' The rows are already copied into objDS, so the connection can close before they are
-        ' read.
-        objCn.Close()
+        Try
+            ' now fill the DataSet using the DataAdapter
+            objAdapter.Fill(objDS, "Aircraft")
+        Finally
+            ' The rows are already copied into objDS, so the connection can close before they are
+            ' read.
+            objCn.Close()
+        End Try
 
 
         ' How many records did we get back?
