@@ -19,10 +19,13 @@ Partial Public Class Aircraft
         ' Nothing tail number is sent as an empty string rather than as a null value.
         srcDataAdapter.SelectCommand.Parameters.AddWithValue("?", If(sTailNum, ""))
         Dim srcDataSet As New DataSet
-        srcDataAdapter.Fill(srcDataSet, "Aircraft")
-        ' The connection was opened before Fill, so Fill leaves it open. This Close is what
-        ' releases it.
-        srcConnection.Close()
+        Try
+            srcDataAdapter.Fill(srcDataSet, "Aircraft")
+        Finally
+            ' The connection was opened before Fill, so Fill leaves it open. This Close is what
+            ' releases it.
+            srcConnection.Close()
+        End Try
         Dim iRowCount As Integer = srcDataSet.Tables("Aircraft").Rows.Count
         ' The warning is shown here, so a caller that gets False does not need to tell the user
         ' again.
