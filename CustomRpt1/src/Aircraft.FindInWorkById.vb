@@ -28,10 +28,13 @@ Partial Public Class Aircraft
     Dim ds As New DataSet
     ' The table is named "Aircraft" here because the row count and row lookups below find it by
     ' that name.
-    ad.Fill(ds, "Aircraft")
-    ' The DataSet keeps its own copy of the rows, so all the field reads below happen after the
-    ' connection has been closed.
-    conn.Close()
+    Try
+      ad.Fill(ds, "Aircraft")
+    Finally
+      ' The DataSet keeps its own copy of the rows, so all the field reads below happen after the
+      ' connection has been closed.
+      conn.Close()
+    End Try
 
     Dim nRowCount As Integer
 
