@@ -26,9 +26,12 @@ Partial Public Class Aircraft
 
 		' The whole result is buffered in memory, so the connection can be closed at once and the
 		' loop below runs without it.
-		dbda.Fill(dbds, "Aircraft")
-		dbConn.Close()
-		dbConn.Dispose()
+		Try
+			dbda.Fill(dbds, "Aircraft")
+		Finally
+			dbConn.Close()
+			dbConn.Dispose()
+		End Try
 		dbConn = Nothing
 
 		num = dbds.Tables("Aircraft").Rows.Count
