@@ -14,10 +14,10 @@ Module Defs
     Public Const K_SECTION_PROP4 = 512    ' Propeller 4
     Public Const K_SECTION_APU = 1024   ' APU
     ''' <summary>
-    ''' 1774 includes every section flag except K_SECTION_ENG3 (16) and K_SECTION_PROP3 (256); all
+    ''' 2046 includes every section flag, K_SECTION_AIRFRAME (2) through K_SECTION_APU (1024); all
     ''' ten flags together add up to 2046.
     ''' </summary>
-    Public Const K_SECTION_ALL = 1774   ' All
+    Public Const K_SECTION_ALL = 2046   ' All
 
     Public Const K_SECTIONS_TOGETHER = 2
     Public Const K_SECTIONS_SEPARATE = 4
