@@ -2701,6 +2701,8 @@ Public Class ACComponent
             End With
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical)
+            bRetCode = False
+            Return bRetCode
         Finally
             cn.Close()
         End Try
@@ -3185,7 +3187,7 @@ Public Class ACComponent
                     ' This branch gives only Overdue or NotDue; there is no Due band for
                     ' RIN-tracked components.
                     Case _TrackBy.RIN
-                        If (dTotalTime - dInstalledAtRIN) > dLifeOfPart Then
+                        If (dTotalTime - dInstalledAt) > dLifeOfPart Then
                             bRetCode = _StatusDefaults.Overdue
                         End If
                     Case _TrackBy.CalDate
