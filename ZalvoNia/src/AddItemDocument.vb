@@ -214,7 +214,9 @@ Public Class AddItemDocument
 
         ' The file copy and the slot update both happen inside AddDocument, which needs DocDesc to
         ' be set first.
-        AddDocument(nSlot)
+        If AddDocument(nSlot) = False Then
+            Exit Sub
+        End If
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -327,11 +329,11 @@ Public Class AddItemDocument
     Private Function RandomFileName() As String
         Dim intRandom As Integer
         RandomFileName = Nothing
+        Randomize()
         For Counter As Integer = 1 To 8
-            Randomize()
-            ' Rnd() is below 1, so the product lies in [0, 36) before CInt rounds it. Values under
+            ' Rnd() is below 1, so the product lies in [0, 36) before Int truncates it. Values under
             ' 10 become digits and the rest become letters counted from "a", e.g. 12 gives "c".
-            intRandom = CInt((Rnd() * 36))
+            intRandom = CInt(Int(Rnd() * 36))
             If intRandom < 10 Then
                 RandomFileName = RandomFileName & CStr(intRandom)
             Else
@@ -436,7 +438,7 @@ GetOutOfHere:
         End If
 
         ' Figure out the file extension from the originally selected file
-        strFileExt = Strings.Right(OriginalDocumentName, OriginalDocumentName.Length - OriginalDocumentName.LastIndexOf("."))
+        strFileExt = IO.Path.GetExtension(OriginalDocumentName)
 
         sSavedFileName = strDirectory & "\" & RandomFileName()
         ' In the event that there are any extra "\" in the path, remove them
@@ -448,7 +450,7 @@ GetOutOfHere:
 
         ' Make sure that the file that we want to store is not a directory
         Dim myFileInfo As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(OriginalDocumentName)
-        If (myFileInfo.Attributes = System.IO.FileAttributes.Directory) Then
+        If ((myFileInfo.Attributes And System.IO.FileAttributes.Directory) = System.IO.FileAttributes.Directory) Then
             System.Windows.Forms.MessageBox.Show("Unable to store directory: " & OriginalDocumentName, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return (False)
         End If
