@@ -61,20 +61,23 @@ Public Class AddModel
         m_sSQLCmd = "select * from ModelItems where " & sCol & " = ?"
 
         netCon = New OleDbConnection(ZalvoNia.m_SettingsConnString)
-        netCon.Open()
+        Try
+            netCon.Open()
 
-        sCmd = m_sSQLCmd
+            sCmd = m_sSQLCmd
 
-        da = New OleDbDataAdapter(m_sSQLCmd, netCon)
-        ' OleDb parameters bind by position, not by name, so "?" here just fills the single
-        ' placeholder.
-        da.SelectCommand.Parameters.AddWithValue("?", sModelName)
-        ds = New DataSet
-        da.Fill(ds, "MfgItems")
+            da = New OleDbDataAdapter(m_sSQLCmd, netCon)
+            ' OleDb parameters bind by position, not by name, so "?" here just fills the single
+            ' placeholder.
+            da.SelectCommand.Parameters.AddWithValue("?", sModelName)
+            ds = New DataSet
+            da.Fill(ds, "MfgItems")
 
-        netCon.Close()
-        netCon.Dispose()
-        netCon = Nothing
+        Finally
+            netCon.Close()
+            netCon.Dispose()
+            netCon = Nothing
+        End Try
 
         ' Any matching row counts as a duplicate.
         nCount = ds.Tables("MfgItems").Rows.Count
