@@ -61,7 +61,7 @@ Partial Public Class Aircraft
         aircraftToValidate.Tab7Image = aircraftToValidate.Tab7Image.Replace("'", "´")
         aircraftToValidate.Tab8Image = aircraftToValidate.Tab8Image.Replace("'", "´")
         aircraftToValidate.Tab9Image = aircraftToValidate.Tab9Image.Replace("'", "´")
-        aircraftToValidate.Tab10Text = aircraftToValidate.Tab10Text.Replace("'", "´")
+        aircraftToValidate.Tab10Image = aircraftToValidate.Tab10Image.Replace("'", "´")
         aircraftToValidate.AirframeNotes = aircraftToValidate.AirframeNotes.Replace("'", "´")
         aircraftToValidate.Eng1Notes = aircraftToValidate.Eng1Notes.Replace("'", "´")
         aircraftToValidate.Eng2Notes = aircraftToValidate.Eng2Notes.Replace("'", "´")
@@ -134,13 +134,16 @@ Partial Public Class Aircraft
 
         Dim dbConn As New OleDbConnection(m_PrimaryConnStr)
 
-        dbConn.Open()
-        Dim da As New OleDbDataAdapter(m_sSQLCmd, dbConn)
         Dim ds As New DataSet
-        ' The DataSet holds its own copy of the rows, which is why the connection can be closed
-        ' before any of the rows are read.
-        da.Fill(ds, "Aircraft")
-        dbConn.Close()
+        Try
+            dbConn.Open()
+            Dim da As New OleDbDataAdapter(m_sSQLCmd, dbConn)
+            ' The DataSet holds its own copy of the rows, which is why the connection can be closed
+            ' before any of the rows are read.
+            da.Fill(ds, "Aircraft")
+        Finally
+            dbConn.Close()
+        End Try
 
         'should only 1 record but if more than 1, then get first record
         Dim checkCount As Integer = ds.Tables("Aircraft").Rows.Count
