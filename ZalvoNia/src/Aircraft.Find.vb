@@ -18,10 +18,13 @@ Partial Public Class Aircraft
 
         Dim DBAdapter As New OleDbDataAdapter(m_sSQLCmd, DBConn)
         Dim ds As New DataSet
-        DBAdapter.Fill(ds, "Aircraft")
-        ' The connection is closed right after Fill, and everything below reads from the
-        ' disconnected DataSet.
-        DBConn.Close()
+        Try
+            DBAdapter.Fill(ds, "Aircraft")
+        Finally
+            ' The connection is closed right after Fill, and everything below reads from the
+            ' disconnected DataSet.
+            DBConn.Close()
+        End Try
 
         Dim nRows As Integer = ds.Tables("Aircraft").Rows.Count
         If nRows = 0 Then
