@@ -32,8 +32,12 @@ Partial Public Class Aircraft
         Dim DS As New DataSet()
         ' The table name "Aircraft" given here is the key used to read the rows back from DS. A
         ' different name here would leave DS.Tables("Aircraft") without a table.
-        oleDbDataAdapter.Fill(DS, "Aircraft")
-        oleDbPrimaryConn.Close()
+        Try
+            oleDbDataAdapter.Fill(DS, "Aircraft")
+        Finally
+            oleDbPrimaryConn.Close()
+            oleDbPrimaryConn.Dispose()
+        End Try
         '#----------------------
         '#   Look for a record
         '#   returned from the 
