@@ -28,8 +28,11 @@ Partial Public Class Aircraft
         da.SelectCommand.Parameters.AddWithValue("?", If(sTailNum, String.Empty))
         Dim aircraftDataSet As New DataSet 'creates a new dataset
 
-        da.Fill(aircraftDataSet, "Aircraft")
-        Conn.Close()
+        Try
+            da.Fill(aircraftDataSet, "Aircraft")
+        Finally
+            Conn.Close()
+        End Try
 
         iCount = aircraftDataSet.Tables("Aircraft").Rows.Count
         ' With no match, aircraftItem keeps whatever values it had before the call.
