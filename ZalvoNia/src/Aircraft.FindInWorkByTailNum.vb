@@ -28,8 +28,11 @@ Partial Public Class Aircraft
 		Dim cmd As OleDbDataAdapter = New OleDbDataAdapter(m_sSQLCmd, DBConn)
 		cmd.SelectCommand.Parameters.AddWithValue("@TailNum", sTailNum)
 		Dim DS As DataSet = New DataSet
-		cmd.Fill(DS, "Aircraft")
-		DBConn.Close()
+		Try
+			cmd.Fill(DS, "Aircraft")
+		Finally
+			DBConn.Close()
+		End Try
 
 		' The table name "Aircraft" given to Fill is the key used to read the rows back here and
 		' below. The two must stay the same.
