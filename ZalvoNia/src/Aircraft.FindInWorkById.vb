@@ -30,10 +30,13 @@ Partial Public Class Aircraft
 
         ' The table name "Aircraft" given here is the key used to read the rows back below, so the
         ' names must match.
-        AircraftDBAdapter.Fill(AircraftDataSet, "Aircraft")
-        ' The connection is closed right after Fill. Everything below reads the in-memory DataSet,
-        ' not the database.
-        sourceConn.Close()
+        Try
+            AircraftDBAdapter.Fill(AircraftDataSet, "Aircraft")
+        Finally
+            ' The connection is closed right after Fill. Everything below reads the in-memory DataSet,
+            ' not the database.
+            sourceConn.Close()
+        End Try
 
         Dim AircraftCount As Integer
         AircraftCount = AircraftDataSet.Tables("Aircraft").Rows.Count
