@@ -34,8 +34,11 @@ Partial Public Class Aircraft
         Dim dbAdapter As New OleDbDataAdapter(m_sSQLCmd, dbConn)
         Dim dbDataSet As New DataSet()
 
-        dbAdapter.Fill(dbDataSet, "Aircraft")
-        dbConn.Close()
+        Try
+            dbAdapter.Fill(dbDataSet, "Aircraft")
+        Finally
+            dbConn.Close()
+        End Try
         Dim nResultCount As Integer
 
         nResultCount = dbDataSet.Tables("Aircraft").Rows.Count
@@ -100,9 +103,12 @@ Partial Public Class Aircraft
         Dim dbDataSet As New DataSet()
 
         ' In this case, only one table
-        dbAdapter.Fill(dbDataSet, "Aircraft")
-        dbConn.Close()
-        dbConn.Dispose()
+        Try
+            dbAdapter.Fill(dbDataSet, "Aircraft")
+        Finally
+            dbConn.Close()
+            dbConn.Dispose()
+        End Try
         dbConn = Nothing
 
         Dim nResultCount As Integer
