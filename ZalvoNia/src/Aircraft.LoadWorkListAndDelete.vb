@@ -21,11 +21,14 @@ Partial Public Class Aircraft
         Dim adoCmd As String = m_sSQLCmd
         Dim adoAdapter As OleDbDataAdapter = New OleDbDataAdapter(m_sSQLCmd, adoCnn)
         Dim adoDataset As New DataSet
-        adoAdapter.Fill(adoDataset, "Aircraft")
-        ' All rows are already in the disconnected DataSet, so the connection is closed before any
-        ' row is read.
-        adoCnn.Close()
-        adoCnn.Dispose()
+        Try
+            adoAdapter.Fill(adoDataset, "Aircraft")
+        Finally
+            ' All rows are already in the disconnected DataSet, so the connection is closed before any
+            ' row is read.
+            adoCnn.Close()
+            adoCnn.Dispose()
+        End Try
         adoCnn = Nothing
 
         Dim nNumAircraft As Integer = adoDataset.Tables("Aircraft").Rows.Count
@@ -202,8 +205,8 @@ Partial Public Class Aircraft
 
     ''' <summary>
     ''' Soft delete: the row is flagged Deleted=True and stays in the table, so LoadWorkAircrafts
-    ''' filters it out afterwards. Returns False only when the update throws, after showing the
-    ''' error in a message box.
+    ''' filters it out afterwards. Returns False when the update throws, after showing the
+    ''' error in a message box, or when no row was updated because the record is locked.
     ''' </summary>
     Public Function DeleteAircraft(nAircraftID As Integer) As Boolean
         DeleteAircraft = True
@@ -225,7 +228,9 @@ Partial Public Class Aircraft
                 ' plays no part in matching. A second placeholder would need its parameter added
                 ' in the same order.
                 .Parameters.AddWithValue("@ID", nAircraftID)
-                .ExecuteNonQuery()
+                If .ExecuteNonQuery() = 0 Then
+                    DeleteAircraft = False
+                End If
             End With
         Catch ex As Exception
             DeleteAircraft = False
@@ -236,8 +241,8 @@ Partial Public Class Aircraft
             adoCnn.Close()
         End Try
 
-        ' Components are updated only after the aircraft update returned without an exception.
-        ' This happens even when the lock condition matched no row.
+        ' Components are updated only after the aircraft update returned without an exception
+        ' and changed a row.
         If DeleteAircraft = True Then
             ' Update Aircraft Components for this Aircraft as well
             Dim acComponent As New ACComponent
