@@ -777,10 +777,12 @@ Public Class AppOptions
         dset = New DataSet
 
         'Fill the DataSet with the results of the query
-        adpt.Fill(dset, "AppInfo")
-
-        con.Close()
-        con.Dispose()
+        Try
+            adpt.Fill(dset, "AppInfo")
+        Finally
+            con.Close()
+            con.Dispose()
+        End Try
         con = Nothing
         nRecCount = dset.Tables("AppInfo").Rows.Count
 
@@ -920,6 +922,12 @@ Public Class AppOptions
         SaveTabItems()
     End Sub
 
+    Private Sub ReplacePreviewImage(ByVal box As PictureBox, ByVal img As Image)
+        Dim old As Image = box.Image
+        box.Image = img
+        If (old IsNot Nothing) Then old.Dispose()
+    End Sub
+
     Private Sub comboAirframeImagePath_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles comboAirframeImagePath.SelectedIndexChanged
         ' The combo text is stored first. Any text other than "(none)" or "(default)" is taken as
         ' Browse... and opens the file dialog.
@@ -927,21 +935,21 @@ Public Class AppOptions
         ' String.Compare is case-sensitive here, so only the exact item text matches.
         If (String.Compare(Me.AirframeImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.AirframeImagePath = K_IMG_PATH_NONE
-            Me.imgAirframe.Image = Nothing
+            ReplacePreviewImage(Me.imgAirframe, Nothing)
         ElseIf (String.Compare(Me.AirframeImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.AirframeImagePath = K_IMG_PATH_DEFAULT
-            Me.imgAirframe.Image = New Bitmap(Me.GetType, "cessna.bmp")
+            ReplacePreviewImage(Me.imgAirframe, New Bitmap(Me.GetType, "cessna.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.AirframeImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgAirframe.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgAirframe, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.AirframeImagePath, MsgBoxStyle.Critical, Nothing)
                     ' A file that cannot be read as an image is stored as "(none)", not as the
                     ' chosen path.
                     Me.AirframeImagePath = K_IMG_PATH_NONE
-                    Me.imgAirframe.Image = Nothing
+                    ReplacePreviewImage(Me.imgAirframe, Nothing)
                 End Try
             Else
                 ' Cancelling the dialog returns before SaveTabItems, so nothing is written for
@@ -956,19 +964,19 @@ Public Class AppOptions
         Me.Eng1ImagePath = comboEng1ImagePath.Text
         If (String.Compare(Me.Eng1ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Eng1ImagePath = K_IMG_PATH_NONE
-            Me.imgEng1.Image = Nothing
+            ReplacePreviewImage(Me.imgEng1, Nothing)
         ElseIf (String.Compare(Me.Eng1ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Eng1ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgEng1.Image = New Bitmap(Me.GetType, "eng1.bmp")
+            ReplacePreviewImage(Me.imgEng1, New Bitmap(Me.GetType, "eng1.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Eng1ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgEng1.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgEng1, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Eng1ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Eng1ImagePath = K_IMG_PATH_NONE
-                    Me.imgEng1.Image = Nothing
+                    ReplacePreviewImage(Me.imgEng1, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -980,19 +988,19 @@ Public Class AppOptions
         Me.Eng2ImagePath = comboEng2ImagePath.Text
         If (String.Compare(Me.Eng2ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Eng2ImagePath = K_IMG_PATH_NONE
-            Me.imgEng2.Image = Nothing
+            ReplacePreviewImage(Me.imgEng2, Nothing)
         ElseIf (String.Compare(Me.Eng2ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Eng2ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgEng2.Image = New Bitmap(Me.GetType, "eng2.bmp")
+            ReplacePreviewImage(Me.imgEng2, New Bitmap(Me.GetType, "eng2.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Eng2ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgEng2.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgEng2, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Eng2ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Eng2ImagePath = K_IMG_PATH_NONE
-                    Me.imgEng2.Image = Nothing
+                    ReplacePreviewImage(Me.imgEng2, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1005,19 +1013,19 @@ Public Class AppOptions
         Me.Eng3ImagePath = comboEng3ImagePath.Text
         If (String.Compare(Me.Eng3ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Eng3ImagePath = K_IMG_PATH_NONE
-            Me.imgEng3.Image = Nothing
+            ReplacePreviewImage(Me.imgEng3, Nothing)
         ElseIf (String.Compare(Me.Eng3ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Eng3ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgEng3.Image = New Bitmap(Me.GetType, "eng3.bmp")
+            ReplacePreviewImage(Me.imgEng3, New Bitmap(Me.GetType, "eng3.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Eng3ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgEng3.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgEng3, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Eng3ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Eng3ImagePath = K_IMG_PATH_NONE
-                    Me.imgEng3.Image = Nothing
+                    ReplacePreviewImage(Me.imgEng3, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1030,19 +1038,19 @@ Public Class AppOptions
         Me.Eng4ImagePath = comboEng4ImagePath.Text
         If (String.Compare(Me.Eng4ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Eng4ImagePath = K_IMG_PATH_NONE
-            Me.imgEng4.Image = Nothing
+            ReplacePreviewImage(Me.imgEng4, Nothing)
         ElseIf (String.Compare(Me.Eng4ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Eng4ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgEng4.Image = New Bitmap(Me.GetType, "eng4.bmp")
+            ReplacePreviewImage(Me.imgEng4, New Bitmap(Me.GetType, "eng4.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Eng4ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgEng4.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgEng4, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Eng4ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Eng4ImagePath = K_IMG_PATH_NONE
-                    Me.imgEng4.Image = Nothing
+                    ReplacePreviewImage(Me.imgEng4, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1055,19 +1063,19 @@ Public Class AppOptions
         Me.Prop1ImagePath = comboProp1ImagePath.Text
         If (String.Compare(Me.Prop1ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Prop1ImagePath = K_IMG_PATH_NONE
-            Me.imgProp1.Image = Nothing
+            ReplacePreviewImage(Me.imgProp1, Nothing)
         ElseIf (String.Compare(Me.Prop1ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Prop1ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgProp1.Image = New Bitmap(Me.GetType, "prop1.bmp")
+            ReplacePreviewImage(Me.imgProp1, New Bitmap(Me.GetType, "prop1.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Prop1ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgProp1.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgProp1, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Prop1ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Prop1ImagePath = K_IMG_PATH_NONE
-                    Me.imgProp1.Image = Nothing
+                    ReplacePreviewImage(Me.imgProp1, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1080,19 +1088,19 @@ Public Class AppOptions
         Me.Prop2ImagePath = comboProp2ImagePath.Text
         If (String.Compare(Me.Prop2ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Prop2ImagePath = K_IMG_PATH_NONE
-            Me.imgProp2.Image = Nothing
+            ReplacePreviewImage(Me.imgProp2, Nothing)
         ElseIf (String.Compare(Me.Prop2ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Prop2ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgProp2.Image = New Bitmap(Me.GetType, "prop2.bmp")
+            ReplacePreviewImage(Me.imgProp2, New Bitmap(Me.GetType, "prop2.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Prop2ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgProp2.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgProp2, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Prop2ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Prop2ImagePath = K_IMG_PATH_NONE
-                    Me.imgProp2.Image = Nothing
+                    ReplacePreviewImage(Me.imgProp2, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1105,19 +1113,19 @@ Public Class AppOptions
         Me.Prop3ImagePath = comboProp3ImagePath.Text
         If (String.Compare(Me.Prop3ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Prop3ImagePath = K_IMG_PATH_NONE
-            Me.imgProp3.Image = Nothing
+            ReplacePreviewImage(Me.imgProp3, Nothing)
         ElseIf (String.Compare(Me.Prop3ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Prop3ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgProp3.Image = New Bitmap(Me.GetType, "prop3.bmp")
+            ReplacePreviewImage(Me.imgProp3, New Bitmap(Me.GetType, "prop3.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Prop3ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgProp3.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgProp3, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Prop3ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Prop3ImagePath = K_IMG_PATH_NONE
-                    Me.imgProp3.Image = Nothing
+                    ReplacePreviewImage(Me.imgProp3, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1130,19 +1138,19 @@ Public Class AppOptions
         Me.Prop4ImagePath = comboProp4ImagePath.Text
         If (String.Compare(Me.Prop4ImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.Prop4ImagePath = K_IMG_PATH_NONE
-            Me.imgProp4.Image = Nothing
+            ReplacePreviewImage(Me.imgProp4, Nothing)
         ElseIf (String.Compare(Me.Prop4ImagePath, K_IMG_PATH_DEFAULT) = 0) Then
             Me.Prop4ImagePath = K_IMG_PATH_DEFAULT
-            Me.imgProp4.Image = New Bitmap(Me.GetType, "prop4.bmp")
+            ReplacePreviewImage(Me.imgProp4, New Bitmap(Me.GetType, "prop4.bmp"))
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.Prop4ImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgProp4.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgProp4, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.Prop4ImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.Prop4ImagePath = K_IMG_PATH_NONE
-                    Me.imgProp4.Image = Nothing
+                    ReplacePreviewImage(Me.imgProp4, Nothing)
                 End Try
             Else
                 Exit Sub
@@ -1158,16 +1166,16 @@ Public Class AppOptions
         Me.APUImagePath = comboAPUImagePath.Text
         If (String.Compare(Me.APUImagePath, K_IMG_PATH_NONE) = 0) Then
             Me.APUImagePath = K_IMG_PATH_NONE
-            Me.imgAPU.Image = Nothing
+            ReplacePreviewImage(Me.imgAPU, Nothing)
         Else
             If (Me.BrowseImageFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Me.APUImagePath = Me.BrowseImageFileDlg.FileName
                 Try
-                    Me.imgAPU.Image = New Bitmap(Me.BrowseImageFileDlg.FileName)
+                    ReplacePreviewImage(Me.imgAPU, New Bitmap(Me.BrowseImageFileDlg.FileName))
                 Catch ex As Exception
                     MsgBox("Could not open file " + Me.APUImagePath, MsgBoxStyle.Critical, Nothing)
                     Me.APUImagePath = K_IMG_PATH_NONE
-                    Me.imgAPU.Image = Nothing
+                    ReplacePreviewImage(Me.imgAPU, Nothing)
                 End Try
             Else
                 Exit Sub
