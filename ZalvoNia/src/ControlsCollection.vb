@@ -1,6 +1,7 @@
 Public Class ControlsCollection
 
     Private Shared m_controls As Collection
+    Private m_ownControls As Collection
     Private Class ControlWalker
 
         Private mContainer As Object
@@ -23,11 +24,12 @@ Public Class ControlsCollection
         ' Each new instance replaces the shared collection that every walker adds to.
         m_controls = New collection
         Dim cw As New ControlWalker(myForm)
+        m_ownControls = m_controls
     End Sub
 
     Public ReadOnly Property Controls() As Collection
         Get
-            Return m_controls
+            Return m_ownControls
         End Get
     End Property
 End Class
