@@ -74,8 +74,12 @@ Partial Public Class CreateItem
             sDocPath = System.IO.Path.GetDirectoryName(ZalvoNia.m_PrimaryDBPath) & "\Documents\" & System.IO.Path.GetFileName(sDocPath)
         End If
 
-        'Trim double backslashes, if they exist...
-        sDocPath = sDocPath.Replace("\\", "\")
+        'Trim double backslashes, if they exist, keeping a leading UNC prefix...
+        If sDocPath.StartsWith("\\") Then
+            sDocPath = "\" & sDocPath.Substring(1).Replace("\\", "\")
+        Else
+            sDocPath = sDocPath.Replace("\\", "\")
+        End If
 
         Dim docViewer As New Process
 
