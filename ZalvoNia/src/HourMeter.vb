@@ -81,10 +81,11 @@ Public Class HourMeter
 
         Try
             ' CDbl follows the current culture and throws on empty or unparsable text, so the
-            ' Catch saves 0 in that case.
+            ' Catch reports it and keeps the dialog open in that case.
             NewHourMeter = Util.NullSafeDouble(CDbl(edNewHourMeter.Text), 0)
         Catch
-            NewHourMeter = 0
+            MsgBox("Invalid hour meter value.", vbExclamation, "Warning")
+            Exit Sub
         End Try
 
         Dim objData As Aircraft = New Aircraft

@@ -438,6 +438,18 @@ Public Class DetailJobTests
                 Assert.Equal(123.45, Work("select Eng2HourMeter from Aircraft").Rows(0)(0))
                 Assert.Equal(123.45, Global.ZalvoNia.Util.NullSafeDouble(form.edEng2HourMeter.Text, 0))
                 Assert.Contains("- modified", form.Text)
+                ' A cleared field is refused and the meter kept.
+                watcher.OnDialog = Sub(f As Form)
+                                       Dim d = CType(f, Global.ZalvoNia.HourMeter)
+                                       d.edNewHourMeter.Text = ""
+                                       watcher.Later(f, Sub()
+                                                            d.btnApply.PerformClick()
+                                                            d.btnCancel.PerformClick()
+                                                        End Sub)
+                                   End Sub
+                form.EditHourToolStripMenuItem.PerformClick()
+                Assert.Equal("Invalid hour meter value.", watcher.Messages.Last())
+                Assert.Equal(123.45, Work("select Eng2HourMeter from Aircraft").Rows(0)(0))
                 form.SaveAircraftDetailToolStripBtn.PerformClick()
                 Assert.Equal(123.45, Primary("select Eng2HourMeter from Aircraft").Rows(0)(0))
             Finally
