@@ -104,48 +104,57 @@ Public Class ImportAircraft
 
         ' Opening the reader throws if the file cannot be opened. This happens before the cursor
         ' or status text is changed.
-        Dim rdrZalvoNiaXML As XmlReader = XmlReader.Create(Me.ImportFileSpec)
+        Using rdrZalvoNiaXML As XmlReader = XmlReader.Create(Me.ImportFileSpec)
 
-        Me.Cursor = Cursors.WaitCursor
+            Me.Cursor = Cursors.WaitCursor
 
-        ZalvoNia.AppToolStripStatus.Text = "Importing aircraft records..."
+            ZalvoNia.AppToolStripStatus.Text = "Importing aircraft records..."
 
-        bContinue = True
+            bContinue = True
 
-        ' Walks the whole document node by node. The parse methods move the same reader forward,
-        ' so this loop resumes from wherever they stopped.
-        While (rdrZalvoNiaXML.Read)
-            'See if importing new-style file that includes aircraft and components
-            If (rdrZalvoNiaXML.NodeType = XmlNodeType.Element) AndAlso _
-               ((rdrZalvoNiaXML.Name = "Aircraft") Or _
-               (rdrZalvoNiaXML.Name = "Aircraft-CLR")) Then
+            ' Walks the whole document node by node. The parse methods move the same reader forward,
+            ' so this loop resumes from wherever they stopped.
+            While (rdrZalvoNiaXML.Read)
+                'See if importing new-style file that includes aircraft and components
+                If (rdrZalvoNiaXML.NodeType = XmlNodeType.Element) AndAlso _
+                   ((rdrZalvoNiaXML.Name = "Aircraft") Or _
+                   (rdrZalvoNiaXML.Name = "Aircraft-CLR")) Then
 
-                ' The root element name sets how component descriptions are read. "Aircraft" means
-                ' they are encrypted, and "Aircraft-CLR" means they are plain text. The flag holds
-                ' for every component parsed afterwards.
-                If rdrZalvoNiaXML.Name = "Aircraft" Then
-                    Me.m_bDecryptRequired = True
-                ElseIf rdrZalvoNiaXML.Name = "Aircraft-CLR" Then
-                    Me.m_bDecryptRequired = False
+                    ' The root element name sets how component descriptions are read. "Aircraft" means
+                    ' they are encrypted, and "Aircraft-CLR" means they are plain text. The flag holds
+                    ' for every component parsed afterwards.
+                    If rdrZalvoNiaXML.Name = "Aircraft" Then
+                        Me.m_bDecryptRequired = True
+                    ElseIf rdrZalvoNiaXML.Name = "Aircraft-CLR" Then
+                        Me.m_bDecryptRequired = False
+                    End If
+
+                    'We are looking at the input file containing new-style aircraft and components.  
+                    'Process the matching aircraft.
+                    ParseAircraft(rdrZalvoNiaXML)
+                    If Me.NewAircraftID = 0 Then
+                        Me.Cursor = Cursors.Default
+                        ZalvoNia.AppToolStripStatus.Text = "Aircraft import failed"
+                        MessageBox.Show("The aircraft could not be added to the database. No components were imported.", _
+                                        "Import Failed", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
                 End If
-
-                'We are looking at the input file containing new-style aircraft and components.  
-                'Process the matching aircraft.
-                ParseAircraft(rdrZalvoNiaXML)
-            End If
-            ' The file is expected to list the aircraft first and then a Components element. After
-            ' ParseAircraft returns, the reader sits on an end tag, so this test is false until a
-            ' later Read reaches Components.
-            If (rdrZalvoNiaXML.NodeType = XmlNodeType.Element And rdrZalvoNiaXML.Name = "Components") Then
-                ParseComponents(rdrZalvoNiaXML)
-            End If
-        End While
+                ' The file is expected to list the aircraft first and then a Components element. After
+                ' ParseAircraft returns, the reader sits on an end tag, so this test is false until a
+                ' later Read reaches Components.
+                If (rdrZalvoNiaXML.NodeType = XmlNodeType.Element And rdrZalvoNiaXML.Name = "Components") Then
+                    ParseComponents(rdrZalvoNiaXML)
+                End If
+            End While
+        End Using
 
         'wrap-up here
 
         ZalvoNia.AppToolStripStatus.Text = "Aircraft records imported"
-        ' The cursor and status text are restored only here. An exception earlier in the import
-        ' leaves the wait cursor and the "Importing" text in place.
+        ' The cursor and status text are restored here, or when the aircraft add fails. An
+        ' exception earlier in the import leaves the wait cursor and the "Importing" text in place.
         Me.Cursor = Cursors.Default
         ' After a successful import, the main form's change flag is cleared and the title bar
         ' reset. The aircraft list is then reloaded so the new aircraft appears.
@@ -833,10 +842,14 @@ Public Class ImportAircraft
 
         ' The same connection object is passed to the add and to the ID lookup, and it is closed
         ' once both have run. The ID is looked up only when the add reports success.
-        If Me.NewAircraft.AddAircraft(Me.NewAircraft, TestConnection) Then
-            Me.NewAircraftID = Me.NewAircraft.GetLastAddedAircraftID(TestConnection)
-        End If
-        TestConnection.Close()
+        Try
+            If Me.NewAircraft.AddAircraft(Me.NewAircraft, TestConnection) Then
+                Me.NewAircraftID = Me.NewAircraft.GetLastAddedAircraftID(TestConnection)
+            End If
+        Finally
+            TestConnection.Close()
+            TestConnection.Dispose()
+        End Try
     End Sub
     ''' <summary>
     ''' Reads every component from the current position to the end of the file and adds each one
