@@ -910,6 +910,7 @@ Public Class ManageMfgModels
         If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             RefreshManufacturerView()
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub btnModelAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModelAdd.Click
