@@ -140,7 +140,7 @@ Public Class ManageUsers
             ErrMsg.SetError(edUserPassword, "User password required")
         Else
             ErrMsg.SetError(edUserPassword, "")
-            UserPassword = UserPassword.Replace("'", "´")
+            UserPassword = UserPassword.Replace("'", "''")
         End If
         If radioAdministrator.Checked Then
             AccessLevel = K_ACCESS_LEVEL.admin
@@ -186,6 +186,7 @@ Public Class ManageUsers
     Private Sub lbUsers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbUsers.SelectedIndexChanged
         ErrMsg.SetError(edUserName, "")
         ErrMsg.SetError(edUserPassword, "")
+        If lbUsers.SelectedItem Is Nothing Then Return
         Dim theUser As ManageUsers = New ManageUsers
         theUser = lbUsers.SelectedItem
 

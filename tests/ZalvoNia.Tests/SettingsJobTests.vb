@@ -126,24 +126,25 @@ Public Class SettingsJobTests
                                            a.btnOK.PerformClick()
                                        ElseIf TypeOf f Is Global.ZalvoNia.ManageUsers Then
                                            Dim m = CType(f, Global.ZalvoNia.ManageUsers)
-                                           Later(f, Sub()
-                                                        m.btnAdd.PerformClick()
-                                                        shown.AddRange(m.lbUsers.Items.Cast(Of Object).Select(Function(u) m.lbUsers.GetItemText(u)))
-                                                        adminFixed = m.edUserName.ReadOnly AndAlso Not m.btnDelete.Enabled
-                                                        m.lbUsers.SelectedIndex = 1
-                                                        m.edUserPassword.Text = "other"
-                                                        m.radioViewOnly.Checked = True
-                                                        m.btnSave.PerformClick()
-                                                        Assert.Equal("3 other", Query(db, "SELECT UserAccessLevel || ' ' || UserPassword FROM UserAccess WHERE UserName='pilot1'").Rows(0)(0))
-                                                        watcher.Answers.Enqueue(DialogResult.Yes)
-                                                        m.lbUsers.SelectedIndex = 1
-                                                        m.btnDelete.PerformClick()
-                                                        shown.Add(m.lbUsers.Items.Count.ToString())
-                                                        m.btnCancel.PerformClick()
-                                                    End Sub)
+                                           watcher.Later(f, Sub()
+                                                                m.btnAdd.PerformClick()
+                                                                shown.AddRange(m.lbUsers.Items.Cast(Of Object).Select(Function(u) m.lbUsers.GetItemText(u)))
+                                                                adminFixed = m.edUserName.ReadOnly AndAlso Not m.btnDelete.Enabled
+                                                                m.lbUsers.SelectedIndex = 1
+                                                                m.edUserPassword.Text = "o'ther"
+                                                                m.radioViewOnly.Checked = True
+                                                                m.btnSave.PerformClick()
+                                                                Assert.Equal("3 o'ther", Query(db, "SELECT UserAccessLevel || ' ' || UserPassword FROM UserAccess WHERE UserName='pilot1'").Rows(0)(0))
+                                                                watcher.Answers.Enqueue(DialogResult.Yes)
+                                                                m.lbUsers.SelectedIndex = 1
+                                                                m.btnDelete.PerformClick()
+                                                                shown.Add(m.lbUsers.Items.Count.ToString())
+                                                                m.btnCancel.PerformClick()
+                                                            End Sub)
                                        End If
                                    End Sub
                 form.ManageUsersToolStripMenuItem.PerformClick()
+                watcher.AssertNoFailures()
                 Assert.Equal({"Admin", "pilot1", "1"}, shown)
                 Assert.True(adminFixed)
                 Assert.Contains("Information updated for pilot1", watcher.Messages)
