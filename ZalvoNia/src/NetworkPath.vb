@@ -24,7 +24,7 @@ Public Class NetworkPath
         ' This saves DatabasePath even when it is unchanged, so OK always rewrites the setting.
         My.Settings.DatabasePath = DatabasePath
         My.Settings.Save()
-        My.Forms.ZalvoNia.NetworkConnectionToolStripMenuItem.Visible = True
+        My.Forms.ZalvoNia.NetworkConnectionToolStripMenuItem.Visible = Not (String.Compare(".", DatabasePath) = 0 Or String.Compare("", DatabasePath) = 0)
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
@@ -51,7 +51,6 @@ Public Class NetworkPath
         ' discards it.
         DatabasePath = "."
         edNetworkPath.Text = K_THIS_COMPUTER_STR       ' Indicates local database - not on network
-        My.Forms.ZalvoNia.NetworkConnectionToolStripMenuItem.Visible = False
 
     End Sub
 
