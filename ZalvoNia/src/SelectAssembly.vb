@@ -55,6 +55,7 @@ Public Class SelectAssembly
         ShelfAssemblies.SelectedComponent = SelectedComponent
         ShelfAssemblies.TabNumber = SelectedComponent.TabNumber
         ShelfAssemblies.ShowDialog(Me)
+        ShelfAssemblies.Dispose()
         ' The list is rebuilt after review, so the selection resets to the first row.
         RefreshAssemblyList()
     End Sub
