@@ -533,8 +533,8 @@ Public Class Support
         OleDbConnection1.Open()
 
         ' All of this aircraft's components are removed from the primary, including those marked
-        ' Deleted, before the non-deleted ones are reinserted from the work copy. Errors from this
-        ' delete are ignored.
+        ' Deleted, before the non-deleted ones are reinserted from the work copy. An error from this
+        ' delete ends the update and returns False.
         sSQLStr = "Delete from Components where AircraftID = " & nAircraftID
         Try
             With OleDbCommand1
@@ -544,7 +544,8 @@ Public Class Support
                 .ExecuteNonQuery()
             End With
         Catch ex As Exception
-            ex = ex
+            MessageBox.Show("UpdatePrimaryDB error deleting [Components] - " & ex.Message, "ZalvoNia Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         Finally
             OleDbConnection1.Close()
         End Try
@@ -577,12 +578,8 @@ Public Class Support
                 .ExecuteNonQuery()
             End With
         Catch ex As OleDb.OleDbException
-            ' When the error code equals K_NO_DATA_ERR, the result is still success, so an
-            ' aircraft with no components returns True.
-            If (ex.ErrorCode <> K_NO_DATA_ERR) Then
-                bRC = False
-                MessageBox.Show("UpdatePrimaryDB error for [Components] - " & ex.Message, "ZalvoNia Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            bRC = False
+            MessageBox.Show("UpdatePrimaryDB error for [Components] - " & ex.Message, "ZalvoNia Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             OleDbConnection2.Close()
             OleDbConnection1.Close()
