@@ -16,6 +16,7 @@ Public Class UpdateCustomReport
     Dlg.CustomReportNumber = lbCustomReport.SelectedIndex + 1
     Dlg.ReportDescription = lbCustomReport.Text
     Dlg.ShowDialog(Me)
+    Dlg.Dispose()
     ' Reloads the list to show any saved change. This also moves the selection back to the first
     ' item.
     RefreshDescriptionList()
