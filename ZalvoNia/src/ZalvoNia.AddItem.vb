@@ -113,6 +113,11 @@ Partial Public Class ZalvoNia
         ' brought to the front so it draws over the controls below it.
         Me.edNotes.Height = Me.edTailNum.Height * 4
 
+        If Me.edNotes.Controls.Count > 0 Then
+            Me.edNotes.Controls(0).Location = New Point(Me.edNotes.Width - 36, Me.edNotes.Size.Height - 20)
+            Exit Sub
+        End If
+
         Dim c As New Button
         c.Image = My.Resources.close
         c.Parent = Me.edNotes
@@ -360,11 +365,14 @@ Partial Public Class ZalvoNia
 
         End If
 
-        ' The list is renumbered from the rows as currently shown, then the view is refreshed. The
-        ' renumbering needs the tab number the dialog was opened with.
+        ' The view is refreshed so it holds the new item, the list is renumbered from those rows,
+        ' then the view is refreshed again. The renumbering needs the tab number the dialog was
+        ' opened with.
         If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
 
             dlg.Visible = False
+
+            RefreshActivePageView(dlg.TabNumber, 1)
 
             'Update all item numbers from selected one until end of list.
             UpdateActivePageItemNumbers(dlg.TabNumber)

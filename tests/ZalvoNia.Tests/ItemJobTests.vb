@@ -196,6 +196,7 @@ Public Class ItemJobTests
                 Dim airframe As String() = {"Airframe AD Hours", "Airframe Service Info Cycles", "Inserted AD", "Airframe Inspection RIN", "Airframe Component Landings", "Airframe Publication DateOnly"}
                 Assert.Equal(airframe, Rows(form, "Airframe"))
                 Dim t As DataTable = Stored("select Description, TabNumber, ItemType, TrackBy, LifeOfPart, ProjectedDate, DueDate from Components where Deleted=0 order by TabNumber, ItemIndex, ID")
+                Assert.Equal({0, 1, 2, 3, 4, 5}, Stored("select ItemIndex from Components where Deleted=0 and TabNumber=1 order by ItemIndex").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)))) ' renumbered with the new item
                 Assert.Equal(airframe.Concat(adds.Skip(5).Select(Function(a) a(0) & " " & a(1) & " " & a(2))), t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Description"))))
                 Assert.Equal({0, 1, 3, 2, 4}, t.Rows.Cast(Of DataRow)().Where(Function(r) CInt(r("TabNumber")) = 1 AndAlso CStr(r("Description")) <> "Inserted AD").Select(Function(r) CInt(r("ItemType"))))
                 Assert.Equal({0, 1, 2, 4, 3}, t.Rows.Cast(Of DataRow)().Where(Function(r) CInt(r("TabNumber")) = 1 AndAlso CStr(r("Description")) <> "Inserted AD").Select(Function(r) CInt(r("TrackBy"))))
