@@ -16,7 +16,7 @@ Partial Public Class ZalvoNia
             ' before any backup or setting change.
             EnableApplicationContextItems(False)
 
-            MessageBox.Show(ConnectDatabaseDlg.FileName & vbCrLf & "is not a valid ZalvoNia database." & vbCrLf & vbCrLf & _
+            MessageBox.Show(sFileName & vbCrLf & "is not a valid ZalvoNia database." & vbCrLf & vbCrLf & _
                            "Please try a different database." & vbCrLf & vbCrLf & _
                            "(If this is a mapped drive connection, Tech Support may be able to fix with a settings change.)", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             m_bConnectedToDB = False
@@ -75,9 +75,10 @@ Partial Public Class ZalvoNia
             ' The drive comes from the first character of m_PrimaryDBPath, e.g. "C" for a path
             ' starting "C:\". When sFileName has no directory separator, the menu item keeps its
             ' previous visibility.
-            Dim oDriveInfo As DriveInfo = New DriveInfo(m_PrimaryDBPath.Substring(0, 1))
+            Dim oDriveInfo As DriveInfo = Nothing
+            If Not m_PrimaryDBPath.StartsWith("\\") Then oDriveInfo = New DriveInfo(m_PrimaryDBPath.Substring(0, 1))
 
-            If oDriveInfo.DriveType = DriveType.Network Then
+            If oDriveInfo Is Nothing OrElse oDriveInfo.DriveType = DriveType.Network Then
                 ' Show the 'My Network Connection' menu item
                 NetworkConnectionToolStripMenuItem.Visible = True
             Else
