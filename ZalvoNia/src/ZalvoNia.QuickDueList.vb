@@ -4,6 +4,8 @@ Partial Public Class ZalvoNia
     '------------- Class Private Constants -------------------
 
     '---------------- Class Private Members ---------------------
+    Private m_airframeBoldFont As Font = Nothing
+    Private m_eng1BoldFont As Font = Nothing
 
     '---------------- Class Public Members ----------------------
     '-------------------------------------------------
@@ -536,8 +538,12 @@ Partial Public Class ZalvoNia
             viewItem.SubItems.Add(aircraftItem.Notes)
 
             Dim bt As Drawing.Font = viewItem.Font
-            viewItem.SubItems(COL_FSI).Font = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
-            viewItem.SubItems(COL_PROG_MODE).Font = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
+            If m_airframeBoldFont Is Nothing OrElse m_airframeBoldFont.Name <> bt.Name OrElse m_airframeBoldFont.Size <> bt.Size Then
+                If m_airframeBoldFont IsNot Nothing Then m_airframeBoldFont.Dispose()
+                m_airframeBoldFont = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
+            End If
+            viewItem.SubItems(COL_FSI).Font = m_airframeBoldFont
+            viewItem.SubItems(COL_PROG_MODE).Font = m_airframeBoldFont
             ' The colour blocks run in order and each later one overwrites the earlier. The stored
             ' due status is applied first, then the incomplete colour, then a fresh due check for
             ' complete items. Reordering them changes which colour wins.
@@ -679,8 +685,12 @@ Partial Public Class ZalvoNia
 
             viewItem.SubItems.Add(aircraftItem.Notes)
             Dim bt As Drawing.Font = viewItem.SubItems(1).Font
-            viewItem.SubItems(COL_FSI).Font = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
-            viewItem.SubItems(COL_PROG_MODE).Font = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
+            If m_eng1BoldFont Is Nothing OrElse m_eng1BoldFont.Name <> bt.Name OrElse m_eng1BoldFont.Size <> bt.Size Then
+                If m_eng1BoldFont IsNot Nothing Then m_eng1BoldFont.Dispose()
+                m_eng1BoldFont = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
+            End If
+            viewItem.SubItems(COL_FSI).Font = m_eng1BoldFont
+            viewItem.SubItems(COL_PROG_MODE).Font = m_eng1BoldFont
             If (Not aircraftItem.IsOnConditionItem) Then
                 If (aircraftItem.DueStatus = ITEM_OVERDUE) Then
                     For i As Integer = COL_PROG_MODE + 1 To viewItem.SubItems.Count - 1
