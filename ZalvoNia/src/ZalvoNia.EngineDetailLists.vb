@@ -424,10 +424,10 @@ Partial Public Class ZalvoNia
 
         For Each oItem In m_eng4ItemsList
 
-            structItemTimes.dAFAvgHours = Util.NullSafeDouble(edAirframeAvgHoursDay.Text, 0)
-            structItemTimes.dAFTotalHours = Util.NullSafeDouble(edAirframeTotalHours.Text, 0)
-            structItemTimes.dAFAvgCycles = Util.NullSafeDouble(edAirframeAvgCyclesDay.Text, 0)
-            structItemTimes.dAFTotalCycles = Util.NullSafeDouble(edAirframeTotalCycles.Text, 0)
+            structItemTimes.dEng4AvgHours = Util.NullSafeDouble(edEng4AvgHoursDay.Text, 0)
+            structItemTimes.dEng4TotalHours = Util.NullSafeDouble(edEng4TotalHours.Text, 0)
+            structItemTimes.dEng4AvgCycles = Util.NullSafeDouble(edEng4AvgCyclesDay.Text, 0)
+            structItemTimes.dEng4TotalCycles = Util.NullSafeDouble(edEng4TotalCycles.Text, 0)
 
             dRemaining = 0.0
             dAverage = 0.0
