@@ -165,9 +165,13 @@ Partial Public Class ZalvoNia
         Dim szProp4Img As String = m_SelectedAircraft.Tab9Image
         szAPUImg = m_SelectedAircraft.Tab10Image
 
+        For Each pb As PictureBox In New PictureBox() {imgAirframe, imgEng1, imgEng2, imgEng3, imgEng4, imgProp1, imgProp2, imgProp3, imgProp4, imgAPU}
+            If pb.Image IsNot Nothing Then pb.Image.Dispose()
+            pb.Image = Nothing
+        Next
+
         If Not String.IsNullOrEmpty(szAirframeImg) Then
-            ' Only the airframe picture is cleared first, so "(none)" leaves it blank. For the
-            ' other tabs, "(none)" keeps whatever picture was already in the box.
+            ' All ten pictures are cleared first, so "(none)" leaves them blank.
             imgAirframe.Image = Nothing
             If szAirframeImg = "(default)" Then
                 ' Bitmap(Type, String) loads an embedded resource from the form's assembly, scoped
@@ -512,7 +516,7 @@ Partial Public Class ZalvoNia
 
         Me.Cursor = Cursors.Default
 
-        If n < 1 Then
+        If n < 0 Then
             Exit Sub
         End If
 
