@@ -390,10 +390,10 @@ Partial Public Class ZalvoNia
             paper.TSOH = "N/A"
         End If
         Dim dInstall As Date
-        ' InstalledAtHours is shown as the install date only when it parses as a date; otherwise
+        ' DateInstalled is shown as the install date only when it parses as a date; otherwise
         ' the field is left blank.
-        If DateTime.TryParse(component.InstalledAtHours, dInstall) Then
-            paper.DateInstalled = component.InstalledAtHours
+        If DateTime.TryParse(component.DateInstalled, dInstall) Then
+            paper.DateInstalled = component.DateInstalled
         Else
             paper.DateInstalled = ""
         End If
