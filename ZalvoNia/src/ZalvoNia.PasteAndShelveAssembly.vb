@@ -178,8 +178,8 @@ Partial Public Class ZalvoNia
         End If
 
         ' A selected row after the first shifts the insert point one row down, so a selection at
-        ' index 3 gives 4. A selection at index 0, or no selection, stays at 0, so copies of the
-        ' first row go to the top, not below it.
+        ' index 3 gives 4. A selection at index 0 stays at 0: the copies share the first row's
+        ' index and, added after it, are listed just below it.
         If nSaveIndex > 0 Then
             nSaveIndex = nSaveIndex + 1
         End If
@@ -574,7 +574,11 @@ Partial Public Class ZalvoNia
         End If
 
         ' Deletes the key with all its values and subkeys, for the current Windows user only.
-        Registry.CurrentUser.DeleteSubKeyTree("Software\ZalvoNiaWinPos")
+        Dim rkWinPos As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ZalvoNiaWinPos")
+        If rkWinPos IsNot Nothing Then
+            rkWinPos.Close()
+            Registry.CurrentUser.DeleteSubKeyTree("Software\ZalvoNiaWinPos")
+        End If
         MsgBox("Default window locations have been reset.", MsgBoxStyle.OkOnly, "Notice")
 
     End Sub
@@ -707,6 +711,10 @@ Partial Public Class ZalvoNia
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Dim nID As Integer = 0
+
+        If e.RowIndex < 0 Then
+            Exit Sub
+        End If
 
         Dim dgr As DataGridViewRow = DataGridView1.Rows(e.RowIndex)
         Dim dgc As DataGridViewSelectedRowCollection = DataGridView1.SelectedRows

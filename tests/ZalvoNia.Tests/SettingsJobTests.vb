@@ -348,6 +348,10 @@ Public Class SettingsJobTests
                 form.ResetWindowLocationsToolStripMenuItem.PerformClick()
                 Assert.Contains("Default window locations have been reset.", watcher.Messages)
                 Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ZalvoNiaWinPos"))
+                ' Again, with no positions stored.
+                watcher.Answers.Enqueue(DialogResult.Yes)
+                form.ResetWindowLocationsToolStripMenuItem.PerformClick()
+                Assert.Equal(2, watcher.Messages.Where(Function(m) m = "Default window locations have been reset.").Count())
             Finally
                 Finish(form)
             End Try
