@@ -110,7 +110,7 @@ Partial Public Class ZalvoNia
 
         If compo.IsFlightStatusItem = True Then
             blnShowTooltip = True
-            tempStrg = tempStrg & vbNewLine & "User High-Lighted"
+            tempStrg = tempStrg & vbNewLine & "Flight Status"
         End If
 
         ' With no status flag set, the tooltip is switched off so a stale text from an earlier row
@@ -196,6 +196,10 @@ Partial Public Class ZalvoNia
         Dim serverNameStrg As String = Space(CInt(allocatedSpace))
 
         Dim ZalvoNiaLocalPath As Long = WNetGetConnection(networkPath, serverNameStrg, allocatedSpace)
+        If ZalvoNiaLocalPath <> 0 Then
+            MessageBox.Show("No network connection found for drive " & networkPath & ".", "Network Connection", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim statusMessageStrg As String = "Have network connection to computer: " & serverNameStrg
 
         MessageBox.Show(statusMessageStrg, "Network Connection", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -411,7 +411,7 @@ Public Class SettingsJobTests
 
                 Dim before As Integer = watcher.Messages.Count
                 form.NetworkConnectionToolStripMenuItem.PerformClick()
-                Assert.StartsWith("Have network connection to computer: ", watcher.Messages.Skip(before).Single())
+                Assert.StartsWith("No network connection found for drive ", watcher.Messages.Skip(before).Single())
             Finally
                 Finish(form)
             End Try
