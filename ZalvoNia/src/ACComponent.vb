@@ -893,7 +893,7 @@ Public Class ACComponent
         ' LifeOfPart - TOPAtInstall subtracts nothing for them. Example: 1200 + 500 - 300 gives
         ' 1400 for a component, while the same numbers on an AD give 1700. Every loader and writer
         ' below repeats this step.
-        If componentItem.ItemType <> 2 Then
+        If componentItem.ItemType <> _ItemType.Component Then
             componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
         End If
 
@@ -967,7 +967,7 @@ Public Class ACComponent
         componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
         componentItem.EnteredOn = CDate(row("EnteredOn"))
 
-        If componentItem.ItemType <> 2 Then
+        If componentItem.ItemType <> _ItemType.Component Then
             componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
         End If
 
@@ -1079,7 +1079,7 @@ Public Class ACComponent
             componentItem.DocName4 = NullSafeString(row("DocName4"), "")
             componentItem.DocDesc5 = NullSafeString(row("DocDesc5"), "")
             componentItem.DocName5 = NullSafeString(row("DocName5"), "")
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1222,7 +1222,7 @@ Public Class ACComponent
             componentItem.AssemblyCycles = NullSafeDouble(row("AssemblyCycles"), 0)
             componentItem.AssemblyMfg = NullSafeString(row("AssemblyMfg"), "")
             componentItem.AssemblyModel = NullSafeString(row("AssemblyModel"), "")
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1312,7 +1312,7 @@ Public Class ACComponent
             componentItem.RecLocked = NullSafeBoolean(row("RecLocked"))
             componentItem.LockedBy = NullSafeString(row("LockedBy"), "")
 
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1448,7 +1448,7 @@ Public Class ACComponent
             componentItem.IsOnConditionItem = NullSafeBoolean(row("IsOnConditionItem"))
             componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
             componentItem.EnteredOn = CDate(row("EnteredOn"))
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1592,7 +1592,7 @@ Public Class ACComponent
             componentItem.IsOnConditionItem = NullSafeBoolean(row("IsOnConditionItem"))
             componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
             componentItem.EnteredOn = CDate(row("EnteredOn"))
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1728,7 +1728,7 @@ Public Class ACComponent
             componentItem.IsOnConditionItem = NullSafeBoolean(row("IsOnConditionItem"))
             componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
             componentItem.EnteredOn = CDate(row("EnteredOn"))
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1819,7 +1819,7 @@ Public Class ACComponent
             componentItem.DateInstalled = NullSafeString(row("DateInstalled"), "")
             componentItem.TaskNotes = NullSafeString(row("TaskNotes"), "")
             componentItem.Notes = NullSafeString(row("Notes"), "")
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -1944,7 +1944,7 @@ Public Class ACComponent
             componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
             componentItem.EnteredOn = CDate(row("EnteredOn"))
 
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -2101,7 +2101,7 @@ Public Class ACComponent
             componentItem.IsOnConditionItem = NullSafeBoolean(row("IsOnConditionItem"))
             componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
             componentItem.EnteredOn = CDate(row("EnteredOn"))
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -2239,7 +2239,7 @@ Public Class ACComponent
             componentItem.IsOnConditionItem = NullSafeBoolean(row("IsOnConditionItem"))
             componentItem.EnteredBy = NullSafeString(row("EnteredBy"), "")
             componentItem.EnteredOn = CDate(row("EnteredOn"))
-            If componentItem.ItemType <> 2 Then
+            If componentItem.ItemType <> _ItemType.Component Then
                 componentItem.TOPAtInstall = "0" 'This value only used for components in Flight Status
             End If
 
@@ -2387,7 +2387,7 @@ Public Class ACComponent
 
         ' This runs after validation and before the insert, so both the stored row and
         ' updComponent carry "0" for non-component types.
-        If updComponent.ItemType <> 2 Then
+        If updComponent.ItemType <> _ItemType.Component Then
             updComponent.TOPAtInstall = "0" 'This value only used for components in Flight Status
         End If
 
@@ -2709,7 +2709,7 @@ Public Class ACComponent
 
         ' This runs before the copy, so the shelf entry carries "0" for non-component types, as
         ' the table does.
-        If component.ItemType <> 2 Then
+        If component.ItemType <> _ItemType.Component Then
             component.TOPAtInstall = "0" 'This value only used for components in Flight Status
         End If
 
@@ -2913,7 +2913,7 @@ Public Class ACComponent
         ' here, so apostrophes and Nothing values reach the parameters as they stand.
         sDesc = objReg.Encrypt(updComponent.Desc)
 
-        If updComponent.ItemType <> 2 Then
+        If updComponent.ItemType <> _ItemType.Component Then
             updComponent.TOPAtInstall = "0" 'This value only used for components in Flight Status
         End If
         ' The changed flag and title bar are set before the command runs, so they are set whether

@@ -159,7 +159,7 @@ Partial Public Class ZalvoNia
 						' An inspection adds dAdd to its accumulated usage and its since-new
 						' total. It adds to its since-overhaul total only when complied via
 						' overhaul.
-						If objACComponent.ItemType = 2 Then 'Inspection?
+						If objACComponent.ItemType = _ItemType.Component Then
 							dCurUsage = NullSafeDouble(objACComponent.AccumUsage, 0)
 							dResults = dAdd + dCurUsage
 							' Counters are stored as text through ToString, so the current culture
@@ -197,7 +197,7 @@ Partial Public Class ZalvoNia
 				For i As Integer = 0 To AirframeDetailListView.Items.Count - 1
 					objACComponent = AirframeDetailListView.Items(i).Tag
 					If objACComponent.TrackBy = 1 Then
-						If objACComponent.ItemType = 2 Then 'Inspection?
+						If objACComponent.ItemType = _ItemType.Component Then
 							dCurUsage = NullSafeDouble(objACComponent.AccumUsage, 0)
 							dResults = dAdd + dCurUsage
 							objACComponent.AccumUsage = dResults.ToString
@@ -229,7 +229,7 @@ Partial Public Class ZalvoNia
 				For i As Integer = 0 To AirframeDetailListView.Items.Count - 1
 					objACComponent = AirframeDetailListView.Items(i).Tag
 					If objACComponent.TrackBy = 2 Then
-						If objACComponent.ItemType = 2 Then 'Inspection?
+						If objACComponent.ItemType = _ItemType.Component Then
 							dCurUsage = NullSafeDouble(objACComponent.AccumUsage, 0)
 							dResults = dAdd + dCurUsage
 							objACComponent.AccumUsage = dResults.ToString
@@ -261,7 +261,7 @@ Partial Public Class ZalvoNia
 				For i As Integer = 0 To AirframeDetailListView.Items.Count - 1
 					objACComponent = AirframeDetailListView.Items(i).Tag
 					If objACComponent.TrackBy = 4 Then
-						If objACComponent.ItemType = 2 Then 'Inspection?
+						If objACComponent.ItemType = _ItemType.Component Then
 							dCurUsage = NullSafeDouble(objACComponent.AccumUsage, 0)
 							dResults = dAdd + dCurUsage
 							' Only this track-by code floors the results at 0, so a negative dAdd

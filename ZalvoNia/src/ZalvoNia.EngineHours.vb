@@ -221,7 +221,7 @@ Partial Public Class ZalvoNia
                         ' SinceOHHours grows only when CompliedViaOH is True. The totals are
                         ' written back with ToString, which uses the current culture's decimal
                         ' separator.
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -272,7 +272,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng1DetailListView.Items.Count - 1
                     acComponent = Eng1DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 1 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -313,7 +313,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng1DetailListView.Items.Count - 1
                     acComponent = Eng1DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 2 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -378,7 +378,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng2DetailListView.Items.Count - 1
                     acComponent = Eng2DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 0 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -417,7 +417,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng2DetailListView.Items.Count - 1
                     acComponent = Eng2DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 1 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -455,7 +455,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng2DetailListView.Items.Count - 1
                     acComponent = Eng2DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 2 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -514,7 +514,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng3DetailListView.Items.Count - 1
                     acComponent = Eng3DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 0 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -553,7 +553,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng3DetailListView.Items.Count - 1
                     acComponent = Eng3DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 1 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -591,7 +591,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng3DetailListView.Items.Count - 1
                     acComponent = Eng3DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 2 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -650,7 +650,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng4DetailListView.Items.Count - 1
                     acComponent = Eng4DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 0 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -688,7 +688,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng4DetailListView.Items.Count - 1
                     acComponent = Eng4DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 1 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -726,7 +726,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Eng4DetailListView.Items.Count - 1
                     acComponent = Eng4DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 2 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -785,7 +785,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Prop1DetailListView.Items.Count - 1
                     acComponent = Prop1DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 0 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -824,7 +824,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Prop1DetailListView.Items.Count - 1
                     acComponent = Prop1DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 1 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 
@@ -862,7 +862,7 @@ Partial Public Class ZalvoNia
                 For i As Integer = 0 To Prop1DetailListView.Items.Count - 1
                     acComponent = Prop1DetailListView.Items(i).Tag
                     If acComponent.TrackBy = 2 Then
-                        If (acComponent.ItemType = 2) Then
+                        If (acComponent.ItemType = _ItemType.Component) Then
                             LastAccumUsage = Util.NullSafeDouble(acComponent.AccumUsage, 0)
                             dInc = dAdd + LastAccumUsage
 

@@ -41,7 +41,7 @@ Partial Public Class ZalvoNia
                     ' Only items tracked in the same unit as the added usage change. Rows tracked
                     ' by any other unit are skipped and left as they are.
                     If oACComponent.TrackBy = 0 Then 'hours
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             ' For an ItemType 2 item the same amount goes into the accumulated
                             ' usage and the since-new figure. For example, 12.5 accumulated plus
@@ -86,7 +86,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop2DetailListView.Items.Count - 1
                     oACComponent = Prop2DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 1 Then 'cycles
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -123,7 +123,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop2DetailListView.Items.Count - 1
                     oACComponent = Prop2DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 2 Then 'calendar
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -183,7 +183,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop3DetailListView.Items.Count - 1
                     oACComponent = Prop3DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 0 Then 'hours
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -217,7 +217,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop3DetailListView.Items.Count - 1
                     oACComponent = Prop3DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 1 Then 'cycles
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -251,7 +251,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop3DetailListView.Items.Count - 1
                     oACComponent = Prop3DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 2 Then 'calendar
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -305,7 +305,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop4DetailListView.Items.Count - 1
                     oACComponent = Prop4DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 0 Then 'hours
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -339,7 +339,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop4DetailListView.Items.Count - 1
                     oACComponent = Prop4DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 1 Then 'cycles
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -373,7 +373,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To Prop4DetailListView.Items.Count - 1
                     oACComponent = Prop4DetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 2 Then 'calendar
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -427,7 +427,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To APUDetailListView.Items.Count - 1
                     oACComponent = APUDetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 0 Then 'hours
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -461,7 +461,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To APUDetailListView.Items.Count - 1
                     oACComponent = APUDetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 1 Then 'cycles
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
@@ -495,7 +495,7 @@ Partial Public Class ZalvoNia
                 For i = 0 To APUDetailListView.Items.Count - 1
                     oACComponent = APUDetailListView.Items(i).Tag
                     If oACComponent.TrackBy = 2 Then 'calendar
-                        If oACComponent.ItemType = 2 Then
+                        If oACComponent.ItemType = _ItemType.Component Then
                             dAccumUsage = NullSafeDouble(oACComponent.AccumUsage, 0)
                             dTotal = dAdd + dAccumUsage
                             oACComponent.AccumUsage = dTotal.ToString
