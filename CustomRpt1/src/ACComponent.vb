@@ -2703,7 +2703,7 @@ Public Class ACComponent
     Public Function SetDueStatus(ByVal itemTimes As _ItemTimes, ByVal nTabNum As Integer) As Integer
         'Figure the number of units out, then figure days to get to num units remaining
 
-        Dim dNewUnitsTotal, dSinceNewUnits, dInstalledAtUnits, dSinceOHUnits As Double
+        Dim dNewUnitsTotal, dInstalledAtUnits, dSinceOHUnits As Double
         Dim nStatus As Integer = ACComponent.K_STATUS_NULL
         Dim dUnitsRemaining As Double = 0
         Dim dAvgUnits As Double = 0

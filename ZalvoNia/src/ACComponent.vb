@@ -3052,7 +3052,6 @@ Public Class ACComponent
         Dim dLifeOfPart As Double = 0
         Dim dInstalledAtHours As Double = 0
         Dim dTOPAtInstallHours As Double = 0
-        Dim dInstalledAtRIN As Double = 0
         Dim dInstalledAtLandings As Double = 0
         Dim nDaysRemaining As Integer = 0 'Number of hours, cycles, or days left before Due
         Dim nNumAvgToDue As Integer = 0
