@@ -195,8 +195,8 @@ Partial Public Class ZalvoNia
         ' allocatedSpace passes its capacity of 255.
         Dim serverNameStrg As String = Space(CInt(allocatedSpace))
 
-        Dim ZalvoNiaLocalPath As Long = WNetGetConnection(networkPath, serverNameStrg, allocatedSpace)
-        If ZalvoNiaLocalPath <> 0 Then
+        Dim nRetCode As Long = WNetGetConnection(networkPath, serverNameStrg, allocatedSpace)
+        If nRetCode <> 0 Then
             MessageBox.Show("No network connection found for drive " & networkPath & ".", "Network Connection", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
