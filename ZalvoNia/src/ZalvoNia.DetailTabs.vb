@@ -172,7 +172,6 @@ Partial Public Class ZalvoNia
 
         If Not String.IsNullOrEmpty(szAirframeImg) Then
             ' All ten pictures are cleared first, so "(none)" leaves them blank.
-            imgAirframe.Image = Nothing
             If szAirframeImg = "(default)" Then
                 ' Bitmap(Type, String) loads an embedded resource from the form's assembly, scoped
                 ' to the namespace of the form's type. Renaming the namespace or the resource

@@ -7,6 +7,18 @@ Partial Public Class ZalvoNia
     Private m_airframeBoldFont As Font = Nothing
     Private m_eng1BoldFont As Font = Nothing
 
+    ''' <summary>
+    ''' The bold face of bt, kept in cached for the next row; a cached font of another face or size
+    ''' is disposed and made again.
+    ''' </summary>
+    Private Function BoldFontOf(ByVal bt As Font, ByRef cached As Font) As Font
+        If cached Is Nothing OrElse cached.Name <> bt.Name OrElse cached.Size <> bt.Size Then
+            If cached IsNot Nothing Then cached.Dispose()
+            cached = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
+        End If
+        Return cached
+    End Function
+
     '---------------- Class Public Members ----------------------
     '-------------------------------------------------
 
@@ -538,12 +550,8 @@ Partial Public Class ZalvoNia
             viewItem.SubItems.Add(aircraftItem.Notes)
 
             Dim bt As Drawing.Font = viewItem.Font
-            If m_airframeBoldFont Is Nothing OrElse m_airframeBoldFont.Name <> bt.Name OrElse m_airframeBoldFont.Size <> bt.Size Then
-                If m_airframeBoldFont IsNot Nothing Then m_airframeBoldFont.Dispose()
-                m_airframeBoldFont = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
-            End If
-            viewItem.SubItems(COL_FSI).Font = m_airframeBoldFont
-            viewItem.SubItems(COL_PROG_MODE).Font = m_airframeBoldFont
+            viewItem.SubItems(COL_FSI).Font = BoldFontOf(bt, m_airframeBoldFont)
+            viewItem.SubItems(COL_PROG_MODE).Font = viewItem.SubItems(COL_FSI).Font
             ' The colour blocks run in order and each later one overwrites the earlier. The stored
             ' due status is applied first, then the incomplete colour, then a fresh due check for
             ' complete items. Reordering them changes which colour wins.
@@ -685,12 +693,8 @@ Partial Public Class ZalvoNia
 
             viewItem.SubItems.Add(aircraftItem.Notes)
             Dim bt As Drawing.Font = viewItem.SubItems(1).Font
-            If m_eng1BoldFont Is Nothing OrElse m_eng1BoldFont.Name <> bt.Name OrElse m_eng1BoldFont.Size <> bt.Size Then
-                If m_eng1BoldFont IsNot Nothing Then m_eng1BoldFont.Dispose()
-                m_eng1BoldFont = New Font(bt.Name, bt.Size, FontStyle.Bold, GraphicsUnit.Point)
-            End If
-            viewItem.SubItems(COL_FSI).Font = m_eng1BoldFont
-            viewItem.SubItems(COL_PROG_MODE).Font = m_eng1BoldFont
+            viewItem.SubItems(COL_FSI).Font = BoldFontOf(bt, m_eng1BoldFont)
+            viewItem.SubItems(COL_PROG_MODE).Font = viewItem.SubItems(COL_FSI).Font
             If (Not aircraftItem.IsOnConditionItem) Then
                 If (aircraftItem.DueStatus = ITEM_OVERDUE) Then
                     For i As Integer = COL_PROG_MODE + 1 To viewItem.SubItems.Count - 1
