@@ -637,17 +637,14 @@ Partial Public Class ZalvoNia
                             nResult = nProjDays
                         End If
                     End If
-                    ' Here the due test sits inside the date check. When dd is neither a date nor
-                    ' "On Condition", DueStatus is left as it was, while DaysRemaining still
-                    ' receives the usage estimate below.
-                    If nResult <> -777 And nResult <= nForecastDays Then
-                        bRet = 2
-                        aircraftItem.DueStatus = eDUE_STATUS.DUE
-                        aircraftItem.DaysRemaining = nResult
-                    Else
-                        bRet = 0
-                        aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
-                    End If
+                End If
+                If nResult <> -777 And nResult <= nForecastDays Then
+                    bRet = 2
+                    aircraftItem.DueStatus = eDUE_STATUS.DUE
+                    aircraftItem.DaysRemaining = nResult
+                Else
+                    bRet = 0
+                    aircraftItem.DueStatus = eDUE_STATUS.NOTDUE
                 End If
             Case eTRACK_BY.DATE_DETERMINISTIC
                 Dim bOnCondition As Boolean = False

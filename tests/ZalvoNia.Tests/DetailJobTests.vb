@@ -565,6 +565,9 @@ Public Class DetailJobTests
                 form.IsItemDue(c, 0)
                 Assert.Equal(20.0, c.DaysRemaining)
 
+                ' A propeller item tracked by RIN with its life used up and no stored date is due.
+                Assert.NotEqual(0, form.IsItemDue(Item(Comp._Tabs.Prop1, Comp._TrackBy.RIN, "0"), 0))
+
                 ' Date items: past is due, the on-condition date never is.
                 Assert.NotEqual(0, form.IsItemDue(Item(Comp._Tabs.Prop2, Comp._TrackBy.CalDate, "", Now.AddDays(-3).ToShortDateString), 0))
                 Assert.Equal(0, form.IsItemDue(Item(Comp._Tabs.Airframe, Comp._TrackBy.CalDate, "", Now.AddDays(45).ToShortDateString), 30))
