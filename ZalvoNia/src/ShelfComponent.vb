@@ -28,10 +28,10 @@ Public Class ShelfComponentCollection
         End Using
     End Sub
     Public Shared Function LoadSingleItems() As ShelfComponentCollection
-        ' The backup is copied before reading, replacing the previous backup, so the file as it
-        ' stood before this session's saves is kept.
+        ' The backup is copied once the file has been read, replacing the previous backup, so the
+        ' file as it stood before this session's saves is kept, and a file that cannot be read
+        ' leaves the previous backup alone.
         Dim paths As New ShelfComponentCollection ' sets the file paths, still unset at a new start
-        BackupSingleItemShelfFile()
         If System.IO.File.Exists(SingleItemShelfFileName) = False Then
             Return New ShelfComponentCollection
         End If
@@ -43,6 +43,7 @@ Public Class ShelfComponentCollection
             result = xs.Deserialize(reader)
             reader.Close()
         End Using
+        BackupSingleItemShelfFile()
         Dim I As Integer
         Dim Item As ShelfComponent
         ' SeqNum is renumbered 0 to Count-1 in file order, so any stored values are replaced. An
@@ -54,7 +55,6 @@ Public Class ShelfComponentCollection
         Return result
     End Function
     Public Shared Function LoadAssemblyItems() As ShelfComponentCollection
-        BackupAssemblyShelfFile()
         If System.IO.File.Exists(AssemblyShelfFileName) = False Then
             Return New ShelfComponentCollection
         End If
@@ -64,6 +64,7 @@ Public Class ShelfComponentCollection
             result = xs.Deserialize(reader)
             reader.Close()
         End Using
+        BackupAssemblyShelfFile()
         Dim I As Integer
         Dim Item As ShelfComponent
         For I = 0 To result.Count - 1

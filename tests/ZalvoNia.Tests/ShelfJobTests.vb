@@ -261,6 +261,12 @@ Public Class ShelfJobTests
                 Dim xml As String = File.ReadAllText(shelf.Item("Shelf.xml"))
                 Assert.Contains("Oil filter", xml)
                 Assert.Contains("Magneto", xml)
+
+                ' A save cut short leaves the file unreadable: the load fails and the backup stays.
+                Dim backup As String = File.ReadAllText(shelf.Item("ShelfBack.xml"))
+                File.WriteAllText(shelf.Item("Shelf.xml"), xml.Substring(0, xml.Length \ 2))
+                Assert.ThrowsAny(Of InvalidOperationException)(Function() Global.ZalvoNia.ShelfComponentCollection.LoadSingleItems())
+                Assert.Equal(backup, File.ReadAllText(shelf.Item("ShelfBack.xml")))
             Finally
                 Finish(form)
             End Try
