@@ -465,7 +465,7 @@ Partial Public Class ZalvoNia
         ' The first argument is the source connection and the second is the destination, which is
         ' the .tmp file.
         Dim oArgs() As Object = {m_PrimaryConnStr, _
-                                 K_CONN_BASE_STR & m_PrimaryDBPath & ".tmp ;JetOLEDB:Engine Type=5"}
+                                 K_CONN_BASE_STR & m_PrimaryDBPath & ".tmp ;Jet OLEDB:Engine Type=5"}
         Try
             ' Errors from the COM call arrive wrapped by InvokeMember, which is why the message
             ' below reads InnerException.
